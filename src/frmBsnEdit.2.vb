@@ -1,0 +1,5 @@
+Partial Public Class frmBsnEdit
+    Inherits System.Windows.Forms.Form
+
+
+End Class
