@@ -22,60 +22,21 @@ Module EditorGlobals
 #Region "FormVariables"
     'Define forms
     '*************************************
-    Public frmAboutFOrm As frmAbout
     ''' <summary>
     ''' Each form variable holds one window instance of its type and is Nothing until assigned.
     ''' </summary>
     Public frmEditSubInputForm As frmEditSubInput
-    Public frmEditDatabasesForm As frmEditDatabases
-    Public frmPestEditForm As frmPestEdit
-    Public frmTillEditForm As frmTillEdit
-    Public frmFertEditForm As frmFertEdit
-    Public frmUrbanEditForm As frmUrbanEdit
     Public frmCropEditForm As frmCropEdit
-    Public frmUsrSoilEditForm As frmUsrSoilEdit
     Public frmLookUpOVNForm As frmLookUpOVN
     Public frmLookUpSCSForm As frmLookUpSCS
-    Public frmGwEditForm As frmGwEdit
     Public frmHruEditForm As frmHruEdit
-    Public frmRteEditForm As frmRteEdit
-    Public frmSolEditForm As frmSolEdit
-    Public frmSwqEditForm As frmSwqEdit
-    Public frmSubEditForm As frmSubEdit
-    Public frmWusEditForm As frmWusEdit
     Public frmWgnEditForm As frmWgnEdit
-    Public frmUserWgnEditForm As frmUserWgnEdit
-    Public frmChmEditForm As frmChmEdit
-    Public frmPndEditForm As frmPndEdit
-    Public frmMgtEditForm As frmMgtEdit
-    Public frmAddPstForm As frmAddPst
-    Public frmMangOpForm As frmMangOp
     Public frmBsnEditForm As frmBsnEdit
-    Public frmWwqEditForm As frmWwqEdit
-    Public frmWriteInputFilesForm As frmWriteInputFiles
-    Public frmSelResForm As frmSelRes
     Public frmResEditForm As frmResEdit
-    Public frmSelPtSrcForm As frmSelPtSrc
-    Public frmPointSrcEditForm As frmPointSrcEdit
     Public helpwin As frmHelpMain
-    Public helpwinEditor As frmHelpMainEditor
-    Public frmIntegrateAPEXForm As frmIntegrateAPEX
-    Public frmSelApexForm As frmSelApex
-    Public frmOpSchedulesForm As frmOpSchedules
     Public frmOpsEditForm As frmOpsEdit
     Public frmAddOpsForm As frmAddOps
-    Public frmSeptWqEditForm As frmSeptWqEdit
-    Public frmSepEditForm As frmSepEdit
-    Public frmLupEditForm As frmLupEdit
-    Public frmSelLuForm As frmSelLu
     Public frmSnowEditForm As frmSnowEdit
-    Public frmDPDForm As frmDPDEdit
-    Public frmWPDForm As frmWPDEdit
-    Public frmRIBForm As frmRIBEdit
-    Public frmSFBForm As frmSFBEdit
-    Public frmUpdateDatabaseForm As frmUpdateDatabase
-    Public frmOutputVarsForm As frmOutputVars
-    Public frmLIDEditForm As frmLIDEdit
 #End Region
     'Define connection objects used in both editor and ArcSWAT
     '********************************************************************
@@ -135,8 +96,6 @@ Module EditorGlobals
     Public sFileName As String
 
 
-    Public frmWeatherForm As frmWeather
-    Public frmWriteTablesForm As frmWriteTables
     Public valTimeStep As Integer
 
     Public StrOpt As String
@@ -168,10 +127,6 @@ Module EditorGlobals
     Public bSwatAutoCal As Boolean
     Public bSensitivity As Boolean
 
-    Public frmManualCalForm As frmManualCal
-    Public frmRunSwatForm As frmRunSwat
-    Public frmSwatOutputForm As frmSwatOutput
-    Public frmSetDefaultSimForm As frmSetDefault
     ''' <summary>
     ''' These integers start at 0 until a value is assigned.
     ''' </summary>

@@ -295,6 +295,105 @@ Partial Module mPrintInputFiles2005
             FileClose(1)
         End Try
     End Sub
+    ''' <summary>
+    ''' Each crop spans five lines of plant.dat: number, name and land cover class, then the
+    ''' growth, nutrient, stress and tree parameters in the model's read order.
+    ''' </summary>
+    Public Sub PrintCrop(ByVal tbCrop As DataTable)
+        SetTxtInOutPath()
+        Dim n As Integer
+        Dim datarow As DataRow
+        Dim str As String
+        Dim strHold As String
+        Dim lenStr As Integer
+        Dim strLines() As String = {"BIO_E HVSTI BLAI FRGRW1 LAIMX1 FRGRW2 LAIMX2 DLAI CHTMX RDMX", _
+            "T_OPT T_BASE CNYLD CPYLD BN1 BN2 BN3 BP1 BP2 BP3", _
+            "WSYF USLE_C GSI VPDFR FRGMAX WAVP CO2HI BIOEHI RSDCO_PL ALAI_MIN", _
+            "BIO_LEAF MAT_YRS BMX_TREES EXT_COEF BM_DIEOFF"}
+
+        Try
+            Dim outFile As String = FileDir(m_wsnSwatGDB) & "\plant.dat"
+            FileOpen(1, outFile, OpenMode.Output)
+
+            For n = 0 To tbCrop.Rows.Count - 1
+                datarow = tbCrop.Rows(n)
+
+                strHold = CStr(datarow("ICNUM"))
+                str = SpaceString(4 - Len(strHold)) & strHold & "  "
+
+                strHold = CStr(datarow("CPNM"))
+                lenStr = Len(strHold)
+                str = str & strHold & SpaceString(4 - lenStr)
+
+                strHold = CStr(datarow("IDC"))
+                str = str & SpaceString(4 - Len(strHold)) & strHold
+                PrintLine(1, str)
+
+                ' Every value is right-aligned in a 10-wide field with four decimals.
+                For Each strLine As String In strLines
+                    str = ""
+                    For Each strCol As String In strLine.Split(" "c)
+                        strHold = Format(datarow(strCol), "0.0000")
+                        lenStr = Len(strHold)
+                        str = str & SpaceString(10 - lenStr) & strHold
+                    Next
+                    PrintLine(1, str)
+                Next
+            Next
+
+            FileClose(1)
+            File.SetAttributes(m_wsnTextInOut, FileAttributes.Normal)
+            File.Copy(outFile, m_wsnTextInOut & "\plant.dat", True)
+        Catch ex As Exception
+            MsgBox(ex.Message & ": CROP (plant.dat) file print error ", MsgBoxStyle.Information, "ArcSWAT")
+            FileClose(1)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Each septic system type spans two lines of septwq.dat: number and names, then the flow
+    ''' and the effluent concentrations.
+    ''' </summary>
+    Public Sub PrintSeptWq(ByVal tbSeptWq As DataTable)
+        SetTxtInOutPath()
+        Dim n As Integer
+        Dim datarow As DataRow
+        Dim str As String
+        Dim strHold As String
+        Dim lenStr As Integer
+
+        Try
+            Dim outFile As String = FileDir(m_wsnSwatGDB) & "\septwq.dat"
+            FileOpen(1, outFile, OpenMode.Output)
+
+            For n = 0 To tbSeptWq.Rows.Count - 1
+                datarow = tbSeptWq.Rows(n)
+
+                strHold = CStr(datarow("IST"))
+                str = SpaceString(3 - Len(strHold)) & strHold & "  "
+
+                strHold = CStr(datarow("SPTNAME"))
+                lenStr = Len(strHold)
+                str = str & strHold & SpaceString(20 - lenStr) & CStr(datarow("SPTFULLNAME"))
+                PrintLine(1, str)
+
+                str = ""
+                For Each strCol As String In "SPTQ BODCONC TSSCONC TNCONC NH4CONC NO3CONC NO2CONC ORGNCONC TPCONC PO4CONC ORGPCONC FCOLI".Split(" "c)
+                    strHold = Format(datarow(strCol), "0.000")
+                    lenStr = Len(strHold)
+                    str = str & SpaceString(12 - lenStr) & strHold
+                Next
+                PrintLine(1, str)
+            Next
+
+            FileClose(1)
+            File.SetAttributes(m_wsnTextInOut, FileAttributes.Normal)
+            File.Copy(outFile, m_wsnTextInOut & "\septwq.dat", True)
+        Catch ex As Exception
+            MsgBox(ex.Message & ": SEPTWQ (septwq.dat) file print error ", MsgBoxStyle.Information, "ArcSWAT")
+            FileClose(1)
+        End Try
+    End Sub
 #End Region
 
 End Module

@@ -10,7 +10,9 @@ Imports System.Configuration.ConfigurationSettings
 Imports System.Security.Permissions
 
 Module mSwatFunctions
-    Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Sub Sleep(ByVal dwMilliseconds As Long)
+        System.Threading.Thread.Sleep(CInt(dwMilliseconds))
+    End Sub
     ''' <summary>
     ''' Sets the txtinout path based on the ArcSWAT project
     ''' </summary>
