@@ -15,14 +15,14 @@ Partial Public Class frmCropEdit
     Public cmdCropDefInput As OleDb.OleDbCommand
     Public tbCropDef As DataTable
 
-	Private m_HelpItem As MenuItem
+	Private m_HelpItem As New MenuItem
 
 	Public adpSwatGDB As OleDb.OleDbDataAdapter
 	Public cmdSwatGDB As OleDb.OleDbCommand
 	Public tbRange As DataTable
 
-	Private htMax As Hashtable
-	Private htMin As Hashtable
+	Private htMax As New Hashtable
+	Private htMin As New Hashtable
 
     Friend WithEvents cmdLookUpSCS As System.Windows.Forms.Button
 	Friend WithEvents cmdLookUpOVN As System.Windows.Forms.Button
@@ -82,7 +82,7 @@ Partial Public Class frmCropEdit
     ''' Runs on every close, so the plant data is written out from whatever tbCrop holds at that
     ''' moment, then the database connection is closed.
     ''' </summary>
-    Private Sub frmCropEdit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmCropEdit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         PrintCrop(tbCrop)
         cnSwatParam.Close()
     End Sub
@@ -91,7 +91,7 @@ Partial Public Class frmCropEdit
 	''' Order matters: the range table must fill htMin and htMax before the tooltips below read from
 	''' them, and tbCrop must be filled before the list box is built from it.
 	''' </summary>
-	Private Sub frmCropEdit_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub frmCropEdit_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		Dim i As Integer
 		Dim nCrop As Integer
 

@@ -8,7 +8,7 @@ Partial Public Class frmCropEdit
 
 #Region " Variables "
 
-    Public ArrayParam(,) As String
+    Public ArrayParam(43, 1) As String
 
 #End Region
 
@@ -29,7 +29,7 @@ Partial Public Class frmCropEdit
     ''' then unlocks editing. The list index is used directly as the tbCrop row index, so the list
     ''' must be filled in the same order as the table rows.
     ''' </summary>
-    Private Sub lstcrop_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstcrop_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstCrop.SelectedValueChanged
    
         Dim i As Integer
 

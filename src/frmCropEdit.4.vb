@@ -2,7 +2,7 @@ Partial Public Class frmCropEdit
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub cmdAddNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdAddNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddNew.Click
 
         'check if user wants to save new values
         If DataChanged() = True Then
@@ -230,7 +230,7 @@ Partial Public Class frmCropEdit
     End Sub
 
 
-    Private Sub cboIDC_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboIDC_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboIDC.SelectedValueChanged
 
         ' Only the edited column changes here. This lets DataChanged see a new plant type against
         ' the loaded one.
@@ -251,7 +251,7 @@ Partial Public Class frmCropEdit
         End If
     End Sub
 
-    Private Sub txtCROPNAME_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCROPNAME_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCROPNAME.Leave
         ' Any runtime error during the duplicate scan lands at L0. L0 treats it like an empty
         ' name, resets the text and cancels edits.
         On Error GoTo L0
@@ -278,7 +278,7 @@ L0:
         Call cmdCancelEdits_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub txtCPNM_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCPNM_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCPNM.Leave
         ' Any runtime error during the CPNM scan lands at L0. L0 handles it the same way as an
         ' empty code.
         On Error GoTo L0
@@ -303,13 +303,13 @@ L0:
         Call cmdCancelEdits_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub txtOpSchedule_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtOpSchedule_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtOpSchedule.Leave
         ' The schedule is copied into the edited column only when the box loses focus. A check
         ' made while it still has focus sees the older value.
         ArrayParam(43, 1) = txtOpSchedule.Text
     End Sub
 
-    Private Sub chkFert_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkFert_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkFert.CheckedChanged
         ' The flag is stored as 1 or 0, matching table column 39 and the values set when a new
         ' crop is added.
         If chkFert.Checked = True Then

@@ -187,7 +187,7 @@ Partial Public Class frmCropEdit
         MsgBox("Edits Saved!", MsgBoxStyle.Information, "ArcSWAT")
     End Sub
 
-    Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
         'update table with edits
         Dim i As Integer
 
@@ -227,7 +227,7 @@ Partial Public Class frmCropEdit
         End If
     End Sub
 
-    Private Sub cmdExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExit.Click
         If DataChanged() = True Then
             If MsgBox("Values have been modified, do you want to save new values?", MsgBoxStyle.YesNo, "ArcSWAT") = MsgBoxResult.Yes Then
                 SaveValues()
@@ -246,7 +246,7 @@ Partial Public Class frmCropEdit
     ''' <summary>
     ''' Restores the form from column 0. CROPNAME and CPNM are left as they are.
     ''' </summary>
-    Private Sub cmdCancelEdits_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdCancelEdits_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancelEdits.Click
         Dim i As Integer
 
         txtBIO_E.Text = ArrayParam(2, 0)
@@ -322,17 +322,17 @@ Partial Public Class frmCropEdit
 
     End Sub
 
-    Private Sub cmdLookUpOVN_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdLookUpOVN_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdLookUpOVN.Click
         frmLookUpOVNForm = New frmLookUpOVN
         frmLookUpOVNForm.Show()
     End Sub
 
-    Private Sub cmdLookUpSCS_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdLookUpSCS_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdLookUpSCS.Click
         frmLookUpSCSForm = New frmLookUpSCS
         frmLookUpSCSForm.Show()
     End Sub
 
-    Private Sub frmCropEdit_Closing(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs)
+    Private Sub frmCropEdit_Closing(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Reads the table fresh, so PrintCrop gets only what is in the database and not unsaved
         ' form values. Without ORDER BY the rows come in table order, not by name.
         cmdCropInput = New OleDbCommand("SELECT * FROM crop;", cnSwatParam) 'open crop cmd
@@ -350,7 +350,7 @@ Partial Public Class frmCropEdit
         End If
     End Sub
 
-    Private Sub cmdDelete_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdDelete_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDelete.Click
         Dim cmdInput As OleDbCommand
         Dim mySQL As String
         Dim rn As Integer

@@ -11,7 +11,7 @@ Partial Public Class frmCropEdit
     Private m_HelpItemLoc As String
 #End Region
 
-    Private Sub cmdDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDefault.Click
         Dim dr() As DataRow
         ' Single quotes are doubled so a crop code containing an apostrophe still forms a valid
         ' Select filter. When no row matches, the form fields are left as they are.
@@ -179,7 +179,7 @@ Partial Public Class frmCropEdit
         EditorGlobals.helpwin.ASPDF_WD.setCurrentPage(1)
     End Sub
 
-    Private Sub frmCropEdit_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmCropEdit_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MouseEnter
         ' The menu is cleared first so the help item appears only once, however often the mouse
         ' enters. m_HelpItem must already exist before this runs.
         Me.ContextMenu1.MenuItems.Clear()
@@ -190,7 +190,7 @@ Partial Public Class frmCropEdit
         Me.ContextMenu1.MenuItems.Add(m_HelpItem)
     End Sub
 
-    Private Sub cmdImportCrop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdImportCrop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImportCrop.Click
 
         Dim ConnectionString As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & _
         "C:\Data\SWAT\ArcSWATTests\Test5\SWAT2012.mdb"
