@@ -309,6 +309,27 @@ L0:
         ArrayParam(43, 1) = txtOpSchedule.Text
     End Sub
 
+    Private Sub txtParam_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+        txtBIO_E.Leave, txtHVSTI.Leave, txtBLAI.Leave, txtFRGRW1.Leave, txtLAIMX1.Leave, _
+        txtFRGRW2.Leave, txtLAIMX2.Leave, txtDLAI.Leave, txtCHTMX.Leave, txtRDMX.Leave, _
+        txtT_OPT.Leave, txtT_BASE.Leave, txtCNYLD.Leave, txtCPYLD.Leave, txtBN1.Leave, _
+        txtBN2.Leave, txtBN3.Leave, txtBP1.Leave, txtBP2.Leave, txtBP3.Leave, txtWSYF.Leave, _
+        txtUSLE_C.Leave, txtGSI.Leave, txtVPDFR.Leave, txtFRGMAX.Leave, txtWAVP.Leave, _
+        txtCO2HI.Leave, txtBIOEHI.Leave, txtRSDCO_PL.Leave, txtOV_N.Leave, txtCN2A.Leave, _
+        txtCN2B.Leave, txtCN2C.Leave, txtCN2D.Leave, txtALAI_MIN.Leave, txtBIO_LEAF.Leave, _
+        txtMAT_YRS.Leave, txtBMX_TREES.Leave, txtEXT_COEF.Leave, txtBM_DIEOFF.Leave
+        ' Each numeric box reaches the edited column of its ArrayParam row when it loses focus, after
+        ' the range check in croprng; an entry out of range gets the last accepted value back.
+        Dim k As Integer = Array.IndexOf(New TextBox() {Nothing, Nothing, txtBIO_E, txtHVSTI, _
+            txtBLAI, txtFRGRW1, txtLAIMX1, txtFRGRW2, txtLAIMX2, txtDLAI, txtCHTMX, txtRDMX, _
+            txtT_OPT, txtT_BASE, txtCNYLD, txtCPYLD, txtBN1, txtBN2, txtBN3, txtBP1, txtBP2, _
+            txtBP3, txtWSYF, txtUSLE_C, txtGSI, txtVPDFR, txtFRGMAX, txtWAVP, txtCO2HI, txtBIOEHI, _
+            txtRSDCO_PL, txtOV_N, txtCN2A, txtCN2B, txtCN2C, txtCN2D, Nothing, txtALAI_MIN, _
+            txtBIO_LEAF, txtMAT_YRS, txtBMX_TREES, txtEXT_COEF, txtBM_DIEOFF}, sender)
+        InpuValidation_DatabaseLeave(CType(sender, TextBox), htMax, htMin, ArrayParam(k, 1))
+        ArrayParam(k, 1) = CType(sender, TextBox).Text
+    End Sub
+
     Private Sub chkFert_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkFert.CheckedChanged
         ' The flag is stored as 1 or 0, matching table column 39 and the values set when a new
         ' crop is added.
