@@ -79,11 +79,10 @@ Partial Public Class frmCropEdit
     Friend WithEvents txtOV_N As System.Windows.Forms.TextBox
 
     ''' <summary>
-    ''' Runs on every close, so the plant data is written out from whatever tbCrop holds at that
-    ''' moment, then the database connection is closed.
+    ''' Runs on every close, after frmCropEdit_Closing has written the plant data, and closes the
+    ''' database connection.
     ''' </summary>
     Private Sub frmCropEdit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        PrintCrop(tbCrop)
         cnSwatParam.Close()
     End Sub
 

@@ -17,8 +17,8 @@ Partial Public Class frmCropEdit
         ' text.
         cmdInput = New OleDbCommand(mySQL, cnSwatParam)
         ' Taken from the table before it is reloaded. It becomes OBJECTID and ICNUM of an inserted
-        ' row: with 120 rows loaded, the new crop gets 121 for both.
-        Ccount = tbCrop.Rows.Count + 1
+        ' row: one more than the highest ICNUM, so a number freed by a delete is not repeated.
+        Ccount = tbCrop.Compute("MAX(ICNUM)", "") + 1
         ' ArrayParam(0, 0) selects the statement: 0 updates the crop named in txtCROPNAME, 9
         ' inserts a new row. Column 1 of each row holds the current form value and column 0 the
         ' value last loaded or saved.
@@ -299,19 +299,19 @@ Partial Public Class frmCropEdit
         End If
 
         If ArrayParam(1, 0) = 4 Then
-            cboIDC.SelectedValue = "Warm season annual"
+            cboIDC.Text = "Warm season annual"
         ElseIf ArrayParam(1, 0) = 3 Then
-            cboIDC.SelectedValue = "Perennial legume"
-        ElseIf ArrayParam(1, 1) = 6 Then
-            cboIDC.SelectedValue = "Perennial"
+            cboIDC.Text = "Perennial legume"
+        ElseIf ArrayParam(1, 0) = 6 Then
+            cboIDC.Text = "Perennial"
         ElseIf ArrayParam(1, 0) = 7 Then
-            cboIDC.SelectedValue = "Trees"
+            cboIDC.Text = "Trees"
         ElseIf ArrayParam(1, 0) = 5 Then
-            cboIDC.SelectedValue = "Cold season annual"
+            cboIDC.Text = "Cold season annual"
         ElseIf ArrayParam(1, 0) = 1 Then
-            cboIDC.SelectedValue = "Warm season annual legume"
+            cboIDC.Text = "Warm season annual legume"
         ElseIf ArrayParam(1, 0) = 2 Then
-            cboIDC.SelectedValue = "Cold season annual legume"
+            cboIDC.Text = "Cold season annual legume"
         End If
 
         ' Copies the baseline over the current values so the discarded edits are not seen as

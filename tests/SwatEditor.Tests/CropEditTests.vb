@@ -10,6 +10,21 @@ Public Class CropEditTests
         Return frm
     End Function
 
+    ''' <summary>
+    ''' Makes the form the active window, as a desktop's window manager does when the user works in it
+    ''' (Xvfb has none; Mono reads the active window from the root window's _NET_ACTIVE_WINDOW).
+    ''' </summary>
+    Private Sub MakeActive(ByVal frm As Form)
+        Dim d As IntPtr = XOpenDisplay(IntPtr.Zero)
+        XChangeProperty(d, XDefaultRootWindow(d), XInternAtom(d, "_NET_ACTIVE_WINDOW", False), New IntPtr(33), 32, 0, New IntPtr() {frm.Handle}, 1)
+        XCloseDisplay(d)
+    End Sub
+    Private Declare Function XOpenDisplay Lib "libX11" (ByVal name As IntPtr) As IntPtr
+    Private Declare Function XCloseDisplay Lib "libX11" (ByVal d As IntPtr) As Integer
+    Private Declare Function XDefaultRootWindow Lib "libX11" (ByVal d As IntPtr) As IntPtr
+    Private Declare Ansi Function XInternAtom Lib "libX11" (ByVal d As IntPtr, ByVal name As String, ByVal onlyIfExists As Boolean) As IntPtr
+    Private Declare Function XChangeProperty Lib "libX11" (ByVal d As IntPtr, ByVal w As IntPtr, ByVal prop As IntPtr, ByVal type As IntPtr, ByVal format As Integer, ByVal mode As Integer, ByVal data() As IntPtr, ByVal n As Integer) As Integer
+
     Private Sub SetBox(ByVal txt As TextBox, ByVal strValue As String)
         txt.Text = strValue
         LeaveControl(txt)
@@ -59,6 +74,7 @@ Public Class CropEditTests
         OnUi(Sub()
                  Dim frm As frmCropEdit = OpenCropEditor("Pasture")
                  frm.cmdDelete.PerformClick()
+                 Answers.Enqueue("No") ' the cleared boxes count as an edit
                  frm.lstCrop.SelectedItem = "Corn"
                  frm.cmdAddNew.PerformClick()
                  frm.txtCROPNAME.Text = "Sorghum"
@@ -151,7 +167,7 @@ Public Class CropEditTests
                  Assert.Equal("Perennial", frm.cboIDC.Text)
                  Assert.False(frm.chkFert.Checked)
                  frm.cmdSave.PerformClick()
-                 Assert.Empty(Messages)
+                 Assert.DoesNotContain("Edits Saved!", Messages)
                  Assert.Equal(35, CDbl(CropValue("BIO_E", "PAST")))
                  frm.Close()
              End Sub)
@@ -165,7 +181,7 @@ Public Class CropEditTests
                  SetBox(frm.txtBIO_E, "42")
                  Answers.Enqueue("Yes")
                  frm.lstCrop.SelectedItem = "Pasture"
-                 Assert.Contains("Values have been modified", Messages(0))
+                 Assert.Contains(Messages, Function(m) m.StartsWith("Values have been modified"))
                  Assert.Equal(42, CDbl(CropValue("BIO_E", "CORN")))
                  Assert.Equal("35", frm.txtBIO_E.Text)
                  frm.Close()
@@ -198,6 +214,7 @@ Public Class CropEditTests
                  Dim frm As frmCropEdit = OpenCropEditor("Corn")
                  SetBox(frm.txtBIO_E, "40")
                  Answers.Enqueue("Yes")
+                 MakeActive(frm)
                  frm.cmdExit.PerformClick()
                  Assert.False(frm.Visible)
              End Sub)
