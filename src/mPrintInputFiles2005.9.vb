@@ -329,11 +329,12 @@ Partial Module mPrintInputFiles2005
                 str = str & SpaceString(4 - Len(strHold)) & strHold
                 PrintLine(1, str)
 
-                ' Every value is right-aligned in a 10-wide field with four decimals.
+                ' Every value is right-aligned in a 10-wide field with four decimals, but MAT_YRS, which
+                ' the model reads as a whole number of years.
                 For Each strLine As String In strLines
                     str = ""
                     For Each strCol As String In strLine.Split(" "c)
-                        strHold = Format(datarow(strCol), "0.0000")
+                        strHold = Format(datarow(strCol), If(strCol = "MAT_YRS", "0", "0.0000"))
                         lenStr = Len(strHold)
                         str = str & SpaceString(10 - lenStr) & strHold
                     Next

@@ -222,7 +222,8 @@ Public Class CropEditTests
         Assert.Equal(40, lines.Length)
         Assert.Equal("   1  AGRL   4", lines(0))
         Assert.Equal("   40.0000    0.5000    3.0000    0.1500    0.0500    0.5000    0.9500    0.7000    2.5000    2.0000", lines(11))
-        Assert.Equal("    0.0000    0.0000    0.0000    0.6500    0.1000", lines(14))
+        Assert.Equal("    0.0000         0    0.0000    0.6500    0.1000", lines(14))
+        Assert.Equal("    0.3000        50 1000.0000    0.6500    0.1000", lines(19))
     End Sub
 
     <Fact>
