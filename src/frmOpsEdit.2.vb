@@ -37,7 +37,7 @@ Partial Public Class frmOpsEdit
     ''' Default parameter values keyed by column name. cmdAddOp copies the matching entries into a
     ''' new op row.
     ''' </summary>
-    Dim htDefault As Hashtable
+    Dim htDefault As New Hashtable
 
     Friend WithEvents txtLAIMX_UPD As System.Windows.Forms.TextBox
     Friend WithEvents txtHI_UPD As System.Windows.Forms.TextBox

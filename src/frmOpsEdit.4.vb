@@ -12,8 +12,8 @@ Partial Public Class frmOpsEdit
     ''' <summary>
     ''' Range tables handed to the input validator on Leave, paired with htMin.
     ''' </summary>
-    Private htMax As Hashtable
-    Private htMin As Hashtable
+    Private htMax As New Hashtable
+    Private htMin As New Hashtable
 
     Friend WithEvents chkSelHrus As System.Windows.Forms.CheckBox
     Friend WithEvents chkCurrentHru As System.Windows.Forms.CheckBox
@@ -115,7 +115,7 @@ Partial Public Class frmOpsEdit
     ''' The three check boxes act as one choice. Unchecking the others re-enters their handlers,
     ''' which do nothing when unchecked.
     ''' </summary>
-    Private Sub chkSelHrus_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkSelHrus_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSelHrus.CheckStateChanged
         If chkSelHrus.Checked = True Then
             chkAllHrus.Checked = False
             chkCurrentHru.Checked = False
@@ -124,7 +124,7 @@ Partial Public Class frmOpsEdit
         End If
     End Sub
 
-    Private Sub chkCurrentHru_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkCurrentHru_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkCurrentHru.CheckStateChanged
         If chkCurrentHru.Checked = True Then
             chkAllHrus.Checked = False
             chkSelHrus.Checked = False
@@ -138,7 +138,7 @@ Partial Public Class frmOpsEdit
         End If
     End Sub
 
-    Private Sub chkAllHrus_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkAllHrus_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAllHrus.CheckStateChanged
         If chkAllHrus.Checked = True Then
             chkCurrentHru.Checked = False
             chkSelHrus.Checked = False
@@ -156,19 +156,19 @@ Partial Public Class frmOpsEdit
     ''' refill slope, so the choices cascade in that order. The file name comes from the sub input
     ''' form's combo box.
     ''' </summary>
-    Private Sub lstSubbasins_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstSubbasins_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstSubbasins.SelectedValueChanged
         mSwatFunctions.lstSubbasins_Pop(lstSubbasins, lstLandUse, lstSoils, EditorGlobals.frmEditSubInputForm.cboFile.Text)
     End Sub
 
-    Private Sub lstLandUse_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstLandUse_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstLandUse.SelectedValueChanged
         mSwatFunctions.lstLandUse_Pop(lstLandUse, lstSoils)
     End Sub
 
-    Private Sub lstSoils_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstSoils_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstSoils.SelectedValueChanged
         mSwatFunctions.lstSoils_Pop(lstSoils, lstSlope)
     End Sub
 
-    Private Sub lstSlope_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstSlope_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstSlope.SelectedValueChanged
         mSwatFunctions.lstSlope_Pop(lstSlope)
     End Sub
     
@@ -198,7 +198,7 @@ Partial Public Class frmOpsEdit
     ''' <summary>
     ''' Column CROPNO_UPD. Same validation pattern.
     ''' </summary>
-    Private Sub txtCROPNO_UPD_Leave(sender As Object, e As EventArgs)
+    Private Sub txtCROPNO_UPD_Leave(sender As Object, e As EventArgs) Handles txtCROPNO_UPD.Leave
         If bolUpdatingTabs = False Then
             Dim drvSelect As DataRowView = CType(bsOps.Current, DataRowView)
             Dim strItem As String = drvSelect.Item(sender.Name.Substring(3))
@@ -208,7 +208,7 @@ Partial Public Class frmOpsEdit
     ''' <summary>
     ''' Column DAY. Same validation pattern.
     ''' </summary>
-    Private Sub txtDAY_Leave(sender As Object, e As EventArgs)
+    Private Sub txtDAY_Leave(sender As Object, e As EventArgs) Handles txtDAY.Leave
         If bolUpdatingTabs = False Then
             Dim drvSelect As DataRowView = CType(bsOps.Current, DataRowView)
             Dim strItem As String = drvSelect.Item(sender.Name.Substring(3))
@@ -311,7 +311,7 @@ Partial Public Class frmOpsEdit
             mSwatFunctions.InpuValidation_DatabaseLeave(CType(sender, TextBox), htMax, htMin, strItem)
         End If
     End Sub
-    Private Sub txtHI_UPD_Leave(sender As Object, e As EventArgs)
+    Private Sub txtHI_UPD_Leave(sender As Object, e As EventArgs) Handles txtHI_UPD.Leave
         If bolUpdatingTabs = False Then
             Dim drvSelect As DataRowView = CType(bsOps.Current, DataRowView)
             Dim strItem As String = drvSelect.Item(sender.Name.Substring(3))
@@ -322,7 +322,7 @@ Partial Public Class frmOpsEdit
     ''' <summary>
     ''' Column IYEAR. Same validation pattern.
     ''' </summary>
-    Private Sub txtIYEAR_Leave(sender As Object, e As EventArgs)
+    Private Sub txtIYEAR_Leave(sender As Object, e As EventArgs) Handles txtIYEAR.Leave
         If bolUpdatingTabs = False Then
             Dim drvSelect As DataRowView = CType(bsOps.Current, DataRowView)
             Dim strItem As String = drvSelect.Item(sender.Name.Substring(3))

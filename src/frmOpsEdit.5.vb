@@ -2,10 +2,10 @@ Partial Public Class frmOpsEdit
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
-    Dim htDescription As Hashtable
+    Dim htDescription As New Hashtable
 #Region "Update Tabs"
 #Region "Plant"
-    Private Sub txtLAIMX_UPD_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtLAIMX_UPD_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLAIMX_UPD.Leave
         ' While the tabs are being filled from the current record, focus changes raise Leave
         ' events. Exiting here keeps those events from validating values the user never typed.
         If bolUpdatingTabs Then Exit Sub
@@ -17,7 +17,7 @@ Partial Public Class frmOpsEdit
         ' renaming the column breaks this lookup at run time.
         InpuValidation_DatabaseLeave(sender, htMax, htMin, drv.Item(sender.Name.Substring(3)))
     End Sub
-    Private Sub txtMONTH_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtMONTH_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMONTH.Leave
         If bolUpdatingTabs Then Exit Sub
         Dim drv As DataRowView = bsOps.Current
         InpuValidation_DatabaseLeave(sender, htMax, htMin, drv.Item(sender.Name.Substring(3)))
@@ -99,11 +99,11 @@ Partial Public Class frmOpsEdit
         Dim strTemp As String = sender.Name.Substring(3)
         ToolTip1.SetToolTip(sender, htDescription.Item(strTemp) & ": Min " & htMin.Item(strTemp) & " Max " & htMax.Item(strTemp) & ".")
     End Sub
-    Private Sub txtCROPNO_UPD_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCROPNO_UPD_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCROPNO_UPD.MouseEnter
         Dim strTemp As String = sender.Name.Substring(3)
         ToolTip1.SetToolTip(sender, htDescription.Item(strTemp) & ": Min " & htMin.Item(strTemp) & " Max " & htMax.Item(strTemp) & ".")
     End Sub
-    Private Sub txtDAY_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDAY_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDAY.MouseEnter
         Dim strTemp As String = sender.Name.Substring(3)
         ToolTip1.SetToolTip(sender, htDescription.Item(strTemp) & ": Min " & htMin.Item(strTemp) & " Max " & htMax.Item(strTemp) & ".")
     End Sub

@@ -33,19 +33,19 @@ Partial Public Class frmOpsEdit
         Dim strName As String = sender.Name.Substring(3)
         ToolTip1.SetToolTip(sender, htDescription(strName) & ": Min " & htMin(strName) & " Max " & htMax(strName) & ".")
     End Sub
-    Private Sub txtHI_UPD_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtHI_UPD_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHI_UPD.MouseEnter
         Dim strName As String = sender.Name.Substring(3)
         ToolTip1.SetToolTip(sender, htDescription(strName) & ": Min " & htMin(strName) & " Max " & htMax(strName) & ".")
     End Sub
-    Private Sub txtIYEAR_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtIYEAR_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIYEAR.MouseEnter
         Dim strName As String = sender.Name.Substring(3)
         ToolTip1.SetToolTip(sender, htDescription(strName) & ": Min " & htMin(strName) & " Max " & htMax(strName) & ".")
     End Sub
-    Private Sub txtLAIMX_UPD_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtLAIMX_UPD_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLAIMX_UPD.MouseEnter
         Dim strName As String = sender.Name.Substring(3)
         ToolTip1.SetToolTip(sender, htDescription(strName) & ": Min " & htMin(strName) & " Max " & htMax(strName) & ".")
     End Sub
-    Private Sub txtMONTH_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtMONTH_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMONTH.MouseEnter
         Dim strName As String = sender.Name.Substring(3)
         ToolTip1.SetToolTip(sender, htDescription(strName) & ": Min " & htMin(strName) & " Max " & htMax(strName) & ".")
     End Sub
@@ -113,7 +113,7 @@ Partial Public Class frmOpsEdit
 
     End Sub
 
-    Private Sub frmOpsEdit_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub frmOpsEdit_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         If Not EditorGlobals.helpwin Is Nothing Then
             ' Clear noclose before Close so the next help click builds a new window instead of
             ' showing this closed one.
@@ -122,7 +122,7 @@ Partial Public Class frmOpsEdit
         End If
 
     End Sub
-    Private Sub txtSO_RES_FLAG_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSO_RES_FLAG_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSO_RES_FLAG.Leave
         Dim strName As String
         ' Skip validation while bolUpdatingTabs is set, so focus moving during a tab update does
         ' not check values.
@@ -134,13 +134,13 @@ Partial Public Class frmOpsEdit
         InpuValidation_DatabaseLeave(sender, htMax, htMin, strName)
 
     End Sub
-    Private Sub txtSO_RES_FLAG_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSO_RES_FLAG_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSO_RES_FLAG.MouseEnter
 
         Dim strName As String = sender.Name.Substring(3)
         ToolTip1.SetToolTip(sender, htDescription(strName) & ": Min " & htMin(strName) & " Max " & htMax(strName) & ".")
 
     End Sub
-    Private Sub txtSO_RES_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSO_RES_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSO_RES.Leave
         Dim strName As String
         If bolUpdatingTabs = True Then Exit Sub
 

@@ -5,7 +5,7 @@ Partial Public Class frmOpsEdit
     ''' There is no Handles clause, so this runs only for controls attached with AddHandler. Every
     ''' MouseEnter handler below has this same body.
     ''' </summary>
-    Private Sub txtSO_RES_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSO_RES_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSO_RES.MouseEnter
         ' Drops the three-letter "txt" prefix, so each control must be named "txt" plus its field
         ' name, e.g. "txtSO_RES" gives the key "SO_RES". A control name shorter than three
         ' characters makes Substring throw.
@@ -19,7 +19,7 @@ Partial Public Class frmOpsEdit
     ''' Every Leave handler below repeats this body. They differ only in the control they are
     ''' attached to.
     ''' </summary>
-    Private Sub txtRO_BMP_FLAG_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtRO_BMP_FLAG_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRO_BMP_FLAG.Leave
         ' Skips the check while code is writing values into the fields, so a programmatic change
         ' is not treated as user input.
         If bolUpdatingTabs = True Then Exit Sub 'We are setting a value.
@@ -28,47 +28,47 @@ Partial Public Class frmOpsEdit
         ' call throws. A DBNull in that column cannot be converted to String.
         mSwatFunctions.InpuValidation_DatabaseLeave(sender, htMax, htMin, CType((CType(bsOps.Current, DataRowView)).Item(sender.Name.Substring(3)), String))
     End Sub
-    Private Sub txtRO_BMP_FLAG_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtRO_BMP_FLAG_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRO_BMP_FLAG.MouseEnter
         Dim strKey As String = sender.Name.Substring(3)
         ToolTip1.SetToolTip(sender, htDescription(strKey) & ": Min " & htMin(strKey) & " Max " & htMax(strKey) & ".")
     End Sub
-    Private Sub txtRO_BMP_SED_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtRO_BMP_SED_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRO_BMP_SED.Leave
         If bolUpdatingTabs = True Then Exit Sub 'We are setting a value.
         mSwatFunctions.InpuValidation_DatabaseLeave(sender, htMax, htMin, CType((CType(bsOps.Current, DataRowView)).Item(sender.Name.Substring(3)), String))
     End Sub
-    Private Sub txtRO_BMP_SED_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtRO_BMP_SED_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRO_BMP_SED.MouseEnter
         Dim strKey As String = sender.Name.Substring(3)
         ToolTip1.SetToolTip(sender, htDescription(strKey) & ": Min " & htMin(strKey) & " Max " & htMax(strKey) & ".")
     End Sub
-    Private Sub txtRO_BMP_PP_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtRO_BMP_PP_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRO_BMP_PP.Leave
         If bolUpdatingTabs = True Then Exit Sub 'We are setting a value.
         mSwatFunctions.InpuValidation_DatabaseLeave(sender, htMax, htMin, CType((CType(bsOps.Current, DataRowView)).Item(sender.Name.Substring(3)), String))
     End Sub
-    Private Sub txtRO_BMP_PP_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtRO_BMP_PP_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRO_BMP_PP.MouseEnter
         Dim strKey As String = sender.Name.Substring(3)
         ToolTip1.SetToolTip(sender, htDescription(strKey) & ": Min " & htMin(strKey) & " Max " & htMax(strKey) & ".")
     End Sub
-    Private Sub txtRO_BMP_SP_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtRO_BMP_SP_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRO_BMP_SP.Leave
         If bolUpdatingTabs = True Then Exit Sub 'We are setting a value.
         mSwatFunctions.InpuValidation_DatabaseLeave(sender, htMax, htMin, CType((CType(bsOps.Current, DataRowView)).Item(sender.Name.Substring(3)), String))
     End Sub
-    Private Sub txtRO_BMP_SP_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtRO_BMP_SP_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRO_BMP_SP.MouseEnter
         Dim strKey As String = sender.Name.Substring(3)
         ToolTip1.SetToolTip(sender, htDescription(strKey) & ": Min " & htMin(strKey) & " Max " & htMax(strKey) & ".")
     End Sub
-    Private Sub txtRO_BMP_PN_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtRO_BMP_PN_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRO_BMP_PN.Leave
         If bolUpdatingTabs = True Then Exit Sub 'We are setting a value.
         mSwatFunctions.InpuValidation_DatabaseLeave(sender, htMax, htMin, CType((CType(bsOps.Current, DataRowView)).Item(sender.Name.Substring(3)), String))
     End Sub
-    Private Sub txtRO_BMP_PN_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtRO_BMP_PN_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRO_BMP_PN.MouseEnter
         Dim strKey As String = sender.Name.Substring(3)
         ToolTip1.SetToolTip(sender, htDescription(strKey) & ": Min " & htMin(strKey) & " Max " & htMax(strKey) & ".")
     End Sub
-    Private Sub txtRO_BMP_SN_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtRO_BMP_SN_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRO_BMP_SN.Leave
         If bolUpdatingTabs = True Then Exit Sub 'We are setting a value.
         mSwatFunctions.InpuValidation_DatabaseLeave(sender, htMax, htMin, CType((CType(bsOps.Current, DataRowView)).Item(sender.Name.Substring(3)), String))
     End Sub
-    Private Sub txtRO_BMP_SN_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtRO_BMP_SN_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRO_BMP_SN.MouseEnter
         Dim strKey As String = sender.Name.Substring(3)
         ToolTip1.SetToolTip(sender, htDescription(strKey) & ": Min " & htMin(strKey) & " Max " & htMax(strKey) & ".")
     End Sub

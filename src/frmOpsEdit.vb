@@ -6,7 +6,7 @@ Imports System.Data.OleDb
 Partial Public Class frmOpsEdit
     Inherits System.Windows.Forms.Form
 
-   Private Sub frmOpsEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+   Private Sub frmOpsEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
       'add handlers for ContextMenus
       AddHandler Me.ContextMenu1.Items(0).Click, AddressOf m_HelpItem_Click
@@ -349,7 +349,7 @@ Partial Public Class frmOpsEdit
 
   End Sub
 
-  Private Sub cmdOpOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdOpOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOpOK.Click
 
     ' Commit first, then sort again, so an edited year, month or day moves the row to its new
     ' place.
@@ -359,7 +359,7 @@ Partial Public Class frmOpsEdit
 
   End Sub
 
-  Private Sub cmdOpCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdOpCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOpCancel.Click
 
     ' CancelEdit drops the uncommitted field changes. ResetBindings then reloads the text boxes
     ' from the restored row.
@@ -371,7 +371,7 @@ Partial Public Class frmOpsEdit
 
 
   End Sub
-  Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
 
         ' Clearing and refilling discards every unsaved change, including schedules copied to
         ' other units. The view flag is off while the table is empty.
@@ -387,19 +387,19 @@ Partial Public Class frmOpsEdit
 
     End Sub
 
-  Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEdit.Click
 
         Call SetEditMode(True)
 
     End Sub
 
-  Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
 
     EditorGlobals.frmOpsEditForm.Close()
 
   End Sub
 
-  Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
 
         Dim rowSelSubs As DataRow()
         Dim rowCurrent As DataRow()
