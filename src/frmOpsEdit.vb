@@ -346,6 +346,9 @@ Partial Public Class frmOpsEdit
 
     Call SetOpEditMode(True)
     Call UpdateOpTabs()
+    ' Mono's bindings write into the row without beginning an edit, so one is begun here for
+    ' cmdOpCancel to undo.
+    CType(bsOps.Current, DataRowView).BeginEdit()
 
   End Sub
 
@@ -411,9 +414,6 @@ Partial Public Class frmOpsEdit
         Dim strFilter As String
         Dim drvNewRow As DataRowView
 
-        'tell form we are saving ops
-        bolSavingOps = True
-
         'make sure at least 1 subbasin is selected when entering multiple land uses, soils or slopes
       If chkSelHrus.CheckState = CheckState.Checked Then
          ' All four lists need a selection. Otherwise the combined where clause for the selected
@@ -423,6 +423,9 @@ Partial Public Class frmOpsEdit
             Exit Sub
          End If
       End If
+
+        'tell form we are saving ops
+        bolSavingOps = True
 
       Try
 
@@ -488,7 +491,8 @@ Partial Public Class frmOpsEdit
             'commit edits
             bsOps.EndEdit()
 
-            bolSavingOps = True
+            ' The rows are in place, so the tabs follow the grid again.
+            bolSavingOps = False
             ' One Update writes the deletions, additions and edits made to tblOps. It depends on
             ' the commands created during load.
             adpSwat.Update(dsSwat, "tblOps")

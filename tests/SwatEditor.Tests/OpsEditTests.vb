@@ -29,6 +29,12 @@ Public Class OpsEditTests
         f.cmdAddOp.PerformClick()
     End Sub
 
+    ''' <summary>Clicks a row's header: the row becomes current and selected.</summary>
+    Private Sub SelectRow(ByVal f As frmOpsEdit, ByVal i As Integer)
+        f.dgOps.CurrentCell = f.dgOps.Rows(i).Cells("IYEAR")
+        f.dgOps.Rows(i).Selected = True
+    End Sub
+
     ''' <summary>Types into a box and moves the focus off it, as a user does.</summary>
     Private Sub TypeInto(ByVal txt As TextBox, ByVal value As String)
         txt.Text = value
@@ -46,7 +52,7 @@ Public Class OpsEditTests
         OnUi(Sub()
                  Dim f = ShowOps()
                  Assert.Equal(3, f.dgOps.Rows.Count - If(f.dgOps.AllowUserToAddRows, 1, 0))
-                 f.dgOps.Rows(1).Selected = True
+                 SelectRow(f, 1)
                  Assert.Same(f.tp2, f.tbOp.TabPages.Cast(Of TabPage).Single())
                  Assert.Equal("1000", f.txtDRAIN_D.Text)
              End Sub)
@@ -83,7 +89,7 @@ Public Class OpsEditTests
         OnUi(Sub()
                  Dim f = ShowOps()
                  f.cmdEdit.PerformClick()
-                 f.dgOps.Rows(0).Selected = True
+                 SelectRow(f, 0)
                  f.cmdEditOp.PerformClick()
                  TypeInto(f.txtTERR_CN, "75")
                  f.cmdOpOK.PerformClick()
@@ -104,15 +110,13 @@ Public Class OpsEditTests
         OnUi(Sub()
                  Dim f = ShowOps()
                  f.cmdEdit.PerformClick()
-                 f.dgOps.Rows(2).Selected = True
-                 f.dgOps.CurrentCell = f.dgOps.Rows(2).Cells("IYEAR")
+                 SelectRow(f, 1)
                  f.cmdDelOp.PerformClick()
                  f.cmdSave.PerformClick()
              End Sub)
         Dim left = Ops(Hru1)
-        Assert.Equal(2, left.Rows.Count)
-        Assert.DoesNotContain(left.Rows.Cast(Of DataRow), Function(r) CInt(r("MGT_OP")) = 4)
-        Assert.Equal(5 - 1, Ops("1 = 1").Rows.Count)
+        Assert.Equal({1, 4}, left.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("MGT_OP"))).ToArray())
+        Assert.Equal(4, Ops("1 = 1").Rows.Count)
     End Sub
 
     <Fact>
@@ -121,7 +125,7 @@ Public Class OpsEditTests
         OnUi(Sub()
                  Dim f = ShowOps()
                  f.cmdEdit.PerformClick()
-                 f.dgOps.Rows(0).Selected = True
+                 SelectRow(f, 0)
                  f.cmdEditOp.PerformClick()
                  TypeInto(f.txtTERR_P, "5")
                  Assert.Equal("0.6", f.txtTERR_P.Text)
@@ -229,7 +233,7 @@ Public Class OpsEditTests
                  Dim f = ShowOps()
                  f.cmdEdit.PerformClick()
                  f.cmdSave.PerformClick()
-                 f.dgOps.Rows(2).Selected = True
+                 SelectRow(f, 2)
                  Assert.Same(f.tp4, f.tbOp.TabPages(0))
              End Sub)
     End Sub
