@@ -17,3 +17,30 @@ Public Class StartTests
         Assert.Contains("could not be opened", Messages.Last())
     End Sub
 End Class
+
+Public Class EditSubInputTests
+    <Fact>
+    Public Sub TheChoicesFollowEachOther()
+        OpenSampleProject()
+        OnUi(Sub()
+                 Dim main As New frmMain
+                 main.Show()
+                 main.cmdSubInput.PerformClick()
+                 Dim frm As frmEditSubInput = frmEditSubInputForm
+                 Assert.Equal("HRU (.Hru)", frm.cboFile.Text)
+                 Assert.Equal({"1", "2"}, frm.cboSub.Items.Cast(Of String).ToArray())
+                 Assert.Equal({"AGRR", "PAST"}, frm.cboLu.Items.Cast(Of String).ToArray())
+                 Assert.Equal({"TX047", "TX236"}, frm.cboSoil.Items.Cast(Of String).ToArray())
+                 Assert.Equal({"0-2", "2-9999"}, frm.cboSlope.Items.Cast(Of String).ToArray())
+                 frm.cboSoil.SelectedItem = "TX236"
+                 Assert.Equal({"0-2"}, frm.cboSlope.Items.Cast(Of String).ToArray())
+                 frm.cboSub.SelectedItem = "2"
+                 Assert.Equal({"FRSD", "PAST"}, frm.cboLu.Items.Cast(Of String).ToArray())
+                 Assert.Equal({"TX236"}, frm.cboSoil.Items.Cast(Of String).ToArray())
+                 frm.cboFile.SelectedItem = "Weather Generator (.Wgn)"
+                 Assert.False(frm.cboLu.Enabled)
+                 frm.Close()
+                 main.Close()
+             End Sub)
+    End Sub
+End Class
