@@ -226,10 +226,12 @@ Partial Public Class frmOpsEdit
         Try
             Dim counter As Integer
             ' AddNew makes the new row current, which is why bsOps.Current is read next.
-            bsOps.AddNew()
+            ' Mono's AddNew leaves the position where it was, so it is moved to the new row here.
+            bsOps.Position = bsOps.IndexOf(bsOps.AddNew())
             Dim drv As DataRowView = bsOps.Current
 
-            ' The first column is set by position rather than by name.
+            ' The first column (OID) is set by position rather than by name. 4 only holds its place
+            ' until Save reads back the key the database gives the row.
             drv.Item(0) = 4
             drv.Item("SUBBASIN") = valSub
             drv.Item("HRU") = valHru

@@ -225,6 +225,7 @@ Partial Class frmOpsEdit
         '
         'dgOps
         '
+        Me.dgOps.AllowUserToAddRows = False
         Me.dgOps.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgOps.Location = New System.Drawing.Point(113, 19)
         Me.dgOps.MultiSelect = False

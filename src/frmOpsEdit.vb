@@ -467,7 +467,8 @@ Partial Public Class frmOpsEdit
                bsOps.Filter = "SUBBASIN = " & valSub & " AND LANDUSE = '" & strLu & "' AND SOIL = '" & strSoil & "' AND SLOPE_CD = '" & strSlope & "'"
                 bsOps.Sort = "IYEAR ASC, MONTH ASC, DAY ASC"
                 For intLoop2 = 0 To intNumOps - 1
-                    bsOps.AddNew()
+                    ' Mono's AddNew leaves the position where it was, so it is moved to the new row here.
+                    bsOps.Position = bsOps.IndexOf(bsOps.AddNew())
                     'get current row in view, i.e. newly added row
                     drvNewRow = bsOps.Current
                     'set subbasin, hru, lu, soil and slope to vals in tblHru in swat table
@@ -496,6 +497,10 @@ Partial Public Class frmOpsEdit
             ' One Update writes the deletions, additions and edits made to tblOps. It depends on
             ' the commands created during load.
             adpSwat.Update(dsSwat, "tblOps")
+            ' New rows get their OID from the database, so the table is read again to hold those
+            ' keys for the next update or delete.
+            dsSwat.Clear()
+            adpSwat.Fill(dsSwat, "tblOps")
             SetEditMode(False)
 
             ' This message is shown only when Update returns without an exception.

@@ -51,7 +51,7 @@ Public Class OpsEditTests
         OpenSampleProject()
         OnUi(Sub()
                  Dim f = ShowOps()
-                 Assert.Equal(3, f.dgOps.Rows.Count - If(f.dgOps.AllowUserToAddRows, 1, 0))
+                 Assert.Equal(3, f.dgOps.Rows.Count)
                  SelectRow(f, 1)
                  Assert.Same(f.tp2, f.tbOp.TabPages.Cast(Of TabPage).Single())
                  Assert.Equal("1000", f.txtDRAIN_D.Text)
@@ -139,7 +139,7 @@ Public Class OpsEditTests
         OnUi(Sub()
                  Dim f = ShowOps()
                  f.cmdEdit.PerformClick()
-                 f.chkAllHrus.Checked = True
+                 f.chkAllHrus.CheckState = CheckState.Checked
                  f.cmdSave.PerformClick()
              End Sub)
         For Each hru As DataRow In Query("SELECT SUBBASIN, HRU FROM hru;").Rows
@@ -156,8 +156,8 @@ Public Class OpsEditTests
         OnUi(Sub()
                  Dim f = ShowOps()
                  f.cmdEdit.PerformClick()
-                 f.chkSelHrus.Checked = True
-                 f.lstSubbasins.SelectedItem = 2
+                 f.chkSelHrus.CheckState = CheckState.Checked
+                 f.lstSubbasins.SelectedIndex = 2
                  f.lstLandUse.SelectedIndex = 0
                  f.lstSoils.SelectedIndex = 0
                  f.lstSlope.SelectedIndex = 0
@@ -174,7 +174,7 @@ Public Class OpsEditTests
         OnUi(Sub()
                  Dim f = ShowOps()
                  f.cmdEdit.PerformClick()
-                 f.chkSelHrus.Checked = True
+                 f.chkSelHrus.CheckState = CheckState.Checked
                  f.cmdSave.PerformClick()
              End Sub)
         Assert.StartsWith("You must select at least 1 subbasin", Messages.Last())
@@ -191,7 +191,7 @@ Public Class OpsEditTests
                  AddOp(f, 5)
                  f.cmdOpOK.PerformClick()
                  f.cmdCancel.PerformClick()
-                 Assert.Equal(3, f.dgOps.Rows.Count - If(f.dgOps.AllowUserToAddRows, 1, 0))
+                 Assert.Equal(3, f.dgOps.Rows.Count)
                  Assert.True(f.cmdEdit.Enabled)
                  Assert.False(f.cmdSave.Enabled)
              End Sub)
@@ -206,7 +206,7 @@ Public Class OpsEditTests
                  f.cmdEdit.PerformClick()
                  AddOp(f, 5, ok:=False)
                  Assert.False(f.bAddedOps)
-                 Assert.Equal(3, f.dgOps.Rows.Count - If(f.dgOps.AllowUserToAddRows, 1, 0))
+                 Assert.Equal(3, f.dgOps.Rows.Count)
                  Assert.True(f.cmdAddOp.Enabled)
              End Sub)
     End Sub
