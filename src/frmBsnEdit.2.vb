@@ -1,5 +1,10 @@
 Partial Public Class frmBsnEdit
     Inherits System.Windows.Forms.Form
 
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
 
 End Class

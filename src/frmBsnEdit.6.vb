@@ -12,7 +12,7 @@ Partial Public Class frmBsnEdit
 	''' range tooltip on each field. Both connections are kept in fields and are still open when
 	''' this method returns.
 	''' </summary>
-	Private Sub frmBsnEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub frmBsnEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		
 		' Adds the help item to the context menu
 		Me.ContextMenu1.MenuItems.Clear()

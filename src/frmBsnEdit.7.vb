@@ -7,7 +7,7 @@ Partial Public Class frmBsnEdit
     ''' <summary>
     ''' Both connections are closed before the form is unloaded.
     ''' </summary>
-    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
         'Close database connection
         cnSwatInput.Close()
         cnSwatParam.Close()
@@ -23,7 +23,7 @@ Partial Public Class frmBsnEdit
     ''' Unlocks every setting group along with Save and Cancel. Nothing in this method locks them
     ''' again.
     ''' </summary>
-    Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEdit.Click
         'Enable controls for editing
         grpWaterBal.Enabled = True
         grpSurfRo.Enabled = True
@@ -46,7 +46,7 @@ Partial Public Class frmBsnEdit
     ''' Fields are reloaded from the first basin row by column position, so tbBsn must have a row
     ''' and keep its column order. Reordering the table shifts every field below.
     ''' </summary>
-    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         'Cancel clicked so reload text boxes with data from table
         'WATER BAL
         txtSFTMP.Text = tbBsn.Rows(0).Item(1)

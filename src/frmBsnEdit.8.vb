@@ -6,7 +6,7 @@ Partial Public Class frmBsnEdit
 
 #Region "Subroutines"
 
-	Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
 		Dim sqlstr As String 'This string contains the sql command
 		Dim SQLstr2 As String
 		Dim i As Integer
@@ -259,59 +259,59 @@ Partial Public Class frmBsnEdit
 		' This message is shown even when no bsn column changed.
 		MsgBox("Edits Saved!", MsgBoxStyle.Information, "ArcSWAT")
 	End Sub
-	Private Sub txtSFTMP_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtSFTMP_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSFTMP.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		' The range check is shared by all fields. The box comes from the sender, so one handler
 		' body serves every text box.
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
 	End Sub
-	Private Sub txtSMTMP_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtSMTMP_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSMTMP.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
 	End Sub
-	Private Sub txtSMFMX_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtSMFMX_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSMFMX.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
 	End Sub
-	Private Sub txtSMFMN_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtSMFMN_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSMFMN.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
 	End Sub
-	Private Sub txtTIMP_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtTIMP_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtTIMP.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
 	End Sub
-	Private Sub txtSNOCOVMX_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtSNOCOVMX_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSNOCOVMX.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
 	End Sub
-	Private Sub txtSNO50COV_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtSNO50COV_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSNO50COV.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
 	End Sub
-	Private Sub txtESCO_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtESCO_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtESCO.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
 	End Sub
-	Private Sub txtEPCO_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtEPCO_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtEPCO.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
 	End Sub
-	Private Sub txtEVLAI_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtEVLAI_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtEVLAI.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
 	End Sub
-	Private Sub txtFFCB_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtFFCB_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtFFCB.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
@@ -321,22 +321,22 @@ Partial Public Class frmBsnEdit
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
 	End Sub
-	Private Sub txtSURLAG_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtSURLAG_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSURLAG.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
 	End Sub
-	Private Sub txtPRF_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtPRF_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtPRF.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
 	End Sub
-	Private Sub txtSPCON_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtSPCON_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSPCON.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
 	End Sub
-	Private Sub txtSPEXP_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtSPEXP_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSPEXP.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
@@ -361,22 +361,22 @@ Partial Public Class frmBsnEdit
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
 	End Sub
-	Private Sub txtPHOSKD_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtPHOSKD_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtPHOSKD.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
 	End Sub
-	Private Sub txtPSP_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtPSP_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtPSP.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
 	End Sub
-	Private Sub txtRSDCO_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtRSDCO_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtRSDCO.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
 	End Sub
-	Private Sub txtPERCOP_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtPERCOP_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtPERCOP.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
@@ -527,7 +527,7 @@ errhand:
 
 	End Sub
 
-	Private Sub frmBsnEdit_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub frmBsnEdit_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MouseEnter
 		'Creates a popup menu if the Help button is clicked
 
 		ContextMenu1.MenuItems.Clear()
@@ -538,7 +538,7 @@ errhand:
 
 	End Sub
 
-	Private Sub frmBsnEdit_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+	Private Sub frmBsnEdit_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 		'When form is closed, closes the database connection
 		'Close connection to database
 		If cnSwatParam.State = ConnectionState.Open Then cnSwatParam.Close()
@@ -558,7 +558,7 @@ errhand:
 		eventSender = txt
 	End Sub
 
-	Private Sub txtADJ_PKR_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtADJ_PKR_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtADJ_PKR.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt

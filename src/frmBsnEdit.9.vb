@@ -18,7 +18,7 @@ Partial Public Class frmBsnEdit
         InpuValidation_Leave(sender, htMax, htMin, tbBsn, "")
     End Sub
 
-    Private Sub txtP_UPDIS_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtP_UPDIS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtP_UPDIS.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbBsn, "")
     End Sub
 
@@ -117,7 +117,7 @@ Partial Public Class frmBsnEdit
     ''' The file box and its browse button are usable only while "Read-In PET" is selected. Choosing
     ''' another method disables them but leaves any file name already in the box.
     ''' </summary>
-    Private Sub cboIPET_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboIPET_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboIPET.SelectedValueChanged
         If cboIPET.SelectedItem = "Read-In PET" Then
             txtETFile.Enabled = True
             cmdFile.Enabled = True
@@ -231,7 +231,7 @@ L0:
     Private Sub txtDRYDEP_NO3_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDRYDEP_NO3.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbBsn, "")
     End Sub
-    Private Sub txtPPERCO_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtPPERCO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPPERCO.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbBsn, "")
     End Sub
     Private Sub txtBFLO_DIST_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBFLO_DIST.Leave
@@ -244,26 +244,26 @@ L0:
         InpuValidation_Leave(sender, htMax, htMin, tbBsn, "")
     End Sub
 
-    Private Sub txtEROS_SPL_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtEROS_SPL_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEROS_SPL.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbBsn, "")
     End Sub
-    Private Sub txtRILL_MULT_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtRILL_MULT_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRILL_MULT.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbBsn, "")
     End Sub
 
-    Private Sub txtEROS_EXPO_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtEROS_EXPO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEROS_EXPO.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbBsn, "")
     End Sub
-    Private Sub txtSUBD_CHSED_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSUBD_CHSED_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSUBD_CHSED.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbBsn, "")
     End Sub
-    Private Sub txtC_FACTOR_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtC_FACTOR_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtC_FACTOR.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbBsn, "")
     End Sub
-    Private Sub txtSIG_G_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSIG_G_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSIG_G.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbBsn, "")
     End Sub
-    Private Sub txtCH_D50_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCH_D50_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCH_D50.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbBsn, "")
     End Sub
 

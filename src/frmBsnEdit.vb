@@ -355,9 +355,9 @@ Partial Public Class frmBsnEdit
     ''' comparer given at construction, string keys compare case-sensitively, so "CN_FROZ" and
     ''' "cn_froz" are different entries. Values come back as Object and need converting before use.
     ''' </summary>
-    Private htMax As Hashtable
-    Private htMin As Hashtable
-    Private htDef As Hashtable
+    Private htMax As New Hashtable
+    Private htMin As New Hashtable
+    Private htDef As New Hashtable
 
     Public tbPest As DataTable
 
@@ -374,15 +374,15 @@ Partial Public Class frmBsnEdit
     ''' 1) and UBound(ArrayParam, 2). ReDim Preserve can resize only the second dimension. Being
     ''' Public, any code holding the form can replace or alter it.
     ''' </summary>
-    Public ArrayParam(,) As String
+    Public ArrayParam(126, 1) As String
     ''' <summary>
     ''' Until assigned, this array is Nothing, and reading its Length or looping over it throws
     ''' NullReferenceException.
     ''' </summary>
-    Private ArrayColumnName() As String
+    Private ArrayColumnName(126) As String
 
     Private m_strHelpItem As String
-    Private m_HelpItem As MenuItem
+    Private m_HelpItem As New MenuItem
     Private m_HelpItemLoc As String
 
 End Class
