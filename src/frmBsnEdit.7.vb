@@ -227,6 +227,7 @@ Partial Public Class frmBsnEdit
         'IRTPEST
         '   fill in irrigation pesticide dropdown list
         Dim pestFill As DataRow()
+        cboIRTPEST.Items.Clear()
         ' Management rows with a pesticide number of 0 or less are skipped. Every positive number
         ' must match an IPNUM row in tbPest, or pestFill(0) throws. A number repeated in tbMgt
         ' adds its name again.

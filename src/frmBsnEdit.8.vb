@@ -328,7 +328,7 @@ Partial Public Class frmBsnEdit
 	End Sub
 	Private Sub txtPRF_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtPRF.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
-		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
+		Call InpuValidation_DatabaseLeave(txt, htMax, htMin, tbBsn.Rows(0)("PRF_BSN"))
 		eventSender = txt
 	End Sub
 	Private Sub txtSPCON_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSPCON.Leave
@@ -554,7 +554,7 @@ errhand:
 
 	Private Sub txtDEPIMP_BSN_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtDEPIMP_BSN.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
-		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
+		Call InpuValidation_DatabaseLeave(txt, htMax, htMin, tbBsn.Rows(0)("DEP_IMP"))
 		eventSender = txt
 	End Sub
 

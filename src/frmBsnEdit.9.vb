@@ -85,7 +85,7 @@ Partial Public Class frmBsnEdit
         OpenFileDialog1.FilterIndex = 3
         OpenFileDialog1.RestoreDirectory = True
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
-            FName = OpenFileDialog1.FileName
+            FName = OpenFileDialog1.FileName.Replace("/", "\")
             ' The path is split at the last backslash, and the folder part keeps its trailing "\".
             ' For "C:\a\TxtInOut\pet.txt", InStrRev gives 14, strPath becomes "C:\a\TxtInOut\" and
             ' FName becomes "pet.txt".
@@ -340,7 +340,7 @@ L0:
             OpenFileDialog1.RestoreDirectory = True
 
             If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
-                FName = OpenFileDialog1.FileName
+                FName = OpenFileDialog1.FileName.Replace("/", "\")
                 ' This uses the same last-backslash split as the PET picker, and stPath keeps its
                 ' trailing "\".
                 stPath = Microsoft.VisualBasic.Left(FName, InStrRev(FName, "\"))
