@@ -12,7 +12,7 @@ Partial Public Class frmBsnEdit
         cnSwatInput.Close()
         cnSwatParam.Close()
         'Unload the form
-        System.Windows.Forms.Form.ActiveForm.Close()
+        Me.Close()
     End Sub
 
 #End Region

@@ -8,6 +8,7 @@ Public Class BsnEditTests
         main.Show()
         main.cmdBsn.PerformClick()
         If edit Then frmBsnEditForm.cmdEdit.PerformClick()
+        Messages.Clear()
         Return frmBsnEditForm
     End Function
 
@@ -153,6 +154,7 @@ Public Class BsnEditTests
         IO.File.WriteAllText(IO.Path.Combine(strDir, "deposition_long.atm"), "")
         OnUi(Sub()
                  Dim frm As frmBsnEdit = OpenEditor()
+                 frm.TabControl1.SelectedTab = frm.TabPage2
                  PickFile(frm.OpenFileDialog1, IO.Path.Combine(strDir, "dep.atm"))
                  frm.cmdDepFile.PerformClick()
                  Assert.Equal("dep.atm", frm.txtDEPFile.Text)
@@ -192,7 +194,6 @@ Public Class BsnEditTests
         OpenSampleProject()
         OnUi(Sub()
                  Dim frm As frmBsnEdit = OpenEditor(False)
-                 frm.Activate()
                  frm.cmdExit.PerformClick()
                  Assert.True(frm.IsDisposed)
                  Assert.Equal(ConnectionState.Closed, cnSwatInput.State)
