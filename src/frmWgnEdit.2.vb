@@ -85,13 +85,13 @@ Partial Public Class frmWgnEdit
             Case "PR_W1"
                 bounds = "PR_W1 range is: Min 0.0 Max 0.95"
                 If txtJan.Text < 0 Or txtJan.Text > 0.95 Then
-                    txtJan.Text = tbWgn.Rows(0)("PR_W11")
+                    txtJan.Text = tbWgn.Rows(0)("PR_W1_1")
                     MsgBox(bounds, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "ArcSWAT")
                 End If
             Case "PR_W2"
                 bounds = "PR_W2 range is: Min 0.0 Max 0.95"
                 If txtJan.Text < 0 Or txtJan.Text > 0.95 Then
-                    txtJan.Text = tbWgn.Rows(0)("PR_W21")
+                    txtJan.Text = tbWgn.Rows(0)("PR_W2_1")
                     MsgBox(bounds, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "ArcSWAT")
                 End If
             Case "PCPD"
@@ -195,13 +195,13 @@ ErrHand:
             Case "PR_W1"
                 bounds = "PR_W1 range is: Min 0.0 Max 0.95"
                 If txtFeb.Text < 0 Or txtFeb.Text > 0.95 Then
-                    txtFeb.Text = tbWgn.Rows(0)("PR_W1" & i_dm)
+                    txtFeb.Text = tbWgn.Rows(0)("PR_W1_" & i_dm)
                     MsgBox(bounds, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "ArcSWAT")
                 End If
             Case "PR_W2"
                 bounds = "PR_W2 range is: Min 0.0 Max 0.95"
                 If txtFeb.Text < 0 Or txtFeb.Text > 0.95 Then
-                    txtFeb.Text = tbWgn.Rows(0)("PR_W2" & i_dm)
+                    txtFeb.Text = tbWgn.Rows(0)("PR_W2_" & i_dm)
                     MsgBox(bounds, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "ArcSWAT")
                 End If
             Case "PCPD"

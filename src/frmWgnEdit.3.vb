@@ -6,7 +6,7 @@ Partial Public Class frmWgnEdit
     ''' statistic chosen in cboWeather, and restores the stored March value from the first row of
     ''' tbWgn if the check fails.
     ''' </summary>
-    Private Sub txtMar_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtMar_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMar.Leave
 
         'check that input is a number
         On Error GoTo NotNumeric
@@ -49,7 +49,7 @@ Partial Public Class frmWgnEdit
                 End If
             Case "PCPSTD"
                 sMsg = "PCPSTD range is: Min 0.0 Max 50.0"
-                If CDbl(txtMar.Text) < 0.0 Or CDbl(txtMar.Text) > 500.0 Then
+                If CDbl(txtMar.Text) < 0.0 Or CDbl(txtMar.Text) > 50.0 Then
                     txtMar.Text = tbWgn.Rows(0).Item("PCPSTD" & Mon)
                     MsgBox(sMsg, MsgBoxStyle.Exclamation, "ArcSWAT")
                 End If
@@ -126,7 +126,7 @@ NotNumeric:
     ''' Works the same way as txtMar_Leave but for April: column suffix "4", the txtApr box, and the
     ''' same ranges.
     ''' </summary>
-    Private Sub txtApr_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtApr_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtApr.Leave
 
 
         'check that input is a number
@@ -169,7 +169,7 @@ NotNumeric:
                 End If
             Case "PCPSTD"
                 sMsg = "PCPSTD range is: Min 0.0 Max 50.0"
-                If CDbl(txtApr.Text) < 0.0 Or CDbl(txtApr.Text) > 500.0 Then
+                If CDbl(txtApr.Text) < 0.0 Or CDbl(txtApr.Text) > 50.0 Then
                     txtApr.Text = tbWgn.Rows(0).Item("PCPSTD" & Mon)
                     MsgBox(sMsg, MsgBoxStyle.Exclamation, "ArcSWAT")
                 End If

@@ -14,7 +14,7 @@ Partial Public Class frmWgnEdit
     ''' range or non-numeric input is replaced with the stored value from the first row of tbWgn,
     ''' and the user is warned.
     ''' </summary>
-    Private Sub txtMay_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtMay_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMay.Leave
         'check to make sure input value is a number
         On Error GoTo ErrHand
         Dim msg As String
@@ -61,7 +61,7 @@ Partial Public Class frmWgnEdit
                 End If
             Case "PCPSTD"
                 msg = "PCPSTD range is: Min 0.0 Max 50.0"
-                If txtMay.Text < 0 Or txtMay.Text > 500 Then
+                If txtMay.Text < 0 Or txtMay.Text > 50 Then
                     txtMay.Text = tbWgn.Rows(0).Item("PCPSTD" & numOfMay)
                     VB.MsgBox(msg, MsgBoxStyle.Exclamation, "ArcSWAT")
                 End If
@@ -74,13 +74,13 @@ Partial Public Class frmWgnEdit
             Case "PR_W1"
                 msg = "PR_W1 range is: Min 0.0 Max 0.95"
                 If txtMay.Text < 0 Or txtMay.Text > 0.95 Then
-                    txtMay.Text = tbWgn.Rows(0).Item("PR_W1" & numOfMay)
+                    txtMay.Text = tbWgn.Rows(0).Item("PR_W1_" & numOfMay)
                     VB.MsgBox(msg, MsgBoxStyle.Exclamation, "ArcSWAT")
                 End If
             Case "PR_W2"
                 msg = "PR_W2 range is: Min 0.0 Max 0.95"
                 If txtMay.Text < 0 Or txtMay.Text > 0.95 Then
-                    txtMay.Text = tbWgn.Rows(0).Item("PR_W2" & numOfMay)
+                    txtMay.Text = tbWgn.Rows(0).Item("PR_W2_" & numOfMay)
                     VB.MsgBox(msg, MsgBoxStyle.Exclamation, "ArcSWAT")
                 End If
             Case "PCPD"
@@ -135,7 +135,7 @@ ErrHand:
     ''' Same check as txtMay_Leave, applied to the June value. Out of range or non-numeric input is
     ''' replaced with the stored June value from the first row of tbWgn.
     ''' </summary>
-    Private Sub txtJun_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtJun_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtJun.Leave
         'check to make sure input value is a number
         On Error GoTo ErrHand
         Dim msg As String
@@ -177,7 +177,7 @@ ErrHand:
                 End If
             Case "PCPSTD"
                 msg = "PCPSTD range is: Min 0.0 Max 50.0"
-                If txtJun.Text < 0 Or txtJun.Text > 500 Then
+                If txtJun.Text < 0 Or txtJun.Text > 50 Then
                     txtJun.Text = tbWgn.Rows(0).Item("PCPSTD" & numOfJun)
                     VB.MsgBox(msg, MsgBoxStyle.Exclamation, "ArcSWAT")
                 End If
@@ -190,13 +190,13 @@ ErrHand:
             Case "PR_W1"
                 msg = "PR_W1 range is: Min 0.0 Max 0.95"
                 If txtJun.Text < 0 Or txtJun.Text > 0.95 Then
-                    txtJun.Text = tbWgn.Rows(0).Item("PR_W1" & numOfJun)
+                    txtJun.Text = tbWgn.Rows(0).Item("PR_W1_" & numOfJun)
                     VB.MsgBox(msg, MsgBoxStyle.Exclamation, "ArcSWAT")
                 End If
             Case "PR_W2"
                 msg = "PR_W2 range is: Min 0.0 Max 0.95"
                 If txtJun.Text < 0 Or txtJun.Text > 0.95 Then
-                    txtJun.Text = tbWgn.Rows(0).Item("PR_W2" & numOfJun)
+                    txtJun.Text = tbWgn.Rows(0).Item("PR_W2_" & numOfJun)
                     VB.MsgBox(msg, MsgBoxStyle.Exclamation, "ArcSWAT")
                 End If
             Case "PCPD"

@@ -7,7 +7,7 @@ Partial Public Class frmWgnEdit
     ''' parameter chosen in cboWeather. A value outside that range is replaced by the stored value
     ''' from the first row of tbWgn, and the range message is shown.
     ''' </summary>
-    Private Sub txtJul_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtJul_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtJul.Leave
         ' Text that CDbl cannot convert raises an error and jumps to ErrHandler, so no Case has to
         ' test for non-numeric input.
         On Error GoTo ErrHandler
@@ -55,7 +55,7 @@ Partial Public Class frmWgnEdit
                 End If
             Case "PCPSTD"
                 cMes2 = "PCPSTD range is: Min 0.0 Max 50.0"
-                If CDbl(txtJul.Text) < 0.0 Or CDbl(txtJul.Text) > 500 Then
+                If CDbl(txtJul.Text) < 0.0 Or CDbl(txtJul.Text) > 50 Then
                     txtJul.Text = tbWgn.Rows(0).Item("PCPSTD" & cMonth)
                     MsgBox(cMes2, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "ArcSWAT")
                 End If
@@ -68,13 +68,13 @@ Partial Public Class frmWgnEdit
             Case "PR_W1"
                 cMes2 = "PR_W1 range is: Min 0.0 Max 0.95"
                 If CDbl(txtJul.Text) < 0.0 Or CDbl(txtJul.Text) > 0.95 Then
-                    txtJul.Text = tbWgn.Rows(0).Item("PR_W1" & cMonth)
+                    txtJul.Text = tbWgn.Rows(0).Item("PR_W1_" & cMonth)
                     MsgBox(cMes2, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "ArcSWAT")
                 End If
             Case "PR_W2"
                 cMes2 = "PR_W2 range is: Min 0.0 Max 0.95"
                 If CDbl(txtJul.Text) < 0.0 Or CDbl(txtJul.Text) > 0.95 Then
-                    txtJul.Text = tbWgn.Rows(0).Item("PR_W2" & cMonth)
+                    txtJul.Text = tbWgn.Rows(0).Item("PR_W2_" & cMonth)
                     MsgBox(cMes2, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "ArcSWAT")
                 End If
             Case "PCPD"
@@ -131,7 +131,7 @@ ErrHandler:
     ''' "DEWPT" &amp; "8" gives column "DEWPT8". Ranges are kept per Case, so a change to a bound
     ''' must be made in both handlers.
     ''' </summary>
-    Private Sub txtAug_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtAug_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAug.Leave
         On Error GoTo ErrHandler
         Dim cMes2 As String
         Dim cMonth As String = "8"
@@ -171,7 +171,7 @@ ErrHandler:
                 End If
             Case "PCPSTD"
                 cMes2 = "PCPSTD range is: Min 0.0 Max 50.0"
-                If CDbl(txtAug.Text) < 0.0 Or CDbl(txtAug.Text) > 500 Then
+                If CDbl(txtAug.Text) < 0.0 Or CDbl(txtAug.Text) > 50 Then
                     txtAug.Text = tbWgn.Rows(0).Item("PCPSTD" & cMonth)
                     MsgBox(cMes2, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "ArcSWAT")
                 End If
@@ -184,13 +184,13 @@ ErrHandler:
             Case "PR_W1"
                 cMes2 = "PR_W1 range is: Min 0.0 Max 0.95"
                 If CDbl(txtAug.Text) < 0.0 Or CDbl(txtAug.Text) > 0.95 Then
-                    txtAug.Text = tbWgn.Rows(0).Item("PR_W1" & cMonth)
+                    txtAug.Text = tbWgn.Rows(0).Item("PR_W1_" & cMonth)
                     MsgBox(cMes2, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "ArcSWAT")
                 End If
             Case "PR_W2"
                 cMes2 = "PR_W2 range is: Min 0.0 Max 0.95"
                 If CDbl(txtAug.Text) < 0.0 Or CDbl(txtAug.Text) > 0.95 Then
-                    txtAug.Text = tbWgn.Rows(0).Item("PR_W2" & cMonth)
+                    txtAug.Text = tbWgn.Rows(0).Item("PR_W2_" & cMonth)
                     MsgBox(cMes2, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "ArcSWAT")
                 End If
             Case "PCPD"
@@ -228,8 +228,7 @@ ErrHandler:
 ' Reached for any runtime error in the body, not only for non-numeric text.
 ErrHandler:
         MsgBox("Item must contain a numeric value.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "ArcSWAT")
-        ' The underscore form applies only in this handler, giving "PR_W1_8" or "PR_W2_8". The
-        ' range checks above read "PR_W18" and "PR_W28".
+        ' The underscore form, "PR_W1_8" or "PR_W2_8", is the one the range checks above read.
         If (cboWeather.Text = "PR_W1") Or (cboWeather.Text = "PR_W2") Then
             txtAug.Text = tbWgn.Rows(0).Item(cboWeather.Text & "_" & cMonth)
         Else

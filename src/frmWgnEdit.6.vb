@@ -6,7 +6,7 @@ Partial Public Class frmWgnEdit
     ''' when the field loses focus. If the entry is rejected, the field shows the stored value
     ''' again, so a bad entry never stays in the box.
     ''' </summary>
-    Private Sub txtSep_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSep_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSep.Leave
         ' CDbl raises an error for empty or non-numeric text, and that error jumps to ErrHand.
         ' This is the only check that the entry is a number.
         On Error GoTo ErrHand
@@ -77,14 +77,14 @@ Partial Public Class frmWgnEdit
                 msg = "PR_W1 range is: Min 0.0 Max 0.95"
                 ' With an upper bound of 0.95, an entry of 0.95 is accepted and 0.96 is rejected.
                 If CDbl(txtSep.Text) < 0 Or CDbl(txtSep.Text) > 0.95 Then
-                    txtSep.Text = CStr(tbWgn.Rows(0).Item("PR_W1" & month))
+                    txtSep.Text = CStr(tbWgn.Rows(0).Item("PR_W1_" & month))
                     MsgBox(msg, MsgBoxStyle.Exclamation, "ArcSWAT")
                     Exit Select
                 End If
             Case "PR_W2"
                 msg = "PR_W2 range is: Min 0.0 Max 0.95"
                 If CDbl(txtSep.Text) < 0 Or CDbl(txtSep.Text) > 0.95 Then
-                    txtSep.Text = CStr(tbWgn.Rows(0).Item("PR_W2" & month))
+                    txtSep.Text = CStr(tbWgn.Rows(0).Item("PR_W2_" & month))
                     MsgBox(msg, MsgBoxStyle.Exclamation, "ArcSWAT")
                     Exit Select
                 End If
@@ -130,7 +130,7 @@ Partial Public Class frmWgnEdit
 ' parameter is selected.
 ErrHand:      MsgBox("Item must contain a numeric value.", MsgBoxStyle.Exclamation, "ArcSWAT")
         ' For PR_W1 and PR_W2 this path puts an underscore before the month, giving for example
-        ' "PR_W1_9". The range check above uses "PR_W1" & month with no underscore.
+        ' "PR_W1_9", as the range check above does.
         If cboWeather.Text = "PR_W1" Or cboWeather.Text = "PR_W2" Then
             txtSep.Text = CStr(tbWgn.Rows(0).Item(cboWeather.Text & "_" & month))
         Else
@@ -143,7 +143,7 @@ ErrHand:      MsgBox("Item must contain a numeric value.", MsgBoxStyle.Exclamati
     ''' Same checks as the September handler, applied to the October field. A range change made in
     ''' one handler is not picked up by the other.
     ''' </summary>
-    Private Sub txtOct_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtOct_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtOct.Leave
         On Error GoTo ErrHand
         Dim msg As String
         ' Gives column names such as "TMPMX10", or "PR_W1_10" on the error path.
@@ -202,14 +202,14 @@ ErrHand:      MsgBox("Item must contain a numeric value.", MsgBoxStyle.Exclamati
             Case "PR_W1"
                 msg = "PR_W1 range is: Min 0.0 Max 0.95"
                 If CDbl(txtOct.Text) < 0 Or CDbl(txtOct.Text) > 0.95 Then
-                    txtOct.Text = CStr(tbWgn.Rows(0).Item("PR_W1" & month))
+                    txtOct.Text = CStr(tbWgn.Rows(0).Item("PR_W1_" & month))
                     MsgBox(msg, MsgBoxStyle.Exclamation, "ArcSWAT")
                     Exit Select
                 End If
             Case "PR_W2"
                 msg = "PR_W2 range is: Min 0.0 Max 0.95"
                 If CDbl(txtOct.Text) < 0 Or CDbl(txtOct.Text) > 0.95 Then
-                    txtOct.Text = CStr(tbWgn.Rows(0).Item("PR_W2" & month))
+                    txtOct.Text = CStr(tbWgn.Rows(0).Item("PR_W2_" & month))
                     MsgBox(msg, MsgBoxStyle.Exclamation, "ArcSWAT")
                     Exit Select
                 End If

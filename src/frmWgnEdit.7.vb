@@ -2,7 +2,7 @@ Partial Public Class frmWgnEdit
     Inherits System.Windows.Forms.Form
 
     Private m_strHelpItem As String
-    Private m_HelpItem As MenuItem
+    Private m_HelpItem As New MenuItem
     Private m_HelpItemLoc As String
 
 
@@ -10,7 +10,7 @@ Partial Public Class frmWgnEdit
     ''' Checks the November value for the statistic chosen in cboWeather. A rejected entry is
     ''' replaced by the stored value, and then a warning is shown.
     ''' </summary>
-    Private Sub txtNov_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtNov_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNov.Leave
         ' CDbl raises an error on empty or non-numeric text. That error lands in ErrHand instead
         ' of the range checks.
         On Error GoTo ErrHand
@@ -92,7 +92,7 @@ Partial Public Class frmWgnEdit
                 strLims = "PR_W1 range is: Min 0.0 Max 0.95"
                 ' Probabilities are capped at 0.95, so 0.95 passes and 0.96 is replaced.
                 If CDbl(txtNov.Text) < 0.0 Or CDbl(txtNov.Text) > 0.95 Then
-                    txtNov.Text = tbWgn.Rows(0)("PR_W1" & sexmlcolumn)
+                    txtNov.Text = tbWgn.Rows(0)("PR_W1_" & sexmlcolumn)
                     MsgBox(strLims, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "ArcSWAT")
                     Exit Sub
                 Else
@@ -101,7 +101,7 @@ Partial Public Class frmWgnEdit
             Case "PR_W2"
                 strLims = "PR_W2 range is: Min 0.0 Max 0.95"
                 If CDbl(txtNov.Text) < 0.0 Or CDbl(txtNov.Text) > 0.95 Then
-                    txtNov.Text = tbWgn.Rows(0)("PR_W2" & sexmlcolumn)
+                    txtNov.Text = tbWgn.Rows(0)("PR_W2_" & sexmlcolumn)
                     MsgBox(strLims, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "ArcSWAT")
                     Exit Sub
                 Else
@@ -171,7 +171,7 @@ ErrHand:
     ''' <summary>
     ''' Same limits as txtNov_Leave, applied to the December columns.
     ''' </summary>
-    Private Sub txtDec_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDec_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDec.Leave
         On Error GoTo ErrHand
         Dim strLims As String
         ' "12" selects the December columns, such as PCPMM12.
@@ -244,7 +244,7 @@ ErrHand:
             Case "PR_W1"
                 strLims = "PR_W1 range is: Min 0.0 Max 0.95"
                 If CDbl(txtDec.Text) < 0.0 Or CDbl(txtDec.Text) > 0.95 Then
-                    txtDec.Text = tbWgn.Rows(0)("PR_W1" & sexmlcolumn)
+                    txtDec.Text = tbWgn.Rows(0)("PR_W1_" & sexmlcolumn)
                     MsgBox(strLims, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "ArcSWAT")
                     Exit Sub
                 Else
@@ -253,7 +253,7 @@ ErrHand:
             Case "PR_W2"
                 strLims = "PR_W2 range is: Min 0.0 Max 0.95"
                 If CDbl(txtDec.Text) < 0.0 Or CDbl(txtDec.Text) > 0.95 Then
-                    txtDec.Text = tbWgn.Rows(0)("PR_W2" & sexmlcolumn)
+                    txtDec.Text = tbWgn.Rows(0)("PR_W2_" & sexmlcolumn)
                     MsgBox(strLims, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "ArcSWAT")
                     Exit Sub
                 Else
@@ -332,7 +332,7 @@ ErrHand:
         EditorGlobals.helpwin.ASPDF_WD.setCurrentPage(1)
     End Sub
 
-    Private Sub frmWgnEdit_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmWgnEdit_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MouseEnter
         ' Clearing first keeps the menu to this single help item however often the mouse enters.
         ContextMenu1.MenuItems.Clear()
 
@@ -343,7 +343,7 @@ ErrHand:
         ContextMenu1.MenuItems.Add(m_HelpItem)
     End Sub
 
-    Private Sub frmWgnEdit_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub frmWgnEdit_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         If EditorGlobals.helpwin Is Nothing Then
         Else
             ' Clearing noclose makes the next help click build a new window instead of reusing the

@@ -5,6 +5,11 @@ Partial Public Class frmWgnEdit
     Inherits System.Windows.Forms.Form
 
 #Region "Windows Form Designer generated code "
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
     ''' <summary>
     ''' ToolTip1 is created with the components container, so it is disposed along with it.
     ''' </summary>

@@ -20,17 +20,17 @@ Partial Public Class frmWgnEdit
     ''' Slots 0-4 hold the station-level boxes and slots 5-16 hold the twelve month boxes. The month
     ''' boxes are shared by every weather parameter.
     ''' </summary>
-    Public ArrayTextBox() As TextBox 'Populate array for control's text
+    Public ArrayTextBox(16) As TextBox 'Populate array for control's text
     Public valWeather As Integer
 
     Public adpSwatGDB As OleDbDataAdapter
     Public cmdSwatGDB As OleDbCommand
     Public tbRange As DataTable
 
-    Private htMax As Hashtable
-    Private htMin As Hashtable
+    Private htMax As New Hashtable
+    Private htMin As New Hashtable
 
-    Private Sub frmWgnEdit_Load(sender As Object, e As System.EventArgs)
+    Private Sub frmWgnEdit_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
         'Get current subbasin number from global variable (configuration form)
         valSub = frmEditSubInputForm.cboSub.Text
@@ -113,7 +113,6 @@ Partial Public Class frmWgnEdit
 
         'Assign January to control array (variables that change by weather parameter)
         valWeather = 1
-        cboWeather.SelectedText = "TMPMX"
 
         'Populate array for easier coding/updating
         ArrayTextBox(0) = txtSTATION
@@ -138,6 +137,7 @@ Partial Public Class frmWgnEdit
         Dim fCont As New System.Windows.Forms.TextBox
 
         'Load array values for original state
+        ReDim ArrayParam(tbWgn.Columns.Count - 3, 1)
         For fCol = 2 To tbWgn.Columns.Count - 1
             ' The value is passed through a TextBox so that it is stored as text, in the same form
             ' the edit boxes hold, allowing old and new values to be compared as strings.
@@ -145,6 +145,7 @@ Partial Public Class frmWgnEdit
             ArrayParam(fCol - 2, 0) = fCont.Text 'old
             ArrayParam(fCol - 2, 1) = fCont.Text 'new
         Next
+        cboWeather.Text = "TMPMX"
 
         'Add text boxes to tool tips
         Me.ToolTip1.SetToolTip(Me.txtSTATION, "Weather Station name.")
@@ -155,7 +156,7 @@ Partial Public Class frmWgnEdit
 
     End Sub
 
-    Private Sub cmdEdit_Click(sender As Object, e As System.EventArgs)
+    Private Sub cmdEdit_Click(sender As Object, e As System.EventArgs) Handles cmdEdit.Click
         'This button click enables the editing controls
         'Enable controls
         grpWeather.Enabled = True
@@ -182,12 +183,12 @@ Partial Public Class frmWgnEdit
 
     End Sub
 
-    Private Sub cmdExit_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdExit_Click(sender As System.Object, e As System.EventArgs) Handles cmdExit.Click
         ActiveForm.Close()
 
     End Sub
 
-    Private Sub chkAllSubs_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub chkAllSubs_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkAllSubs.CheckedChanged
         If chkAllSubs.Checked = True Then
             ' Clearing the other boxes fires their handlers again, but those handlers act only
             ' when Checked is True, so the calls do not repeat endlessly.
@@ -199,7 +200,7 @@ Partial Public Class frmWgnEdit
 
     End Sub
 
-    Private Sub chkCurrentSub_CheckStateChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub chkCurrentSub_CheckStateChanged(sender As System.Object, e As System.EventArgs) Handles chkCurrentSub.CheckStateChanged
         If chkCurrentSub.Checked = True Then
             chkAllSubs.Checked = False
             chkSelSubs.Checked = False
@@ -209,7 +210,7 @@ Partial Public Class frmWgnEdit
 
     End Sub
 
-    Private Sub chkSelSubs_CheckStateChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub chkSelSubs_CheckStateChanged(sender As System.Object, e As System.EventArgs) Handles chkSelSubs.CheckStateChanged
         If chkSelSubs.Checked = True Then
             chkAllSubs.Checked = False
             chkCurrentSub.Checked = False
@@ -221,12 +222,12 @@ Partial Public Class frmWgnEdit
 
     End Sub
 
-    Private Sub lstSubbasins_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstSubbasins_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstSubbasins.SelectedValueChanged
         lstSubbasins_Pop(Me.lstSubbasins, Nothing, Nothing, frmEditSubInputForm.cboFile.Text)
 
     End Sub
 
-    Private Sub cboWeather_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboWeather_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboWeather.SelectedValueChanged
         'This code sets the variable valWeather, the numeric index for the controls after all values updated
         'First stores last changes to array, then updated text box values from array, then updates valWeather.
 
@@ -301,7 +302,7 @@ Partial Public Class frmWgnEdit
 
     End Sub
 
-    Private Sub cmdCancel_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdCancel_Click(sender As System.Object, e As System.EventArgs) Handles cmdCancel.Click
         'This option will roll back any text boxes to their last saved state
         Dim i As Integer
         'Restore weather data for all months
@@ -318,7 +319,7 @@ Partial Public Class frmWgnEdit
         Next i
     End Sub
 
-    Private Sub cmdSave_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdSave_Click(sender As System.Object, e As System.EventArgs) Handles cmdSave.Click
         'This subroutine updates All instances of weather data in Wgn table 
         Dim i As Integer
         Dim execCmd As OleDbCommand
@@ -438,22 +439,22 @@ Partial Public Class frmWgnEdit
 
 #Region "Validation"
 
-    Private Sub txtWLATITUDE_Leave(sender As Object, e As System.EventArgs)
+    Private Sub txtWLATITUDE_Leave(sender As Object, e As System.EventArgs) Handles txtWLATITUDE.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbWgn, "")
 
     End Sub
 
-    Private Sub txtWELEV_Leave(sender As Object, e As System.EventArgs)
+    Private Sub txtWELEV_Leave(sender As Object, e As System.EventArgs) Handles txtWELEV.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbWgn, "")
 
     End Sub
 
-    Private Sub txtRAIN_YRS_Leave(sender As Object, e As System.EventArgs)
+    Private Sub txtRAIN_YRS_Leave(sender As Object, e As System.EventArgs) Handles txtRAIN_YRS.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbWgn, "")
 
     End Sub
 
-    Private Sub txtWLONGITUDE_Leave(sender As Object, e As System.EventArgs)
+    Private Sub txtWLONGITUDE_Leave(sender As Object, e As System.EventArgs) Handles txtWLONGITUDE.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbWgn, "")
 
     End Sub
