@@ -184,7 +184,7 @@ Partial Public Class frmWgnEdit
     End Sub
 
     Private Sub cmdExit_Click(sender As System.Object, e As System.EventArgs) Handles cmdExit.Click
-        ActiveForm.Close()
+        Me.Close()
 
     End Sub
 
