@@ -638,8 +638,7 @@ Partial Public Class frmWgnEdit
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label
     ''' <summary>
-    ''' DropDownList limits the text to the fourteen listed codes. SelectedIndex is -1 until one is
-    ''' picked.
+    ''' DropDownList limits the text to the fourteen listed codes. Load picks TMPMX.
     ''' </summary>
     Friend WithEvents cboWeather As System.Windows.Forms.ComboBox
     Friend WithEvents txtWELEV As System.Windows.Forms.TextBox

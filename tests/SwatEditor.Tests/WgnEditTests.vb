@@ -172,7 +172,6 @@ Public Class WgnEditTests
                  frm.ContextMenu1.MenuItems(0).PerformClick()
                  Assert.True(helpwin.Visible)
                  Assert.Equal(1, helpwin.ASPDF_WD.CurrentPage)
-                 frm.Activate()
                  frm.cmdExit.PerformClick()
                  Pump()
                  Assert.True(frm.IsDisposed)
