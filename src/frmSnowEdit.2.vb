@@ -3,7 +3,7 @@ Imports System.Data.OleDb
 Partial Public Class frmSnowEdit
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmSnowEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmSnowEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If AccessTableExists2(cnSwatInput, "sno") = False Then
             MsgBox("The 'sno' table has not been created yet. Please run 'Write Sub Data' from the 'Write Input Tables' menu.", MsgBoxStyle.Information, "ArcSWAT")
@@ -189,18 +189,18 @@ Partial Public Class frmSnowEdit
         txtTIMP10.ReadOnly = Not IsEdit
     End Sub
 
-    Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEdit.Click
         Call SetEditMode(True)
     End Sub
 
-    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         ' CancelEdit discards bound edits on the current row that have not yet been committed by
         ' EndEdit.
         bsSno.CancelEdit()
         Call SetEditMode(False)
     End Sub
 
-    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
         frmSnowEditForm.Close()
     End Sub
 
@@ -208,7 +208,7 @@ Partial Public Class frmSnowEdit
     ''' EndEdit must run before the update is built: it pushes pending text box values into the row,
     ''' which gives the Current version that CreateUpdateCommandModsOnly compares against Original.
     ''' </summary>
-    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
 
         Call SetEditMode(False)
         bsSno.EndEdit()
@@ -404,7 +404,7 @@ Partial Public Class frmSnowEdit
     ''' <summary>
     ''' The three scope boxes exclude each other. Checking one unchecks the other two.
     ''' </summary>
-    Private Sub chkAllSubs_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkAllSubs_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkAllSubs.CheckStateChanged
         If chkAllSubs.Checked = True Then
             chkCurrentSub.Checked = False
             chkSelSubs.Checked = False
@@ -415,7 +415,7 @@ Partial Public Class frmSnowEdit
         End If
     End Sub
 
-    Private Sub chkCurrentSub_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkCurrentSub_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkCurrentSub.CheckStateChanged
         If chkCurrentSub.Checked = True Then
             chkAllSubs.Checked = False
             chkSelSubs.Checked = False
@@ -424,7 +424,7 @@ Partial Public Class frmSnowEdit
         End If
     End Sub
 
-    Private Sub chkSelSubs_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkSelSubs_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSelSubs.CheckStateChanged
         If chkSelSubs.Checked = True Then
             chkAllSubs.Checked = False
             chkCurrentSub.Checked = False
@@ -434,7 +434,7 @@ Partial Public Class frmSnowEdit
         End If
     End Sub
 
-    Private Sub lstSubbasins_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstSubbasins_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstSubbasins.SelectedValueChanged
         Dim cboLandUse As ListBox = Nothing
         Dim cboSoil As ListBox = Nothing
         lstSubbasins_Pop(lstSubbasins, cboLandUse, cboSoil, frmEditSubInputForm.cboFile.Text)
@@ -446,7 +446,7 @@ Partial Public Class frmSnowEdit
     ''' "SFTMP". The tooltip reads the default, then ": Min", then the minimum, then " Max", then
     ''' the maximum.
     ''' </summary>
-    Private Sub txtSFTMP1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP1.MouseEnter
         Dim strHalf As String
         strHalf = sender.Name.Substring(3)
         strHalf = Microsoft.VisualBasic.Left(strHalf, 5)
@@ -454,7 +454,7 @@ Partial Public Class frmSnowEdit
                                             & " Max " & htMax(strHalf))
     End Sub
 
-    Private Sub txtSFTMP2_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP2_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP2.MouseEnter
         Dim strHalf As String
         strHalf = sender.Name.Substring(3)
         strHalf = Microsoft.VisualBasic.Left(strHalf, 5)
@@ -462,7 +462,7 @@ Partial Public Class frmSnowEdit
                                             & " Max " & htMax(strHalf))
     End Sub
 
-    Private Sub txtSFTMP3_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP3_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP3.MouseEnter
         Dim strHalf As String
         strHalf = sender.Name.Substring(3)
         strHalf = Microsoft.VisualBasic.Left(strHalf, 5)

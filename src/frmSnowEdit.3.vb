@@ -7,14 +7,13 @@ Partial Public Class frmSnowEdit
     ''' Hashtable keys are case-sensitive by default, so they must match the case used in the
     ''' control names. All three tables must exist before the first hover, or the handlers throw.
     ''' </summary>
-    Dim htMax, htMin, htDef As Hashtable
+    Dim htMax As New Hashtable, htMin As New Hashtable, htDef As New Hashtable
 
     ''' <summary>
     ''' Every handler below follows this pattern. Option Strict Off lets sender.Name resolve at run
-    ''' time, so a sender without a Name member fails only when hovered. This sub has no Handles
-    ''' clause, so it runs only if attached with AddHandler.
+    ''' time, so a sender without a Name member fails only when hovered.
     ''' </summary>
-    Private Sub txtSFTMP4_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP4_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP4.MouseEnter
         ' Drops the three-character "txt" prefix. A name shorter than three characters throws
         ' here.
         Dim var As String = sender.Name.Substring(3)
@@ -28,31 +27,31 @@ Partial Public Class frmSnowEdit
         ToolTip1.SetToolTip(sender, htDef.Item(var) & ": Min " & htMin.Item(var) & " Max " & htMax.Item(var))
     End Sub
 
-    Private Sub txtSFTMP5_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP5_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP5.MouseEnter
         Dim var As String = sender.Name.Substring(3)
         var = Microsoft.VisualBasic.Left(var, 5)
         ToolTip1.SetToolTip(sender, htDef.Item(var) & ": Min " & htMin.Item(var) & " Max " & htMax.Item(var))
     End Sub
 
-    Private Sub txtSFTMP6_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP6_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP6.MouseEnter
         Dim var As String = sender.Name.Substring(3)
         var = Microsoft.VisualBasic.Left(var, 5)
         ToolTip1.SetToolTip(sender, htDef.Item(var) & ": Min " & htMin.Item(var) & " Max " & htMax.Item(var))
     End Sub
 
-    Private Sub txtSFTMP7_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP7_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP7.MouseEnter
         Dim var As String = sender.Name.Substring(3)
         var = Microsoft.VisualBasic.Left(var, 5)
         ToolTip1.SetToolTip(sender, htDef.Item(var) & ": Min " & htMin.Item(var) & " Max " & htMax.Item(var))
     End Sub
 
-    Private Sub txtSFTMP8_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP8_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP8.MouseEnter
         Dim var As String = sender.Name.Substring(3)
         var = Microsoft.VisualBasic.Left(var, 5)
         ToolTip1.SetToolTip(sender, htDef.Item(var) & ": Min " & htMin.Item(var) & " Max " & htMax.Item(var))
     End Sub
 
-    Private Sub txtSFTMP9_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP9_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP9.MouseEnter
         Dim var As String = sender.Name.Substring(3)
         var = Microsoft.VisualBasic.Left(var, 5)
         ToolTip1.SetToolTip(sender, htDef.Item(var) & ": Min " & htMin.Item(var) & " Max " & htMax.Item(var))
@@ -62,67 +61,67 @@ Partial Public Class frmSnowEdit
     ''' The two-digit suffix is cut off as well: "SFTMP10" becomes "SFTMP", so this box shares the
     ''' SFTMP tooltip.
     ''' </summary>
-    Private Sub txtSFTMP10_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP10_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP10.MouseEnter
         Dim var As String = sender.Name.Substring(3)
         var = Microsoft.VisualBasic.Left(var, 5)
         ToolTip1.SetToolTip(sender, htDef.Item(var) & ": Min " & htMin.Item(var) & " Max " & htMax.Item(var))
     End Sub
 
-    Private Sub txtSMTMP1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMTMP1.MouseEnter
         Dim var As String = sender.Name.Substring(3)
         var = Microsoft.VisualBasic.Left(var, 5)
         ToolTip1.SetToolTip(sender, htDef.Item(var) & ": Min " & htMin.Item(var) & " Max " & htMax.Item(var))
     End Sub
 
-    Private Sub txtSMTMP2_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP2_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMTMP2.MouseEnter
         Dim var As String = sender.Name.Substring(3)
         var = Microsoft.VisualBasic.Left(var, 5)
         ToolTip1.SetToolTip(sender, htDef.Item(var) & ": Min " & htMin.Item(var) & " Max " & htMax.Item(var))
     End Sub
 
-    Private Sub txtSMTMP3_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP3_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMTMP3.MouseEnter
         Dim var As String = sender.Name.Substring(3)
         var = Microsoft.VisualBasic.Left(var, 5)
         ToolTip1.SetToolTip(sender, htDef.Item(var) & ": Min " & htMin.Item(var) & " Max " & htMax.Item(var))
     End Sub
 
-    Private Sub txtSMTMP4_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP4_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMTMP4.MouseEnter
         Dim var As String = sender.Name.Substring(3)
         var = Microsoft.VisualBasic.Left(var, 5)
         ToolTip1.SetToolTip(sender, htDef.Item(var) & ": Min " & htMin.Item(var) & " Max " & htMax.Item(var))
     End Sub
 
-    Private Sub txtSMTMP5_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP5_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMTMP5.MouseEnter
         Dim var As String = sender.Name.Substring(3)
         var = Microsoft.VisualBasic.Left(var, 5)
         ToolTip1.SetToolTip(sender, htDef.Item(var) & ": Min " & htMin.Item(var) & " Max " & htMax.Item(var))
     End Sub
 
-    Private Sub txtSMTMP6_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP6_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMTMP6.MouseEnter
         Dim var As String = sender.Name.Substring(3)
         var = Microsoft.VisualBasic.Left(var, 5)
         ToolTip1.SetToolTip(sender, htDef.Item(var) & ": Min " & htMin.Item(var) & " Max " & htMax.Item(var))
     End Sub
 
-    Private Sub txtSMTMP7_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP7_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMTMP7.MouseEnter
         Dim var As String = sender.Name.Substring(3)
         var = Microsoft.VisualBasic.Left(var, 5)
         ToolTip1.SetToolTip(sender, htDef.Item(var) & ": Min " & htMin.Item(var) & " Max " & htMax.Item(var))
     End Sub
 
-    Private Sub txtSMTMP8_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP8_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMTMP8.MouseEnter
         Dim var As String = sender.Name.Substring(3)
         var = Microsoft.VisualBasic.Left(var, 5)
         ToolTip1.SetToolTip(sender, htDef.Item(var) & ": Min " & htMin.Item(var) & " Max " & htMax.Item(var))
     End Sub
 
-    Private Sub txtSMTMP9_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP9_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMTMP9.MouseEnter
         Dim var As String = sender.Name.Substring(3)
         var = Microsoft.VisualBasic.Left(var, 5)
         ToolTip1.SetToolTip(sender, htDef.Item(var) & ": Min " & htMin.Item(var) & " Max " & htMax.Item(var))
     End Sub
 
-    Private Sub txtSMTMP10_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP10_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMTMP10.MouseEnter
         Dim var As String = sender.Name.Substring(3)
         var = Microsoft.VisualBasic.Left(var, 5)
         ToolTip1.SetToolTip(sender, htDef.Item(var) & ": Min " & htMin.Item(var) & " Max " & htMax.Item(var))
@@ -156,11 +155,7 @@ Partial Public Class frmSnowEdit
         ToolTip1.SetToolTip(sender, htDef.Item(var) & ": Min " & htMin.Item(var) & " Max " & htMax.Item(var))
     End Sub
 
-    ''' <summary>
-    ''' Unlike the other SMFMX handlers, this one has no Handles clause. It runs only when attached
-    ''' with AddHandler.
-    ''' </summary>
-    Private Sub txtSMFMX5_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMFMX5_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMFMX5.MouseEnter
         Dim var As String = sender.Name.Substring(3)
         var = Microsoft.VisualBasic.Left(var, 5)
         ToolTip1.SetToolTip(sender, htDef.Item(var) & ": Min " & htMin.Item(var) & " Max " & htMax.Item(var))

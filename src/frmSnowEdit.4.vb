@@ -7,7 +7,7 @@ Partial Public Class frmSnowEdit
     ''' Every SMFMX, SMFMN and TIMP handler below repeats this logic; only the kept key length
     ''' differs, 5 for the five-letter names and 4 for TIMP.
     ''' </summary>
-    Private Sub txtSMFMX9_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMFMX9_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMFMX9.MouseEnter
         Dim strName As String
         ' sender is typed as Object, so Name is resolved at run time and the sender must expose a
         ' Name of at least three characters.
@@ -22,7 +22,7 @@ Partial Public Class frmSnowEdit
 
     End Sub
 
-    Private Sub txtSMFMX10_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMFMX10_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMFMX10.MouseEnter
         Dim strName As String
         strName = sender.Name.Substring(3)
 
@@ -216,7 +216,7 @@ Partial Public Class frmSnowEdit
     ''' The value checked is read from the bound row, not from the control's text, and is tested
     ''' against the limits for the parameter name without its number.
     ''' </summary>
-    Private Sub txtSFTMP1_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP1.Leave
         Dim strName As String
         Dim strValue As String
         Dim row As System.Data.DataRowView
@@ -239,7 +239,7 @@ Partial Public Class frmSnowEdit
     End Sub
 
 
-    Private Sub txtSFTMP2_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP2_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP2.Leave
         Dim strName As String
         Dim strValue As String
         Dim row As System.Data.DataRowView

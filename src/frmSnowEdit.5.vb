@@ -21,7 +21,7 @@ Partial Public Class frmSnowEdit
     ''' Leave handler for one SFTMP box. It runs the same steps as every other handler in this
     ''' region.
     ''' </summary>
-    Private Sub txtSFTMP3_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP3_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP3.Leave
         Dim strDatatype, strField As String
         Dim drvSno As DataRowView
 
@@ -43,7 +43,7 @@ Partial Public Class frmSnowEdit
         ' The key must exist in both htMax and htMin.
         mSwatFunctions.InpuValidation_DatabaseLeaveSno(sender, htMax, htMin, strDatatype, strField)
     End Sub
-    Private Sub txtSFTMP4_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP4_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP4.Leave
         Dim strDatatype, strField As String
         Dim drvSno As DataRowView
 
@@ -56,7 +56,7 @@ Partial Public Class frmSnowEdit
         mSwatFunctions.InpuValidation_DatabaseLeaveSno(sender, htMax, htMin, strDatatype, strField)
 
     End Sub
-    Private Sub txtSFTMP5_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP5_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP5.Leave
         Dim strDatatype, strField As String
         Dim drvSno As DataRowView
 
@@ -69,7 +69,7 @@ Partial Public Class frmSnowEdit
         mSwatFunctions.InpuValidation_DatabaseLeaveSno(sender, htMax, htMin, strDatatype, strField)
 
     End Sub
-    Private Sub txtSFTMP6_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP6_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP6.Leave
         Dim strDatatype, strField As String
         Dim drvSno As DataRowView
 
@@ -82,7 +82,7 @@ Partial Public Class frmSnowEdit
         mSwatFunctions.InpuValidation_DatabaseLeaveSno(sender, htMax, htMin, strDatatype, strField)
 
     End Sub
-    Private Sub txtSFTMP7_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP7_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP7.Leave
         Dim strDatatype, strField As String
         Dim drvSno As DataRowView
 
@@ -95,7 +95,7 @@ Partial Public Class frmSnowEdit
         mSwatFunctions.InpuValidation_DatabaseLeaveSno(sender, htMax, htMin, strDatatype, strField)
 
     End Sub
-    Private Sub txtSFTMP8_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP8_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP8.Leave
         Dim strDatatype, strField As String
         Dim drvSno As DataRowView
 
@@ -108,7 +108,7 @@ Partial Public Class frmSnowEdit
         mSwatFunctions.InpuValidation_DatabaseLeaveSno(sender, htMax, htMin, strDatatype, strField)
 
     End Sub
-    Private Sub txtSFTMP9_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP9_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP9.Leave
         Dim strDatatype, strField As String
         Dim drvSno As DataRowView
 
@@ -121,7 +121,7 @@ Partial Public Class frmSnowEdit
         mSwatFunctions.InpuValidation_DatabaseLeaveSno(sender, htMax, htMin, strDatatype, strField)
 
     End Sub
-    Private Sub txtSFTMP10_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSFTMP10_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSFTMP10.Leave
         Dim strDatatype, strField As String
         Dim drvSno As DataRowView
 
@@ -141,7 +141,7 @@ Partial Public Class frmSnowEdit
     ''' <summary>
     ''' The SMTMP boxes use the same steps, with the shared key "SMTMP".
     ''' </summary>
-    Private Sub txtSMTMP1_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMTMP1.Leave
         Dim drvSno As DataRowView
         Dim strDatatype, strField As String
 
@@ -154,7 +154,7 @@ Partial Public Class frmSnowEdit
         mSwatFunctions.InpuValidation_DatabaseLeaveSno(sender, htMax, htMin, strDatatype, strField)
 
     End Sub
-    Private Sub txtSMTMP2_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP2_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMTMP2.Leave
         Dim drvSno As DataRowView
         Dim strDatatype, strField As String
 
@@ -168,7 +168,7 @@ Partial Public Class frmSnowEdit
         mSwatFunctions.InpuValidation_DatabaseLeaveSno(sender, htMax, htMin, strDatatype, strField)
 
     End Sub
-    Private Sub txtSMTMP3_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP3_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMTMP3.Leave
         Dim drvSno As DataRowView
         Dim strDatatype, strField As String
 
@@ -185,7 +185,7 @@ Partial Public Class frmSnowEdit
         ' string, for example ": Min  Max ".
         ToolTip1.SetToolTip(sender, Me.htDef.Item(strField) & ": Min " & Me.htMin.Item(strField) & " Max " & Me.htMax.Item(strField))
     End Sub
-    Private Sub txtSMTMP4_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP4_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMTMP4.Leave
         Dim drvSno As DataRowView
         Dim strDatatype, strField As String
 
@@ -198,7 +198,7 @@ Partial Public Class frmSnowEdit
         mSwatFunctions.InpuValidation_DatabaseLeaveSno(sender, htMax, htMin, strDatatype, strField)
 
     End Sub
-    Private Sub txtSMTMP5_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP5_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMTMP5.Leave
         Dim drvSno As DataRowView
         Dim strDatatype, strField As String
 
@@ -211,7 +211,7 @@ Partial Public Class frmSnowEdit
         mSwatFunctions.InpuValidation_DatabaseLeaveSno(sender, htMax, htMin, strDatatype, strField)
 
     End Sub
-    Private Sub txtSMTMP6_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP6_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMTMP6.Leave
         Dim drvSno As DataRowView
         Dim strDatatype, strField As String
 
@@ -224,7 +224,7 @@ Partial Public Class frmSnowEdit
         mSwatFunctions.InpuValidation_DatabaseLeaveSno(sender, htMax, htMin, strDatatype, strField)
 
     End Sub
-    Private Sub txtSMTMP7_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP7_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMTMP7.Leave
         Dim drvSno As DataRowView
         Dim strDatatype, strField As String
 
@@ -237,7 +237,7 @@ Partial Public Class frmSnowEdit
         mSwatFunctions.InpuValidation_DatabaseLeaveSno(sender, htMax, htMin, strDatatype, strField)
 
     End Sub
-    Private Sub txtSMTMP8_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP8_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSMTMP8.Leave
         Dim drvSno As DataRowView
         Dim strDatatype, strField As String
 

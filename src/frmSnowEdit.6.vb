@@ -7,7 +7,7 @@ Partial Public Class frmSnowEdit
 #End Region
 
     '## Temperature Box 9 LEAVE ()
-    Private Sub txtSMTMP9_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP9_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSMTMP9.Leave
 
         ''GETTING MAXMIN KEY FOR PERFORMING INPUT VALIDATION
         Dim key As String
@@ -37,11 +37,10 @@ Partial Public Class frmSnowEdit
     End Sub
 
     '## Temperature Box 10 LEAVE ()
-    Private Sub txtSMTMP10_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSMTMP10_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSMTMP10.Leave
 
         ''GETTING MAXMIN KEY FOR PERFORMING INPUT VALIDATION
         Dim key As String
-        ' This method has no Handles clause, so it runs only when attached with AddHandler.
         ' "txtSMTMP10" gives "SMTMP10" here, and Left still yields "SMTMP".
         key = sender.Name.Substring(3)
         key = Microsoft.VisualBasic.Left(key, 5)
@@ -139,10 +138,7 @@ Partial Public Class frmSnowEdit
         sender = tbx3
     End Sub
 
-    ''' <summary>
-    ''' This method has no Handles clause, so it runs only when attached with AddHandler.
-    ''' </summary>
-    Private Sub txtSMFMX5_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSMFMX5_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSMFMX5.Leave
 
         ''GETTING MAXMIN KEY FOR PERFORMING INPUT VALIDATION
         Dim key As String
@@ -220,10 +216,7 @@ Partial Public Class frmSnowEdit
         sender = tbx3
     End Sub
 
-    ''' <summary>
-    ''' This method has no Handles clause, so it runs only when attached with AddHandler.
-    ''' </summary>
-    Private Sub txtSMFMX9_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSMFMX9_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSMFMX9.Leave
 
         ''GETTING MAXMIN KEY FOR PERFORMING INPUT VALIDATION
         Dim key As String
@@ -242,10 +235,7 @@ Partial Public Class frmSnowEdit
         sender = tbx3
     End Sub
 
-    ''' <summary>
-    ''' This method has no Handles clause, so it runs only when attached with AddHandler.
-    ''' </summary>
-    Private Sub txtSMFMX10_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSMFMX10_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSMFMX10.Leave
 
         ''GETTING MAXMIN KEY FOR PERFORMING INPUT VALIDATION
         Dim key As String

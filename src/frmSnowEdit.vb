@@ -1,6 +1,86 @@
 Partial Class frmSnowEdit
     Inherits System.Windows.Forms.Form
 
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents grpElevBand As System.Windows.Forms.GroupBox
+    Friend WithEvents grpSelected As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents lbl42 As System.Windows.Forms.Label
+    Friend WithEvents chkAllSubs As System.Windows.Forms.CheckBox
+    Friend WithEvents chkCurrentSub As System.Windows.Forms.CheckBox
+    Friend WithEvents chkExtendAll As System.Windows.Forms.CheckBox
+    Friend WithEvents chkSelSubs As System.Windows.Forms.CheckBox
+    Friend WithEvents cmdCancel As System.Windows.Forms.Button
+    Friend WithEvents cmdEdit As System.Windows.Forms.Button
+    Friend WithEvents cmdExit As System.Windows.Forms.Button
+    Friend WithEvents cmdSave As System.Windows.Forms.Button
+    Friend WithEvents lstSubbasins As System.Windows.Forms.ListBox
+    Friend WithEvents txtSFTMP1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSFTMP2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSFTMP3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSFTMP4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSFTMP5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSFTMP6 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSFTMP7 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSFTMP8 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSFTMP9 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSFTMP10 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSMTMP1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSMTMP2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSMTMP3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSMTMP4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSMTMP5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSMTMP6 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSMTMP7 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSMTMP8 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSMTMP9 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSMTMP10 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSMFMX5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSMFMX9 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSMFMX10 As System.Windows.Forms.TextBox
+
+    Private adpSwat, adpSwatGDB As OleDb.OleDbDataAdapter
+    Private cmdSwat, cmdSwatGDB As OleDb.OleDbCommand
+    Private dsSwat As DataSet
+    Private tbRange As DataTable
+    Private lstParams As List(Of String)
+    Private strUpdate As String
+    Private pcUpdate As OleDb.OleDbParameterCollection
+    Private bolSubmitChanges As Boolean
+    Private valSub As String
+
     ''' <summary>
     ''' The numeric suffix on each text box is its elevation band, 1 to 10. Declaration order does
     ''' not follow band order, so find controls by suffix rather than by position.
@@ -72,7 +152,7 @@ Partial Class frmSnowEdit
     ''' Writing on close means every way of closing the form reaches the gate below, so the save
     ''' depends on the flag and not on which button closed the form.
     ''' </summary>
-    Private Sub frmSnowEdit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmSnowEdit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Only a confirmed edit writes back to tblSno; any other close leaves the stored table
         ' untouched by this handler.
         If bolSubmitChanges = True Then

@@ -8,7 +8,6 @@ Partial Class frmWgnEdit : Inherits Form : End Class
 Partial Class frmResEdit : Inherits Form : End Class
 Partial Class frmOpsEdit : Inherits Form : End Class
 Class frmAddOps : Inherits Form : End Class
-Partial Class frmSnowEdit : Inherits Form : End Class
 Namespace Global.Scripting
     Class Dictionary : End Class
     Class FileSystemObject
