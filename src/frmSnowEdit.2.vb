@@ -9,6 +9,7 @@ Partial Public Class frmSnowEdit
             MsgBox("The 'sno' table has not been created yet. Please run 'Write Sub Data' from the 'Write Input Tables' menu.", MsgBoxStyle.Information, "ArcSWAT")
             bolSubmitChanges = False
             Me.Close()
+            Exit Sub
         End If
 
         Dim i As Integer

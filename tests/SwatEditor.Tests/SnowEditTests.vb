@@ -5,6 +5,7 @@
 ''' </summary>
 Public Class SnowEditTests
     Private Shared Function OpenSnow(ByVal strSub As String) As frmSnowEdit
+        Messages.Clear()
         Dim main As New frmMain
         main.Show()
         main.cmdSubInput.PerformClick()
@@ -13,6 +14,12 @@ Public Class SnowEditTests
         frmEditSubInputForm.cmdOK.PerformClick()
         Return frmSnowEditForm
     End Function
+
+    ''' <summary>Moves the focus off a box as a user does: Leave, then Validating (binding writes).</summary>
+    Private Shared Sub LeaveBox(ByVal txt As TextBox)
+        LeaveControl(txt)
+        GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(txt, New Object() {New ComponentModel.CancelEventArgs})
+    End Sub
 
     Private Shared Function Value(ByVal strField As String, ByVal intSub As Integer) As Double
         Return CDbl(Query("SELECT " & strField & " FROM sno WHERE SUBBASIN = " & intSub & ";").Rows(0)(0))
@@ -42,7 +49,7 @@ Public Class SnowEditTests
                  frm.cmdEdit.PerformClick()
                  Assert.False(frm.txtSMFMX5.ReadOnly)
                  frm.txtSMFMX5.Text = "6"
-                 LeaveControl(frm.txtSMFMX5)
+                 LeaveBox(frm.txtSMFMX5)
                  frm.cmdSave.PerformClick()
                  Assert.Equal(4.5, Value("SMFMX5", 1))
                  frm.cmdExit.PerformClick()
@@ -59,7 +66,7 @@ Public Class SnowEditTests
                  Dim frm As frmSnowEdit = OpenSnow("1")
                  frm.cmdEdit.PerformClick()
                  frm.txtTIMP3.Text = "5"
-                 LeaveControl(frm.txtTIMP3)
+                 LeaveBox(frm.txtTIMP3)
                  Assert.Equal("1", frm.txtTIMP3.Text)
              End Sub)
         Assert.Equal({"TIMP should be >= 0.01 and <= 1"}, Messages)
@@ -82,14 +89,14 @@ Public Class SnowEditTests
                  Dim frm As frmSnowEdit = OpenSnow("1")
                  Query("UPDATE sno SET SFTMP1 = 3;")
                  frm.cmdEdit.PerformClick()
-                 If strScope = "all" Then frm.chkAllSubs.Checked = True
+                 If strScope = "all" Then frm.chkAllSubs.CheckState = CheckState.Checked
                  If strScope = "selected" Then
-                     frm.chkSelSubs.Checked = True
-                     frm.lstSubbasins.SetSelected(frm.lstSubbasins.Items.IndexOf(2), True)
+                     frm.chkSelSubs.CheckState = CheckState.Checked
+                     frm.lstSubbasins.SetSelected(frm.lstSubbasins.FindStringExact("2"), True)
                  End If
                  frm.chkExtendAll.Checked = bolExtendAll
                  frm.txtSMTMP2.Text = "1.5"
-                 LeaveControl(frm.txtSMTMP2)
+                 LeaveBox(frm.txtSMTMP2)
                  frm.cmdSave.PerformClick()
                  frm.Close()
              End Sub)
@@ -145,11 +152,16 @@ Public Class SnowEditTests
     Public Sub AProjectWithoutTheSnoTableIsReported()
         OpenSampleProject()
         Query("DROP TABLE sno;")
+        Dim errors As New List(Of String)
         OnUi(Sub()
+                 Dim handler As Threading.ThreadExceptionEventHandler = Sub(s, e) errors.Add(e.Exception.Message)
+                 AddHandler Application.ThreadException, handler
                  Dim frm As frmSnowEdit = OpenSnow("1")
                  Pump()
+                 RemoveHandler Application.ThreadException, handler
                  Assert.False(frm.Visible)
              End Sub)
+        Assert.Empty(errors)
         Assert.Single(Messages)
         Assert.Contains("'sno' table has not been created yet", Messages(0))
     End Sub
