@@ -8,4 +8,3 @@ Partial Class frmWgnEdit : Inherits Form : End Class
 Partial Class frmResEdit : Inherits Form : End Class
 Partial Class frmOpsEdit : Inherits Form : End Class
 Class frmAddOps : Inherits Form : End Class
-Partial Class frmSnowEdit : Inherits Form : End Class
