@@ -375,10 +375,6 @@ Partial Public Class frmBsnEdit
     ''' Public, any code holding the form can replace or alter it.
     ''' </summary>
     Public ArrayParam(126, 1) As String
-    ''' <summary>
-    ''' Until assigned, this array is Nothing, and reading its Length or looping over it throws
-    ''' NullReferenceException.
-    ''' </summary>
     Private ArrayColumnName(126) As String
 
     Private m_strHelpItem As String
