@@ -14,7 +14,7 @@ Partial Public Class frmResEdit
     ''' Reads the parameter ranges first, then this subbasin's reservoir row. It fills the controls
     ''' from that row and snapshots every column into ArrayParam so later edits can be detected.
     ''' </summary>
-    Private Sub frmResEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmResEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'open the SWAT_Param.MDB database and fill dataset
         cnSwatParam = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & m_wsnSwatGDB)
         cnSwatParam.Open()
@@ -208,7 +208,7 @@ Partial Public Class frmResEdit
         ToolTip1.SetToolTip(txtPSETLR2, "[OPTIONAL] Phosphorus settling rate in reservoir for months other than IRES1-IRES2. Min " & htMin("PSETLR2") & " Max " & htMax("PSETLR2"))
         ToolTip1.SetToolTip(txtNSETLR1, "[OPTIONAL] Nitrogen settling rate in reservoir for months IRES1 through IRES2. Min " & htMin("NSETLR1") & " Max " & htMax("NSETLR1"))
         ToolTip1.SetToolTip(txtNSETLR2, "[OPTIONAL] Nitrogen settling rate in reservoir for months other than IRES1-IRES2. Min " & htMin("NSETLR2") & " Max " & htMax("NSETLR2"))
-        ToolTip1.SetToolTip(txtCHLAR, "[OPTIONAL] Chlorophyll a production coefficient for reservoir. Min " & htMin("CHLRA") & " Max " & htMax("CHLRA"))
+        ToolTip1.SetToolTip(txtCHLAR, "[OPTIONAL] Chlorophyll a production coefficient for reservoir. Min " & htMin("CHLAR") & " Max " & htMax("CHLAR"))
         ToolTip1.SetToolTip(txtSECCIR, "[OPTIONAL] Water clarity coefficient for the reservoir. Min " & htMin("SECCIR") & " Max " & htMax("SECCIR"))
         ToolTip1.SetToolTip(txtRES_ORGP, "[OPTIONAL] Initial concentration of organic P in reservoir. Min " & htMin("RES_ORGP") & " Max " & htMax("RES_ORGP"))
         ToolTip1.SetToolTip(txtRES_SOLP, "[OPTIONAL] Initial concentration of soluble P in reservoir. Min " & htMin("RES_SOLP") & " Max " & htMax("RES_SOLP"))

@@ -10,13 +10,13 @@ Partial Public Class frmResEdit
     ''' Closes the shared input connection before the form goes, so later queries on cnSwatInput
     ''' need it reopened.
     ''' </summary>
-    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
         cnSwatInput.Close()
         System.Windows.Forms.Form.ActiveForm.Close()
     End Sub
 
     'this sub activates basic reservoir information editing
-    Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEdit.Click
         ' Save and Cancel stay disabled until editing is turned on here.
         grpRes.Enabled = True
         grpMang.Enabled = True
@@ -30,7 +30,7 @@ Partial Public Class frmResEdit
     ''' Reloads every control from the unsaved res row 0, discarding edits. Columns 39, 40, 68 and
     ''' 69 hold 1-based codes and the combos are 0-based, hence the minus one.
     ''' </summary>
-    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
 
         cboMORES.SelectedIndex = tbRes.Rows(0).Item(2)
         txtIYRES.Text = tbRes.Rows(0).Item(3)
@@ -46,8 +46,8 @@ Partial Public Class frmResEdit
         txtEVRSV.Text = tbRes.Rows(0).Item(95)
         cboIRESCO.SelectedIndex = tbRes.Rows(0).Item(12)
         txtRES_RR.Text = tbRes.Rows(0).Item(37)
-        cboIFLOD1R.Text = tbRes.Rows(0).Item(39) - 1
-        cboIFLOD2R.Text = tbRes.Rows(0).Item(40) - 1
+        cboIFLOD1R.SelectedIndex = tbRes.Rows(0).Item(39) - 1
+        cboIFLOD2R.SelectedIndex = tbRes.Rows(0).Item(40) - 1
         txtNDTARGR.Text = tbRes.Rows(0).Item(41)
 
 
@@ -197,7 +197,7 @@ Partial Public Class frmResEdit
     End Sub
 
     'this sub saves edited data to the input tables (mon-special operation)
-    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         ' The measured file replaces the time series before the res row is updated. An error later
         ' in this sub leaves the new series in place.
         Dim sqlCmd1 As OleDbCommand 'used for finding data in MonitoringPoint

@@ -16,7 +16,7 @@ Partial Public Class frmResEdit
     ''' Caption, menu item and section key for the context-menu help entry, filled on MouseEnter.
     ''' </summary>
     Private m_strHelpItem As String
-    Private m_HelpItem As MenuItem
+    Private m_HelpItem As New MenuItem
     Private m_HelpItemLoc As String
 
 
@@ -27,8 +27,8 @@ Partial Public Class frmResEdit
     ''' <summary>
     ''' Upper and lower limit tables handed to InpuValidation_Leave for each field's check.
     ''' </summary>
-    Private htMax As Hashtable
-    Private htMin As Hashtable
+    Private htMax As New Hashtable
+    Private htMin As New Hashtable
 
 #Region "Input Validation Handlers"
     ''' <summary>
@@ -123,20 +123,16 @@ Partial Public Class frmResEdit
         Call InpuValidation_Leave(sender, htMax, htMin, tbRes, "")
     End Sub
 
-    ''' <summary>
-    ''' This handler and the two below have no Handles clause, so they run only when attached with
-    ''' AddHandler.
-    ''' </summary>
-    Private Sub txtEVRSV_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtEVRSV_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtEVRSV.Leave
         Call InpuValidation_Leave(sender, htMax, htMin, tbRes, "")
     End Sub
 
 
-    Private Sub txtOFLOWMN_FPS_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtOFLOWMN_FPS_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtOFLOWMN_FPS.Leave
         Call InpuValidation_Leave(sender, htMax, htMin, tbRes, "")
     End Sub
 
-    Private Sub txtSTARG_FPS_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSTARG_FPS_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSTARG_FPS.Leave
         Call InpuValidation_Leave(sender, htMax, htMin, tbRes, "")
     End Sub
 
@@ -176,10 +172,7 @@ Partial Public Class frmResEdit
         ' Each click opens the help document at page 1, whatever page was showing before.
         helpwin.ASPDF_WD.setCurrentPage(1)
     End Sub
-    ''' <summary>
-    ''' No Handles clause, so this runs only when attached with AddHandler.
-    ''' </summary>
-    Private Sub frmResEdit_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmResEdit_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MouseEnter
         ' Clearing first keeps this single help entry as the only item in the context menu,
         ' however often the mouse enters.
         Me.ContextMenu1.MenuItems.Clear()
@@ -195,7 +188,7 @@ Partial Public Class frmResEdit
     ''' Lets the help window actually close along with this form. There is nothing to do when help
     ''' was never opened.
     ''' </summary>
-    Private Sub frmResEdit_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub frmResEdit_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         If helpwin Is Nothing Then Exit Sub
         helpwin.noclose = False
         helpwin.Close()

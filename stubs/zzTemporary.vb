@@ -5,7 +5,6 @@ Class frmLookUpOVN : Inherits Form : End Class
 Class frmLookUpSCS : Inherits Form : End Class
 Partial Class frmHruEdit : Inherits Form : End Class
 Partial Class frmWgnEdit : Inherits Form : End Class
-Partial Class frmResEdit : Inherits Form : End Class
 Partial Class frmOpsEdit : Inherits Form : End Class
 Class frmAddOps : Inherits Form : End Class
 Partial Class frmSnowEdit : Inherits Form : End Class
