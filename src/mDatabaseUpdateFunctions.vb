@@ -2718,11 +2718,11 @@ Public Module mDatabaseUpdateFunctions
                 cnSwatParam)
                 cmd.ExecuteNonQuery()
             End If
-            ' The lookup name matches the inserted name 'OFLOWMN_FP', so the row is added once.
-            rowSearch = dt.Select("CRNAME = 'OFLOWMN_FP'")
+            ' The lookup name matches the inserted name 'OFLOWMN_FPS', so the row is added once.
+            rowSearch = dt.Select("CRNAME = 'OFLOWMN_FPS'")
             If rowSearch.Length = 0 Then
                 cmd = New OleDbCommand( _
-                "INSERT INTO resrng (CRNAME, MIN_, MAX_, DEF) VALUES ('OFLOWMN_FP', 0, 1, 'Minimum reservoir outflow as a fraction of the principal spillway volume.')  ", _
+                "INSERT INTO resrng (CRNAME, MIN_, MAX_, DEF) VALUES ('OFLOWMN_FPS', 0, 1, 'Minimum reservoir outflow as a fraction of the principal spillway volume.')  ", _
                 cnSwatParam)
                 cmd.ExecuteNonQuery()
             End If
