@@ -493,7 +493,7 @@ Partial Public Class frmResEdit
     Private Sub cmdFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFile.Click
         With OpenFileDialog1
             .InitialDirectory = "c:\"
-            .Filter = "txt files (*.txt)|*.txt|dBase files (*.dbf)|*.dbf"
+            .Filter = "txt files (*.txt)|*.txt|dBase files (*.dbf)|*.dbf|Access files (*.mdb)|*.mdb"
             .FilterIndex = 3
             .RestoreDirectory = True
 
@@ -509,7 +509,7 @@ Partial Public Class frmResEdit
             ' On cancel, strFileName keeps its previous value, and the lines below recompute from
             ' it.
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
-                strFileName = .FileName
+                strFileName = .FileName.Replace("/", "\")
 
             End If
 
