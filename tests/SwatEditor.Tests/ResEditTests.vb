@@ -251,7 +251,7 @@ Public Class ResEditTests
                  PickFile(frm, IO.Path.Combine(DataDir, "resmon.dbf"))
                  frm.cmdSave.PerformClick()
              End Sub)
-        Assert.NotEqual("Edits Saved!", Messages.Last())
+        Assert.Contains("no row at position 0", Messages.Last())
         Assert.Equal(1, Query("SELECT * FROM TimeSeries WHERE FeatureID = 300003;").Rows.Count)
         Assert.Equal(0, CInt(Res("IRESCO")))
     End Sub
