@@ -7,4 +7,3 @@ Partial Class frmHruEdit : Inherits Form : End Class
 Partial Class frmWgnEdit : Inherits Form : End Class
 Partial Class frmOpsEdit : Inherits Form : End Class
 Class frmAddOps : Inherits Form : End Class
-Partial Class frmSnowEdit : Inherits Form : End Class
