@@ -8,7 +8,7 @@ Partial Public Class frmHruEdit
     ''' matching hru and Sub rows, shows each value in its text box, keeps a copy of the loaded text
     ''' and sets a tooltip on each box that shows the allowed range.
     ''' </summary>
-    Private Sub frmHruEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmHruEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         m_HelpItem.Text = "Help"
         ContextMenu1.MenuItems.Add(m_HelpItem)
         AddHandler m_HelpItem.Click, AddressOf m_HelpItem_Click

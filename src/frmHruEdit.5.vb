@@ -5,7 +5,7 @@ Partial Public Class frmHruEdit
 
 #Region "Form Events"
     Private Sub cmdEdit_Click(ByVal sender As System.Object, _
-                              ByVal e As System.EventArgs)
+                              ByVal e As System.EventArgs) Handles cmdEdit.Click
         grpParams.Enabled = True
         grpCarbon.Enabled = True
         grpUrbBMPs.Enabled = True
@@ -17,7 +17,7 @@ Partial Public Class frmHruEdit
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, _
-                              ByVal e As System.EventArgs)
+                              ByVal e As System.EventArgs) Handles cmdSave.Click
 
         Dim intCount As Integer
         Dim i As Integer
@@ -140,11 +140,11 @@ Partial Public Class frmHruEdit
         MsgBox("Edits Saved!", MsgBoxStyle.Information, "ArcSWAT")
     End Sub
     Private Sub cmdExit_Click(ByVal sender As System.Object, _
-                              ByVal e As System.EventArgs)
+                              ByVal e As System.EventArgs) Handles cmdExit.Click
         ActiveForm.Close()
     End Sub
    
-    Private Sub chkAllHrus_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkAllHrus_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAllHrus.CheckStateChanged
         If chkAllHrus.Checked = True Then
             ' Unchecking the other boxes fires their handlers, but those only act when checked, so
             ' the handlers don't call each other in a loop.
@@ -160,7 +160,7 @@ Partial Public Class frmHruEdit
 
         End If
     End Sub
-    Private Sub chkCurrentHru_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkCurrentHru_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkCurrentHru.CheckStateChanged
         If chkCurrentHru.Checked = True Then
             chkAllHrus.Checked = False
             chkSelHrus.Checked = False
@@ -172,7 +172,7 @@ Partial Public Class frmHruEdit
             grpSelected.Enabled = False
         End If
     End Sub
-    Private Sub chkSelHrus_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkSelHrus_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSelHrus.CheckStateChanged
         If chkSelHrus.Checked = True Then
             chkAllHrus.Checked = False
             chkCurrentHru.Checked = False
@@ -184,7 +184,7 @@ Partial Public Class frmHruEdit
         End If
     End Sub
     Private Sub cmdCancel_Click(ByVal sender As System.Object, _
-                                ByVal e As System.EventArgs)
+                                ByVal e As System.EventArgs) Handles cmdCancel.Click
         ' Reverts each box to the stored value in row 0 of tbHru. Columns 6 to 37 are read by
         ' position, so this depends on the table's column order. The rest are read by name.
         txtHRU_FR.Text = tbHru.Rows(0)(6)
@@ -243,17 +243,17 @@ Partial Public Class frmHruEdit
     End Sub
 
 
-    Private Sub lstSubbasins_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstSubbasins_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstSubbasins.SelectedValueChanged
         ' A subbasin selection refills both the land use and soil lists. The land use handler then
         ' narrows soils, and the soil handler fills slopes.
         lstSubbasins_Pop(Me.lstSubbasins, Me.lstLandUse, Me.lstSoils, frmEditSubInputForm.cboFile.Text)
     End Sub
 
-    Private Sub lstLandUse_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstLandUse_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstLandUse.SelectedValueChanged
         lstLandUse_Pop(Me.lstLandUse, Me.lstSoils)
     End Sub
 
-    Private Sub lstSoils_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstSoils_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstSoils.SelectedValueChanged
         lstSoils_Pop(Me.lstSoils, Me.lstSlope)
     End Sub
    
@@ -315,19 +315,19 @@ Partial Public Class frmHruEdit
     Private Sub txtRIP_FR_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtRIP_FR.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
-    Private Sub txtPOT_TILE_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPOT_TILE_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPOT_TILE.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
-    Private Sub txtPOT_VOLX_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPOT_VOLX_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPOT_VOLX.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
-    Private Sub txtPOT_VOL_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPOT_VOL_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPOT_VOL.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
-    Private Sub txtPOT_NSED_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPOT_NSED_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPOT_NSED.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
-    Private Sub txtPOT_NO3L_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPOT_NO3L_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPOT_NO3L.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
     Private Sub lstSlope_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstSlope.SelectedValueChanged
@@ -352,7 +352,7 @@ Partial Public Class frmHruEdit
     ''' <summary>
     ''' The context menu is rebuilt on each mouse enter so it holds only this form's help item.
     ''' </summary>
-    Private Sub frmHruEdit_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmHruEdit_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MouseEnter
         'Adding a context menu to launch help on this item
         Me.ContextMenu1.MenuItems.Clear()
         m_strHelpItem = "Get Help: HRU Parameters"
@@ -362,7 +362,7 @@ Partial Public Class frmHruEdit
         Me.ContextMenu1.MenuItems.Add(m_HelpItem)
     End Sub
 
-    Private Sub frmHruEdit_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub frmHruEdit_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 
         ' noclose is cleared before closing, so the next help click creates a new window instead
         ' of reusing the closed one.
@@ -404,46 +404,46 @@ Partial Public Class frmHruEdit
     Private Sub txtSOLP_CON_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSOLP_CON.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
-    Private Sub txtRE_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtRE_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtRE.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
-    Private Sub txtSDRAIN_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSDRAIN_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSDRAIN.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
-    Private Sub txtDRAIN_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtDRAIN_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDRAIN_CO.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
     Private Sub txtPC_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPC.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
-    Private Sub txtLATKSATF_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtLATKSATF_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLATKSATF.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
-    Private Sub txtPOT_SOLP_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPOT_SOLP_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPOT_SOLP.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
-    Private Sub txtPOT_K_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPOT_K_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPOT_K.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
-    Private Sub txtN_REDUC_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtN_REDUC_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtN_REDUC.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
-    Private Sub txtN_LAG_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtN_LAG_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtN_LAG.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
-    Private Sub txtN_LN_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtN_LN_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtN_LN.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
-    Private Sub txtN_LNCO_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtN_LNCO_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtN_LNCO.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
-    Private Sub txtSURLAG_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSURLAG_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSURLAG.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
-    Private Sub txtR2ADJ_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtR2ADJ_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtR2ADJ.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
-    Private Sub txtCMN_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCMN_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCMN.Leave
         InpuValidation_Leave(sender, htMax, htMin, tbHru, "")
     End Sub
 End Class

@@ -39,18 +39,14 @@ Partial Public Class frmHruEdit
     ''' comparing it with parMin or parMax. Looking up a key that is absent returns Nothing rather
     ''' than raising an error, so a parameter with no stored bound is not rejected at lookup.
     ''' </summary>
-    Private htMax As Hashtable
-    Private htMin As Hashtable
+    Private htMax As New Hashtable
+    Private htMin As New Hashtable
     Private parMin, parMax As Double
-    ''' <summary>
-    ''' Both arrays stay Nothing until they are assigned, so indexing either one earlier raises a
-    ''' NullReferenceException.
-    ''' </summary>
-    Public ArrayParam() As String
-    Public ArrayTextBox() As TextBox
+    Public ArrayParam(52) As String
+    Public ArrayTextBox(52) As TextBox
 
     Private m_strHelpItem As String
-    Private m_HelpItem As MenuItem
+    Private m_HelpItem As New MenuItem
 
     ''' <summary>
     ''' A WithEvents field keeps the event handlers declared with Handles clauses attached to

@@ -3,7 +3,6 @@ Partial Class frmBsnEdit : Inherits Form : End Class
 Partial Class frmCropEdit : Inherits Form : End Class
 Class frmLookUpOVN : Inherits Form : End Class
 Class frmLookUpSCS : Inherits Form : End Class
-Partial Class frmHruEdit : Inherits Form : End Class
 Partial Class frmWgnEdit : Inherits Form : End Class
 Partial Class frmResEdit : Inherits Form : End Class
 Partial Class frmOpsEdit : Inherits Form : End Class
