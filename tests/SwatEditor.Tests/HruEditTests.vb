@@ -135,12 +135,13 @@ Public Class HruEditTests
     End Sub
 
     <Fact>
-    Public Sub ASecondSaveWithoutEditsSavesNothing()
+    Public Sub ASavedEditIsNotSavedAgain()
         Dim frm As frmHruEdit = OpenHru()
-        EditAndSave(frm, frm.txtIWETGW, "1", frm.chkAllHrus)
+        EditAndSave(frm, frm.txtIWETGW, "1", frm.chkCurrentHru)
+        EditAndSave(frm, frm.txtESCO, "0.8", frm.chkAllHrus)
+        Assert.Equal("1,0,0,0,0,0", Column("IWETGW"))
         OnUi(Sub() frm.cmdSave.PerformClick())
         Assert.Equal("No parameters were edited since last save!", Messages.Last())
-        Assert.Equal("1,1,1,1,1,1", Column("IWETGW"))
     End Sub
 
     <Fact>
