@@ -209,9 +209,7 @@ Partial Public Class frmHruEdit
         ' parameter's CRNAME in hrurng.
         ToolTip1.SetToolTip(txtHRU_FR, CStr("[NOT EDITABLE] Fraction of total watershed area contained in HRU. Min " & htMin("HRU_FR") & " Max " & htMax("HRU_FR")))
         ToolTip1.SetToolTip(txtSLSUBBSN, CStr("Average slope length. Min " & htMin("SLSUBBSN") & " Max " & htMax("SLSUBBSN")))
-        ' The slope box takes its range from the CRNAME "SLOPE", not "HRU_SLP". A range row has to
-        ' use that key.
-        ToolTip1.SetToolTip(txtHRU_SLP, CStr("Average slope steepness. Min " & htMin("SLOPE") & " Max " & htMax("SLOPE")))
+        ToolTip1.SetToolTip(txtHRU_SLP, CStr("Average slope steepness. Min " & htMin("HRU_SLP") & " Max " & htMax("HRU_SLP")))
         ToolTip1.SetToolTip(txtOV_N, CStr("Manning's n value for overland flow. Min " & htMin("OV_N") & " Max " & htMax("OV_N")))
         ToolTip1.SetToolTip(txtLAT_TTIME, CStr("Lateral flow travel time. Min " & htMin("LAT_TTIME") & " Max " & htMax("LAT_TTIME")))
         ToolTip1.SetToolTip(txtLAT_SED, CStr("Sediment concentration in lateral flow and groundwater flow. Min " & htMin("LAT_SED") & " Max " & htMax("LAT_SED")))

@@ -133,7 +133,7 @@ Partial Public Class frmHruEdit
         tbHru = dsHruInput.Tables("tblHru")
 
         ' This makes the saved text the baseline that the next save compares against.
-        For i = 0 To 23
+        For i = 0 To 52
             ArrayParam(i) = ArrayTextBox(i).Text
         Next i
 
@@ -141,7 +141,7 @@ Partial Public Class frmHruEdit
     End Sub
     Private Sub cmdExit_Click(ByVal sender As System.Object, _
                               ByVal e As System.EventArgs) Handles cmdExit.Click
-        ActiveForm.Close()
+        Me.Close()
     End Sub
    
     Private Sub chkAllHrus_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAllHrus.CheckStateChanged

@@ -3,6 +3,7 @@ Public Class HruEditTests
     ''' <summary>Opens the sample project and the editor for subbasin 1, AGRR, TX047 and the given slope.</summary>
     Private Function OpenHru(Optional ByVal strSlope As String = "0-2") As frmHruEdit
         OpenSampleProject()
+        Messages.Clear()
         OnUi(Sub()
                  Dim main As New frmMain
                  main.Show()
@@ -19,13 +20,14 @@ Public Class HruEditTests
         Return frmHruEditForm
     End Function
 
-    ''' <summary>Edits one box of the open editor and saves to the scope box given.</summary>
+    ''' <summary>Edits one box of the open editor and saves to the scope box given (ticked as a click does:
+    ''' Mono raises CheckStateChanged only when CheckState is set).</summary>
     Private Sub EditAndSave(ByVal frm As frmHruEdit, ByVal txt As TextBox, ByVal strValue As String, ByVal chkScope As CheckBox, Optional ByVal bolExtendAll As Boolean = False)
         OnUi(Sub()
                  frm.cmdEdit.PerformClick()
                  txt.Text = strValue
                  LeaveControl(txt)
-                 chkScope.Checked = True
+                 chkScope.CheckState = CheckState.Checked
                  frm.chkExtendAll.Checked = bolExtendAll
                  frm.cmdSave.PerformClick()
              End Sub)
@@ -86,7 +88,7 @@ Public Class HruEditTests
     Public Sub SavesToTheSelectedHrus()
         Dim frm As frmHruEdit = OpenHru()
         OnUi(Sub()
-                 frm.chkSelHrus.Checked = True
+                 frm.chkSelHrus.CheckState = CheckState.Checked
                  frm.lstSubbasins.SelectedIndex = 1
                  frm.lstLandUse.SelectedItem = "AGRR"
                  Assert.Equal({"All", "TX047", "TX236"}, frm.lstSoils.Items.Cast(Of Object).Select(Function(o) CStr(o)))
@@ -120,10 +122,7 @@ Public Class HruEditTests
     <Fact>
     Public Sub ExitClosesTheEditor()
         Dim frm As frmHruEdit = OpenHru()
-        OnUi(Sub()
-                 frm.Activate()
-                 frm.cmdExit.PerformClick()
-             End Sub)
+        OnUi(Sub() frm.cmdExit.PerformClick())
         Assert.True(frm.IsDisposed)
     End Sub
 
