@@ -3,8 +3,5 @@ Partial Class frmBsnEdit : Inherits Form : End Class
 Partial Class frmCropEdit : Inherits Form : End Class
 Class frmLookUpOVN : Inherits Form : End Class
 Class frmLookUpSCS : Inherits Form : End Class
-Partial Class frmWgnEdit : Inherits Form : End Class
-Partial Class frmResEdit : Inherits Form : End Class
 Partial Class frmOpsEdit : Inherits Form : End Class
 Class frmAddOps : Inherits Form : End Class
-Partial Class frmSnowEdit : Inherits Form : End Class
