@@ -23,7 +23,7 @@ INSERT INTO hrurng (HNAME, CRNAME, MIN_, MAX_, DEF) VALUES ('POT_NO3L', 'POT_NO3
 INSERT INTO hrurng (HNAME, CRNAME, MIN_, MAX_, DEF) VALUES ('DEP_IMP', 'DEP_IMP', 0, 6000, 'Depth to impervious layer in soil profile (mm)');
 INSERT INTO hrurng (HNAME, CRNAME, MIN_, MAX_, DEF) VALUES ('DIS_STREAM', 'DIS_STREAM', 0, 100000, 'Average distance to stream (m)');
 INSERT INTO hrurng (HNAME, CRNAME, MIN_, MAX_, DEF) VALUES ('EVPOT', 'EVPOT', 0, 2, 'Pothole evaporation coefficient');
-INSERT INTO hrurng (HNAME, CRNAME, MIN_, MAX_, DEF) VALUES ('CF', 'CF', 0.5, 2, 'Decomposition response to soil temperature and moisture');
+INSERT INTO hrurng (HNAME, CRNAME, MIN_, MAX_, DEF) VALUES ('CF', 'CF', 0.5, 1, 'Decomposition response to soil temperature and moisture');
 INSERT INTO hrurng (HNAME, CRNAME, MIN_, MAX_, DEF) VALUES ('CFH', 'CFH', 0.5, 1.5, 'Maximum humification rate');
 INSERT INTO hrurng (HNAME, CRNAME, MIN_, MAX_, DEF) VALUES ('CFDEC', 'CFDEC', 0, 1, 'Undisturbed soil turnover rate under optimum soil water and temperature');
 INSERT INTO hrurng (HNAME, CRNAME, MIN_, MAX_, DEF) VALUES ('SED_CON', 'SED_CON', 0, 5000, 'Sediment concentration in runoff, after urban BMP is applied (mg/l)');
