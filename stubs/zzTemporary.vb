@@ -2,4 +2,3 @@
 Partial Class frmCropEdit : Inherits Form : End Class
 Class frmLookUpOVN : Inherits Form : End Class
 Class frmLookUpSCS : Inherits Form : End Class
-Partial Class frmHruEdit : Inherits Form : End Class
