@@ -15,7 +15,6 @@ Public Module mDatabaseUpdateFunctions
             cnSwatInput = New OleDbConnection( _
             "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & m_wsnOutGDB)
             cnSwatInput.Open()
-            Dim strArcSWAT_V_Curr As String
             cmd = New OleDbCommand( _
                  "SELECT * FROM MasterProgress;", cnSwatInput)
             da = New OleDbDataAdapter
@@ -312,11 +311,11 @@ Public Module mDatabaseUpdateFunctions
                 dt = New DataTable()
                 da.Fill(dt)
 
-                ' The first call adds OP_NUM with 0 and the second renumbers it, so the order
-                ' cannot be swapped.
+                ' The 2005 step adds OP_NUM with 0. It is numbered after CheckMgt1_HUSC below,
+                ' which sets mgt1.HUSC = 0 for the HRUs whose operations UpdateMgt2_OP_NUM numbers.
+                Dim bolMgt2OpNum As Boolean = Not dt.Columns.Contains("IRR_SALT")
                 If Not dt.Columns.Contains("IRR_SALT") Then
                     UpdateMgt2Table_2005To2009()
-                    UpdateMgt2_OP_NUM()
                 End If
 
                 ' The caller checks IRR_SC on the DataTable read before the 2005 step ran. That is
@@ -337,6 +336,7 @@ Public Module mDatabaseUpdateFunctions
                 ' skips wwq, pnd, res, sep and the version stamp. It also sets null PST_DEP and
                 ' IHV_GBM in mgt2 to 0, so those columns must already exist.
                 If intMgt1Check = 0 Then Call CheckMgt1_HUSC()
+                If bolMgt2OpNum Then UpdateMgt2_OP_NUM()
 
                 cmd = New OleDbCommand( _
                      "SELECT * FROM wwq;", cnSwatInput)
@@ -367,10 +367,9 @@ Public Module mDatabaseUpdateFunctions
                 da.Fill(dt)
 
                 If Not dt.Columns.Contains("EVRSV") Then UpdateResTable_2005To2009()
-                ' This name is not the local declared in CheckUpdate, which is out of scope here,
-                ' so it refers to a variable at module or project scope. Any value not starting
-                ' with "2009", such as "Unknown", rebuilds sep without checking its format. An
-                ' existing sep is then moved to sep_backup.
+                ' strArcSWAT_V_Curr is the global that CheckUpdate sets from MasterProgress. Any
+                ' value not starting with "2009", such as "Unknown", rebuilds sep without checking
+                ' its format. An existing sep is then moved to sep_backup.
                 If Left(strArcSWAT_V_Curr, 4) = "2009" Then
                     cmd = New OleDbCommand( _
                          "SELECT * FROM sep;", cnSwatInput)
