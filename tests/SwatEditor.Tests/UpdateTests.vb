@@ -15,8 +15,7 @@ Public Class UpdateTests
         Return sb.ToString()
     End Function
 
-    Private Shared Sub AssertOpenChangesNothing(ByVal strProject As String)
-        Dim strParam As String = m_wsnSwatGDB.Replace("\", "/")
+    Private Shared Sub AssertOpenChangesNothing(ByVal strProject As String, ByVal strParam As String)
         Dim strBefore As String = Snapshot(strProject) & Snapshot(strParam)
         Messages.Clear()
         OnUi(Sub() Assert.True(mStart.OpenProject(strProject)))
@@ -76,7 +75,7 @@ Public Class UpdateTests
             "SELECT COUNT(*) FROM septwqrng UNION ALL SELECT COUNT(*) FROM seprng", strParam))
         Assert.NotNull(Query("SELECT * FROM opsrng", strParam))
         Assert.Equal("2012.10_2.19|1", Column("SELECT ArcSWAT_V_Curr || '|' || MGT1_Checked FROM MasterProgress"))
-        AssertOpenChangesNothing(strProject)
+        AssertOpenChangesNothing(strProject, strParam)
     End Sub
 
     <Fact>
@@ -101,10 +100,7 @@ Public Class UpdateTests
     Public Sub ACurrentProjectIsLeftAsItIs()
         Dim strProject As String = OpenSampleProject(False)
         Dim strParam As String = IO.Path.Combine(IO.Path.GetDirectoryName(strProject), "Parameters.mdb")
-        Dim strBefore As String = Snapshot(strProject) & Snapshot(strParam)
-        OnUi(Sub() Assert.True(mStart.OpenProject(strProject)))
-        Assert.Empty(Messages)
-        Assert.Equal(strBefore, Snapshot(strProject) & Snapshot(strParam))
-        AssertOpenChangesNothing(strProject)
+        AssertOpenChangesNothing(strProject, strParam)
+        AssertOpenChangesNothing(strProject, strParam)
     End Sub
 End Class
