@@ -35,7 +35,7 @@ Public Class OpsEditTests
         f.dgOps.Rows(i).Selected = True
     End Sub
 
-    ''' <summary>Types into a box and moves the focus off it, as a user does.</summary>
+    ''' <summary>Types into a box and moves the focus off it (Leave, then Validating), as a user does.</summary>
     Private Sub TypeInto(ByVal txt As TextBox, ByVal value As String)
         txt.Text = value
         LeaveControl(txt)
@@ -248,6 +248,7 @@ Public Class OpsEditTests
                  f.cmdOpOK.PerformClick()
                  f.cmdSave.PerformClick()
                  f.cmdEdit.PerformClick()
+                 SelectRow(f, 0)
                  f.cmdEditOp.PerformClick()
                  TypeInto(f.txtFIRE_CN, "60")
                  f.cmdOpOK.PerformClick()
@@ -259,7 +260,7 @@ Public Class OpsEditTests
 
     <Fact>
     Public Sub AProjectWithoutAnOpsTableIsTold()
-        Dim strProject = OpenSampleProject()
+        OpenSampleProject()
         Query("DROP TABLE ops;")
         OnUi(Sub() Assert.True(ShowOps().IsDisposed))
         Assert.StartsWith("The 'ops' table has not been created yet", Messages.Last())
