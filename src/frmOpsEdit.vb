@@ -6,7 +6,7 @@ Imports System.Data.OleDb
 Partial Public Class frmOpsEdit
     Inherits System.Windows.Forms.Form
 
-   Private Sub frmOpsEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+   Private Sub frmOpsEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
       'add handlers for ContextMenus
       AddHandler Me.ContextMenu1.Items(0).Click, AddressOf m_HelpItem_Click
@@ -346,10 +346,13 @@ Partial Public Class frmOpsEdit
 
     Call SetOpEditMode(True)
     Call UpdateOpTabs()
+    ' Mono's bindings write into the row without beginning an edit, so one is begun here for
+    ' cmdOpCancel to undo.
+    CType(bsOps.Current, DataRowView).BeginEdit()
 
   End Sub
 
-  Private Sub cmdOpOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdOpOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOpOK.Click
 
     ' Commit first, then sort again, so an edited year, month or day moves the row to its new
     ' place.
@@ -359,7 +362,7 @@ Partial Public Class frmOpsEdit
 
   End Sub
 
-  Private Sub cmdOpCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdOpCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOpCancel.Click
 
     ' CancelEdit drops the uncommitted field changes. ResetBindings then reloads the text boxes
     ' from the restored row.
@@ -371,7 +374,7 @@ Partial Public Class frmOpsEdit
 
 
   End Sub
-  Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
 
         ' Clearing and refilling discards every unsaved change, including schedules copied to
         ' other units. The view flag is off while the table is empty.
@@ -387,19 +390,19 @@ Partial Public Class frmOpsEdit
 
     End Sub
 
-  Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEdit.Click
 
         Call SetEditMode(True)
 
     End Sub
 
-  Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
 
     EditorGlobals.frmOpsEditForm.Close()
 
   End Sub
 
-  Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
 
         Dim rowSelSubs As DataRow()
         Dim rowCurrent As DataRow()
@@ -411,9 +414,6 @@ Partial Public Class frmOpsEdit
         Dim strFilter As String
         Dim drvNewRow As DataRowView
 
-        'tell form we are saving ops
-        bolSavingOps = True
-
         'make sure at least 1 subbasin is selected when entering multiple land uses, soils or slopes
       If chkSelHrus.CheckState = CheckState.Checked Then
          ' All four lists need a selection. Otherwise the combined where clause for the selected
@@ -423,6 +423,9 @@ Partial Public Class frmOpsEdit
             Exit Sub
          End If
       End If
+
+        'tell form we are saving ops
+        bolSavingOps = True
 
       Try
 
@@ -464,7 +467,8 @@ Partial Public Class frmOpsEdit
                bsOps.Filter = "SUBBASIN = " & valSub & " AND LANDUSE = '" & strLu & "' AND SOIL = '" & strSoil & "' AND SLOPE_CD = '" & strSlope & "'"
                 bsOps.Sort = "IYEAR ASC, MONTH ASC, DAY ASC"
                 For intLoop2 = 0 To intNumOps - 1
-                    bsOps.AddNew()
+                    ' Mono's AddNew leaves the position where it was, so it is moved to the new row here.
+                    bsOps.Position = bsOps.IndexOf(bsOps.AddNew())
                     'get current row in view, i.e. newly added row
                     drvNewRow = bsOps.Current
                     'set subbasin, hru, lu, soil and slope to vals in tblHru in swat table
@@ -488,10 +492,15 @@ Partial Public Class frmOpsEdit
             'commit edits
             bsOps.EndEdit()
 
-            bolSavingOps = True
+            ' The rows are in place, so the tabs follow the grid again.
+            bolSavingOps = False
             ' One Update writes the deletions, additions and edits made to tblOps. It depends on
             ' the commands created during load.
             adpSwat.Update(dsSwat, "tblOps")
+            ' New rows get their OID from the database, so the table is read again to hold those
+            ' keys for the next update or delete.
+            dsSwat.Clear()
+            adpSwat.Fill(dsSwat, "tblOps")
             SetEditMode(False)
 
             ' This message is shown only when Update returns without an exception.
