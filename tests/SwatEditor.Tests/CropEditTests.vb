@@ -142,9 +142,10 @@ Public Class CropEditTests
     <Fact>
     Public Sub DefaultsAreLoadedAndSaved()
         OpenSampleProject()
-        Query("UPDATE crop SET BIO_E = 20, IDC = 5 WHERE CPNM = 'CORN'", IO.Path.Combine(IO.Path.GetDirectoryName(m_wsnOutGDB), "Parameters.mdb"))
+        Query("UPDATE crop SET BIO_E = 20, IDC = 5 WHERE CPNM = 'CORN'", m_wsnSwatGDB)
         OnUi(Sub()
                  Dim frm As frmCropEdit = OpenCropEditor("Corn")
+                 Assert.Equal("20", frm.txtBIO_E.Text)
                  frm.cmdDefault.PerformClick()
                  Assert.Equal("39", frm.txtBIO_E.Text)
                  frm.cmdSave.PerformClick()
