@@ -236,7 +236,7 @@ Partial Public Class frmCropEdit
         ' Fill in the Closing handler opens a closed connection itself and closes it again
         ' afterwards. The crop file can therefore still be written after this Close.
         cnSwatParam.Close()
-        Windows.Forms.Form.ActiveForm.Close()
+        Me.Close()
         If helpwin IsNot Nothing Then
             helpwin.noclose = False
             helpwin.Close()

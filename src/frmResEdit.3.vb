@@ -12,7 +12,7 @@ Partial Public Class frmResEdit
     ''' </summary>
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
         cnSwatInput.Close()
-        System.Windows.Forms.Form.ActiveForm.Close()
+        Me.Close()
     End Sub
 
     'this sub activates basic reservoir information editing

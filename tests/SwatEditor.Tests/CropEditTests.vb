@@ -10,20 +10,6 @@ Public Class CropEditTests
         Return frm
     End Function
 
-    ''' <summary>
-    ''' Makes the form the active window, as a desktop's window manager does when the user works in it
-    ''' (Xvfb has none; Mono reads the active window from the root window's _NET_ACTIVE_WINDOW).
-    ''' </summary>
-    Private Sub MakeActive(ByVal frm As Form)
-        Dim d As IntPtr = XOpenDisplay(IntPtr.Zero)
-        XChangeProperty(d, XDefaultRootWindow(d), XInternAtom(d, "_NET_ACTIVE_WINDOW", False), New IntPtr(33), 32, 0, New IntPtr() {frm.Handle}, 1)
-        XCloseDisplay(d)
-    End Sub
-    Private Declare Function XOpenDisplay Lib "libX11" (ByVal name As IntPtr) As IntPtr
-    Private Declare Function XCloseDisplay Lib "libX11" (ByVal d As IntPtr) As Integer
-    Private Declare Function XDefaultRootWindow Lib "libX11" (ByVal d As IntPtr) As IntPtr
-    Private Declare Ansi Function XInternAtom Lib "libX11" (ByVal d As IntPtr, ByVal name As String, ByVal onlyIfExists As Boolean) As IntPtr
-    Private Declare Function XChangeProperty Lib "libX11" (ByVal d As IntPtr, ByVal w As IntPtr, ByVal prop As IntPtr, ByVal type As IntPtr, ByVal format As Integer, ByVal mode As Integer, ByVal data() As IntPtr, ByVal n As Integer) As Integer
 
     Private Sub SetBox(ByVal txt As TextBox, ByVal strValue As String)
         txt.Text = strValue
@@ -215,7 +201,6 @@ Public Class CropEditTests
                  Dim frm As frmCropEdit = OpenCropEditor("Corn")
                  SetBox(frm.txtBIO_E, "40")
                  Answers.Enqueue("Yes")
-                 MakeActive(frm)
                  frm.cmdExit.PerformClick()
                  Assert.False(frm.Visible)
              End Sub)

@@ -44,20 +44,6 @@ Public Class ResEditTests
         tmr.Stop()
     End Sub
 
-    ''' <summary>
-    ''' Makes the form the active window, as a desktop's window manager does (Xvfb has none; Mono
-    ''' reads the active window from the root window's _NET_ACTIVE_WINDOW).
-    ''' </summary>
-    Private Shared Sub MakeActive(ByVal frm As Form)
-        Dim d As IntPtr = XOpenDisplay(IntPtr.Zero)
-        XChangeProperty(d, XDefaultRootWindow(d), XInternAtom(d, "_NET_ACTIVE_WINDOW", False), New IntPtr(33), 32, 0, New IntPtr() {frm.Handle}, 1)
-        XCloseDisplay(d)
-    End Sub
-    Private Declare Function XOpenDisplay Lib "libX11" (ByVal name As IntPtr) As IntPtr
-    Private Declare Function XCloseDisplay Lib "libX11" (ByVal d As IntPtr) As Integer
-    Private Declare Function XDefaultRootWindow Lib "libX11" (ByVal d As IntPtr) As IntPtr
-    Private Declare Ansi Function XInternAtom Lib "libX11" (ByVal d As IntPtr, ByVal name As String, ByVal onlyIfExists As Boolean) As IntPtr
-    Private Declare Function XChangeProperty Lib "libX11" (ByVal d As IntPtr, ByVal w As IntPtr, ByVal prop As IntPtr, ByVal type As IntPtr, ByVal format As Integer, ByVal mode As Integer, ByVal data() As IntPtr, ByVal n As Integer) As Integer
 
     <Fact>
     Public Sub OpensTheSubbasinsReservoirAndLakeValues()
@@ -170,7 +156,6 @@ Public Class ResEditTests
                  Dim frm = OpenRes(2)
                  frm.ContextMenu1.MenuItems(0).PerformClick()
                  Assert.True(helpwin.Visible)
-                 MakeActive(frm)
                  frm.cmdExit.PerformClick()
                  Pump()
                  Assert.True(frm.IsDisposed)
