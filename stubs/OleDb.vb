@@ -17,6 +17,7 @@ Namespace Global.System.Data.OleDb
         Friend Db As SqliteConnection       ' the open SQLite file of an .mdb source
         Friend Folder As String             ' text or dBase source: the folder (Nothing for an .mdb)
         Friend IsDbf As Boolean
+        Private Shared ReadOnly OpenDbs As New List(Of SqliteConnection)
         Friend Hdr As Boolean = True
 
         Public Sub New()
@@ -63,12 +64,24 @@ Namespace Global.System.Data.OleDb
                 Using c As New SqliteCommand("PRAGMA synchronous=OFF", Db)
                     c.ExecuteNonQuery()
                 End Using
+                ' The program leaves some connections open when it lets them go. Mono.Data.Sqlite
+                ' closing such a connection from the finalizer thread corrupts the heap, so an
+                ' open SQLite connection is held here until Close and never finalized.
+                GC.SuppressFinalize(Db)
+                SyncLock OpenDbs
+                    OpenDbs.Add(Db)
+                End SyncLock
             End If
             _open = True
         End Sub
 
         Public Sub Close()
-            If Db IsNot Nothing Then Db.Close()
+            If Db IsNot Nothing Then
+                SyncLock OpenDbs
+                    OpenDbs.Remove(Db)
+                End SyncLock
+                Db.Dispose()
+            End If
             Db = Nothing
             _open = False
         End Sub
