@@ -25,7 +25,7 @@ Module mStart
     ''' </summary>
     Public Function OpenProject(ByVal strProject As String) As Boolean
         Try
-            strSWATAppPath = AppDomain.CurrentDomain.BaseDirectory.Replace("/", "\")
+            strSWATAppPath = IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location).Replace("/", "\")
             If Not strSWATAppPath.EndsWith("\") Then strSWATAppPath = strSWATAppPath & "\"
             m_wsnOutGDB = IO.Path.GetFullPath(strProject).Replace("/", "\")
             If Not IO.File.Exists(m_wsnOutGDB) Then Throw New IO.FileNotFoundException("Could not find file '" & strProject & "'.")

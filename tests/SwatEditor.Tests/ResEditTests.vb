@@ -5,7 +5,7 @@ Imports System.Reflection
 ''' subbasin, OK. Subbasin 2 drains into subbasin 1; both have a reservoir.
 ''' </summary>
 Public Class ResEditTests
-    Private Shared ReadOnly DataDir As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "data"))
+    Private Shared ReadOnly DataDir As String = IO.Path.GetFullPath(IO.Path.Combine(TestDir, "..", "..", "..", "data"))
 
     Private Shared Function OpenRes(ByVal intSub As Integer) As frmResEdit
         Dim main As New frmMain

@@ -12,6 +12,8 @@ Public Module TestSupport
     Private uiThread As Thread
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Answers As New Queue(Of String)
+    ''' <summary>The tests' folder, beside the program and its shipped data.</summary>
+    Public ReadOnly TestDir As String = IO.Path.GetDirectoryName(GetType(TestSupport).Assembly.Location)
 
     Public Sub OnUi(ByVal body As Action)
         If uiThread Is Nothing Then
@@ -63,7 +65,17 @@ Public Module TestSupport
     ''' at that copy and opens it through the program's start. Returns the project database path.
     ''' </summary>
     Public Function OpenSampleProject(Optional ByVal open As Boolean = True) As String
-        Dim strBase As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim strBase As String = TestDir
+        ' The windows an earlier test left open go first, and their finalizers run now, while no
+        ' window draws: Mono's drawing library is not safe against the finalizer thread.
+        OnUi(Sub()
+                 For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                     frm.Dispose()
+                 Next
+                 helpwin = Nothing
+             End Sub)
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Dim strDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "swatedit-" & Guid.NewGuid().ToString("N"))
         My.Computer.FileSystem.CopyDirectory(IO.Path.Combine(strBase, "SampleProject"), strDir)
         IO.File.Copy(IO.Path.Combine(strBase, "Databases", "Parameters.mdb"), IO.Path.Combine(strDir, "Parameters.mdb"))

@@ -29,7 +29,7 @@ Public Class UpdateTests
     ''' </summary>
     Private Shared Function CopyOldProject() As String
         Dim strDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "swatedit-" & Guid.NewGuid().ToString("N"))
-        My.Computer.FileSystem.CopyDirectory(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "OldProject"), strDir)
+        My.Computer.FileSystem.CopyDirectory(IO.Path.Combine(TestDir, "OldProject"), strDir)
         Dim strProject As String = IO.Path.Combine(strDir, "Old.mdb")
         Query("UPDATE MasterProgress SET SwatGDB = '" & IO.Path.Combine(strDir, "OldParameters.mdb").Replace("/", "\") & "';", strProject)
         Messages.Clear()
