@@ -4,19 +4,7 @@ Public Class HruEditTests
     Private Function OpenHru(Optional ByVal strSlope As String = "0-2") As frmHruEdit
         OpenSampleProject()
         Messages.Clear()
-        OnUi(Sub()
-                 Dim main As New frmMain
-                 main.Show()
-                 main.cmdSubInput.PerformClick()
-                 With frmEditSubInputForm
-                     .cboFile.Text = "HRU (.Hru)"
-                     .cboSub.Text = "1"
-                     .cboLu.Text = "AGRR"
-                     .cboSoil.Text = "TX047"
-                     .cboSlope.Text = strSlope
-                     .cmdOK.PerformClick()
-                 End With
-             End Sub)
+        OnUi(Sub() OpenSubInput("HRU (.Hru)", "1", "AGRR", "TX047", strSlope))
         Return frmHruEditForm
     End Function
 

@@ -7,12 +7,7 @@ Public Class OpsEditTests
     Private Const Hru1 As String = "SUBBASIN = 1 AND HRU = 1"
 
     Private Function ShowOps() As frmOpsEdit
-        Dim main As New frmMain
-        main.Show()
-        main.cmdSubInput.PerformClick()
-        frmEditSubInputForm.cboFile.SelectedItem = "Operations (.Ops)"
-        frmEditSubInputForm.cmdOK.PerformClick()
-        Pump()
+        OpenSubInput("Operations (.Ops)")
         Return frmOpsEditForm
     End Function
 

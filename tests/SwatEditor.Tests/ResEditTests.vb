@@ -8,13 +8,7 @@ Public Class ResEditTests
     Private Shared ReadOnly DataDir As String = IO.Path.GetFullPath(IO.Path.Combine(TestDir, "..", "..", "..", "data"))
 
     Private Shared Function OpenRes(ByVal intSub As Integer) As frmResEdit
-        Dim main As New frmMain
-        main.Show()
-        main.cmdSubInput.PerformClick()
-        frmEditSubInputForm.cboFile.Text = "Reservoir (.Res)"
-        frmEditSubInputForm.cboSub.Text = CStr(intSub)
-        frmEditSubInputForm.cmdOK.PerformClick()
-        Pump()
+        OpenSubInput("Reservoir (.Res)", CStr(intSub))
         Return frmResEditForm
     End Function
 

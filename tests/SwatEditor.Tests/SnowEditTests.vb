@@ -6,12 +6,7 @@
 Public Class SnowEditTests
     Private Shared Function OpenSnow(ByVal strSub As String) As frmSnowEdit
         Messages.Clear()
-        Dim main As New frmMain
-        main.Show()
-        main.cmdSubInput.PerformClick()
-        frmEditSubInputForm.cboFile.SelectedItem = "Snow / Elevation Bands (.Sno)"
-        frmEditSubInputForm.cboSub.SelectedItem = strSub
-        frmEditSubInputForm.cmdOK.PerformClick()
+        OpenSubInput("Snow / Elevation Bands (.Sno)", strSub)
         Return frmSnowEditForm
     End Function
 

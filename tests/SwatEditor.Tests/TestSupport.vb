@@ -87,6 +87,25 @@ Public Module TestSupport
         Return strProject
     End Function
 
+    ''' <summary>
+    ''' Opens the main window and, through its Subbasin inputs, the editor of the input chosen
+    ''' (on the window thread).
+    ''' </summary>
+    Public Sub OpenSubInput(ByVal strFile As String, Optional ByVal strSub As String = Nothing, Optional ByVal strLu As String = Nothing, Optional ByVal strSoil As String = Nothing, Optional ByVal strSlope As String = Nothing)
+        Dim main As New frmMain
+        main.Show()
+        main.cmdSubInput.PerformClick()
+        With frmEditSubInputForm
+            .cboFile.SelectedItem = strFile
+            If strSub IsNot Nothing Then .cboSub.SelectedItem = strSub
+            If strLu IsNot Nothing Then .cboLu.SelectedItem = strLu
+            If strSoil IsNot Nothing Then .cboSoil.SelectedItem = strSoil
+            If strSlope IsNot Nothing Then .cboSlope.SelectedItem = strSlope
+            .cmdOK.PerformClick()
+        End With
+        Pump()
+    End Sub
+
     ''' <summary>Runs SQL on the project database (or another) through the program's DBHelper.</summary>
     Public Function Query(ByVal strSQL As String, Optional ByVal strDB As String = Nothing) As DataTable
         Dim helper As New DBHelper

@@ -3,13 +3,7 @@
 ''' </summary>
 Public Class WgnEditTests
     Private Function OpenEditor(ByVal strSub As String) As frmWgnEdit
-        Dim main As New frmMain
-        main.Show()
-        main.cmdSubInput.PerformClick()
-        frmEditSubInputForm.cboFile.SelectedItem = "Weather Generator (.Wgn)"
-        frmEditSubInputForm.cboSub.SelectedItem = strSub
-        frmEditSubInputForm.cmdOK.PerformClick()
-        Pump()
+        OpenSubInput("Weather Generator (.Wgn)", strSub)
         Return frmWgnEditForm
     End Function
 
