@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>The general watershed parameters editor, opened from the main window's button.</summary>
 Public Class BsnEditTests
 
@@ -11,20 +9,6 @@ Public Class BsnEditTests
         Messages.Clear()
         Return frmBsnEditForm
     End Function
-
-    ''' <summary>Answers the next file dialog that dlg shows with the file at strPath.</summary>
-    Private Shared Sub PickFile(ByVal dlg As FileDialog, ByVal strPath As String)
-        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   Dim frm As Form = GetType(CommonDialog).GetField("form", flags).GetValue(dlg)
-                                   If frm Is Nothing OrElse Not frm.Visible Then Return
-                                   timer.Stop()
-                                   CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dlg), ComboBox).Text = strPath
-                                   CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dlg), Button).PerformClick()
-                               End Sub
-        timer.Start()
-    End Sub
 
     Private Shared Function TxtInOut() As String
         Return m_wsnTextInOut.Replace("\", "/")

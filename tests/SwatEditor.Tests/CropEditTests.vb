@@ -11,11 +11,6 @@ Public Class CropEditTests
     End Function
 
 
-    Private Sub SetBox(ByVal txt As TextBox, ByVal strValue As String)
-        txt.Text = strValue
-        LeaveControl(txt)
-    End Sub
-
     Private Function CropValue(ByVal strCol As String, ByVal strCpnm As String) As Object
         Return Query("SELECT " & strCol & " FROM crop WHERE CPNM = '" & strCpnm & "'", m_wsnSwatGDB).Rows(0)(0)
     End Function
@@ -40,8 +35,8 @@ Public Class CropEditTests
         OpenSampleProject()
         OnUi(Sub()
                  Dim frm As frmCropEdit = OpenCropEditor("Corn")
-                 SetBox(frm.txtBIO_E, "41.5")
-                 SetBox(frm.txtCN2D, "90")
+                 TypeInto(frm.txtBIO_E, "41.5")
+                 TypeInto(frm.txtCN2D, "90")
                  frm.cboIDC.Text = "Perennial"
                  frm.chkFert.Checked = False
                  frm.cmdSave.PerformClick()
@@ -65,7 +60,7 @@ Public Class CropEditTests
                  frm.cmdAddNew.PerformClick()
                  frm.txtCROPNAME.Text = "Sorghum"
                  frm.txtCPNM.Text = "SGHY"
-                 SetBox(frm.txtBIO_E, "35")
+                 TypeInto(frm.txtBIO_E, "35")
                  frm.cmdSave.PerformClick()
                  Assert.Equal(35, CDbl(CropValue("BIO_E", "SGHY")))
                  Assert.Equal(2.5, CDbl(CropValue("CHTMX", "SGHY")))
@@ -81,10 +76,10 @@ Public Class CropEditTests
         OpenSampleProject()
         OnUi(Sub()
                  Dim frm As frmCropEdit = OpenCropEditor("Corn")
-                 SetBox(frm.txtBIO_E, "500")
+                 TypeInto(frm.txtBIO_E, "500")
                  Assert.Equal("BIO_E should be >= 10 and <= 90", Messages.Last())
                  Assert.Equal("39", frm.txtBIO_E.Text)
-                 SetBox(frm.txtHVSTI, "abc")
+                 TypeInto(frm.txtHVSTI, "abc")
                  Assert.Equal("0.5", frm.txtHVSTI.Text)
                  frm.cmdSave.PerformClick()
                  Assert.DoesNotContain("Edits Saved!", Messages)
@@ -98,12 +93,12 @@ Public Class CropEditTests
         OnUi(Sub()
                  Dim frm As frmCropEdit = OpenCropEditor()
                  frm.cmdAddNew.PerformClick()
-                 SetBox(frm.txtCROPNAME, "Corn")
+                 TypeInto(frm.txtCROPNAME, "Corn")
                  Assert.Contains("crop name already exists", Messages.Last())
                  frm.cmdSave.PerformClick()
                  Assert.Contains("crop name already exists", Messages.Last())
                  frm.txtCROPNAME.Text = "Sorghum"
-                 SetBox(frm.txtCPNM, "CORN")
+                 TypeInto(frm.txtCPNM, "CORN")
                  Assert.Contains("CPNM already exists", Messages.Last())
                  frm.cmdSave.PerformClick()
                  Assert.Contains("CPNM already exists", Messages.Last())
@@ -146,7 +141,7 @@ Public Class CropEditTests
         OpenSampleProject()
         OnUi(Sub()
                  Dim frm As frmCropEdit = OpenCropEditor("Pasture")
-                 SetBox(frm.txtBIO_E, "50")
+                 TypeInto(frm.txtBIO_E, "50")
                  frm.cboIDC.Text = "Trees"
                  frm.chkFert.Checked = True
                  frm.cmdCancelEdits.PerformClick()
@@ -165,7 +160,7 @@ Public Class CropEditTests
         OpenSampleProject()
         OnUi(Sub()
                  Dim frm As frmCropEdit = OpenCropEditor("Corn")
-                 SetBox(frm.txtBIO_E, "42")
+                 TypeInto(frm.txtBIO_E, "42")
                  Answers.Enqueue("Yes")
                  frm.lstCrop.SelectedItem = "Pasture"
                  Assert.Contains(Messages, Function(m) m.StartsWith("Values have been modified"))
@@ -199,7 +194,7 @@ Public Class CropEditTests
         Dim strFile As String = IO.Path.Combine(IO.Path.GetDirectoryName(m_wsnOutGDB), "Scenarios", "Default", "TxtInOut", "plant.dat")
         OnUi(Sub()
                  Dim frm As frmCropEdit = OpenCropEditor("Corn")
-                 SetBox(frm.txtBIO_E, "40")
+                 TypeInto(frm.txtBIO_E, "40")
                  Answers.Enqueue("Yes")
                  frm.cmdExit.PerformClick()
                  Assert.False(frm.Visible)

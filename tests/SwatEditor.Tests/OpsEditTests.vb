@@ -30,13 +30,6 @@ Public Class OpsEditTests
         f.dgOps.Rows(i).Selected = True
     End Sub
 
-    ''' <summary>Types into a box and moves the focus off it (Leave, then Validating), as a user does.</summary>
-    Private Sub TypeInto(ByVal txt As TextBox, ByVal value As String)
-        txt.Text = value
-        LeaveControl(txt)
-        GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(txt, New Object() {New ComponentModel.CancelEventArgs})
-    End Sub
-
     Private Function Ops(ByVal strWhere As String) As DataTable
         Return Query("SELECT * FROM ops WHERE " & strWhere & " ORDER BY IYEAR, MONTH, DAY, OID;")
     End Function

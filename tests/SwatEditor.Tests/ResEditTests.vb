@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The reservoir editor, opened as a user does: main window, "Subbasin inputs", Reservoir, a
 ''' subbasin, OK. Subbasin 2 drains into subbasin 1; both have a reservoir.
@@ -16,23 +14,17 @@ Public Class ResEditTests
         Return Query("SELECT " & strCol & " FROM res WHERE SUBBASIN = " & intSub & ";").Rows(0)(0)
     End Function
 
-    ''' <summary>Answers the file dialog with a path, and the table-name box with a name.</summary>
+    ''' <summary>Picks a file with the editor's file button, and answers the table-name box with a name.</summary>
     Private Shared Sub PickFile(ByVal frm As frmResEdit, ByVal strPath As String, Optional ByVal strTable As String = "")
-        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim dlg As OpenFileDialog = frm.OpenFileDialog1
         Dim tmr As New Timer With {.Interval = 50}
         AddHandler tmr.Tick, Sub()
-                                 Dim dlgForm As Form = GetType(FileDialog).GetField("form", flags).GetValue(dlg)
-                                 If dlgForm IsNot Nothing AndAlso dlgForm.Visible Then
-                                     CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dlg), ComboBox).Text = strPath
-                                     GetType(FileDialog).GetMethod("OnClickOpenSaveButton", flags).Invoke(dlg, New Object() {Nothing, EventArgs.Empty})
-                                 End If
                                  For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Text = "Table Name" AndAlso f.Visible).ToList()
                                      box.Controls.OfType(Of TextBox).First().Text = strTable
                                      CType(box.AcceptButton, Button).PerformClick()
                                      tmr.Stop()
                                  Next
                              End Sub
+        TestSupport.PickFile(frm.OpenFileDialog1, strPath)
         tmr.Start()
         frm.cmdFile.PerformClick()
         tmr.Stop()

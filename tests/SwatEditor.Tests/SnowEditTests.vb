@@ -10,12 +10,6 @@ Public Class SnowEditTests
         Return frmSnowEditForm
     End Function
 
-    ''' <summary>Moves the focus off a box as a user does: Leave, then Validating (binding writes).</summary>
-    Private Shared Sub LeaveBox(ByVal txt As TextBox)
-        LeaveControl(txt)
-        GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(txt, New Object() {New ComponentModel.CancelEventArgs})
-    End Sub
-
     Private Shared Function Value(ByVal strField As String, ByVal intSub As Integer) As Double
         Return CDbl(Query("SELECT " & strField & " FROM sno WHERE SUBBASIN = " & intSub & ";").Rows(0)(0))
     End Function
@@ -44,7 +38,7 @@ Public Class SnowEditTests
                  frm.cmdEdit.PerformClick()
                  Assert.False(frm.txtSMFMX5.ReadOnly)
                  frm.txtSMFMX5.Text = "6"
-                 LeaveBox(frm.txtSMFMX5)
+                 LeaveControl(frm.txtSMFMX5)
                  frm.cmdSave.PerformClick()
                  Assert.Equal(4.5, Value("SMFMX5", 1))
                  frm.cmdExit.PerformClick()
@@ -61,7 +55,7 @@ Public Class SnowEditTests
                  Dim frm As frmSnowEdit = OpenSnow("1")
                  frm.cmdEdit.PerformClick()
                  frm.txtTIMP3.Text = "5"
-                 LeaveBox(frm.txtTIMP3)
+                 LeaveControl(frm.txtTIMP3)
                  Assert.Equal("1", frm.txtTIMP3.Text)
              End Sub)
         Assert.Equal({"TIMP should be >= 0.01 and <= 1"}, Messages)
@@ -91,7 +85,7 @@ Public Class SnowEditTests
                  End If
                  frm.chkExtendAll.Checked = bolExtendAll
                  frm.txtSMTMP2.Text = "1.5"
-                 LeaveBox(frm.txtSMTMP2)
+                 LeaveControl(frm.txtSMTMP2)
                  frm.cmdSave.PerformClick()
                  frm.Close()
              End Sub)

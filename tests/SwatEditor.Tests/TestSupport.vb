@@ -117,9 +117,34 @@ Public Module TestSupport
         Return helper.GetDataTable(strSQL)
     End Function
 
-    ''' <summary>Raises a control's Leave event, as moving the focus off it does.</summary>
+    ''' <summary>Answers the next file dialog that dlg shows with the file at strPath.</summary>
+    Public Sub PickFile(ByVal dlg As FileDialog, ByVal strPath As String)
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim frm As Form = GetType(CommonDialog).GetField("form", flags).GetValue(dlg)
+                                   If frm Is Nothing OrElse Not frm.Visible Then Return
+                                   timer.Stop()
+                                   CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dlg), ComboBox).Text = strPath
+                                   CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dlg), Button).PerformClick()
+                               End Sub
+        timer.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Raises a control's Leave and then Validating events, as moving the focus off it does (the
+    ''' data bindings write the box into its row on Validating).
+    ''' </summary>
     Public Sub LeaveControl(ByVal ctl As Control)
-        GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, New Object() {EventArgs.Empty})
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        GetType(Control).GetMethod("OnLeave", flags).Invoke(ctl, New Object() {EventArgs.Empty})
+        GetType(Control).GetMethod("OnValidating", flags).Invoke(ctl, New Object() {New ComponentModel.CancelEventArgs})
+    End Sub
+
+    ''' <summary>Types a value into a box and moves the focus off it.</summary>
+    Public Sub TypeInto(ByVal txt As TextBox, ByVal strValue As String)
+        txt.Text = strValue
+        LeaveControl(txt)
     End Sub
 
     ''' <summary>Lets queued window messages run.</summary>
