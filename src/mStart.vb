@@ -40,11 +40,13 @@ Module mStart
             m_wsnSwatGDB = dtProgress.Rows(0)("SwatGDB")
             cnSwatParam = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & m_wsnSwatGDB)
             cnSwatParam.Open()
+            ' CheckUpdate opens both databases on connections of its own and closes them when done.
+            cnSwatInput.Close()
+            cnSwatParam.Close()
 
             If Not CheckUpdate() Then Return False
-            ' CheckUpdate closes both connections when it is done.
-            If cnSwatInput.State = ConnectionState.Closed Then cnSwatInput.Open()
-            If cnSwatParam.State = ConnectionState.Closed Then cnSwatParam.Open()
+            cnSwatInput.Open()
+            cnSwatParam.Open()
             Return True
         Catch ex As Exception
             MsgBox("The project " & strProject & " could not be opened: " & ex.Message, MsgBoxStyle.Critical, "Project editor")
