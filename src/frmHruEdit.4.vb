@@ -39,12 +39,12 @@ Partial Public Class frmHruEdit
         adpSwatGDB.Fill(tbRange)
 
         Dim i As Integer
-        ' Each CRNAME becomes the key in both htMax and htMin. Add throws on a key already
-        ' present, so CRNAME must be unique in hrurng. These tables must be filled before the
+        ' Each HNAME becomes the key in both htMax and htMin. Add throws on a key already
+        ' present, so HNAME must be unique in hrurng. These tables must be filled before the
         ' tooltips below read them.
         For i = 0 To tbRange.Rows.Count - 1
-            htMax.Add(tbRange.Rows(i)("CRNAME"), tbRange.Rows(i)("MAX_"))
-            htMin.Add(tbRange.Rows(i)("CRNAME"), tbRange.Rows(i)("MIN_"))
+            htMax.Add(tbRange.Rows(i)("HNAME"), tbRange.Rows(i)("MAX_"))
+            htMin.Add(tbRange.Rows(i)("HNAME"), tbRange.Rows(i)("MIN_"))
         Next
 
 
@@ -206,7 +206,7 @@ Partial Public Class frmHruEdit
             ArrayParam(i) = ArrayTextBox(i).Text
         Next
         ' The tooltip text joins a description with the MIN_ and MAX_ values found for the
-        ' parameter's CRNAME in hrurng.
+        ' parameter's HNAME in hrurng.
         ToolTip1.SetToolTip(txtHRU_FR, CStr("[NOT EDITABLE] Fraction of total watershed area contained in HRU. Min " & htMin("HRU_FR") & " Max " & htMax("HRU_FR")))
         ToolTip1.SetToolTip(txtSLSUBBSN, CStr("Average slope length. Min " & htMin("SLSUBBSN") & " Max " & htMax("SLSUBBSN")))
         ToolTip1.SetToolTip(txtHRU_SLP, CStr("Average slope steepness. Min " & htMin("HRU_SLP") & " Max " & htMax("HRU_SLP")))

@@ -2,15 +2,15 @@
 -- Update*Rng*/Update*Range*) adds when they are missing, so that a current parameter database
 -- already holds them. A row that an editor's own file already holds is not repeated.
 -- UpdateHruRng_2009
-INSERT INTO hrurng (HNAME, CRNAME, MIN_, MAX_, DEF) SELECT 'EVPOT', 'EVPOT', 0, 2, 'Pothole evaporation coefficient' WHERE NOT EXISTS (SELECT 1 FROM hrurng WHERE HNAME = 'EVPOT');
-INSERT INTO hrurng (HNAME, CRNAME, MIN_, MAX_, FORMAT, POS, DEF) SELECT 'CF', 'CF', 0.5, 1, 0, 0, 'Decomposition response to soil temperature and moisture' WHERE NOT EXISTS (SELECT 1 FROM hrurng WHERE HNAME = 'CF');
-INSERT INTO hrurng (HNAME, CRNAME, MIN_, MAX_, FORMAT, POS, DEF) SELECT 'CFH', 'CFH', 0.5, 1.5, 0, 0, 'Maximum humification rate' WHERE NOT EXISTS (SELECT 1 FROM hrurng WHERE HNAME = 'CFH');
-INSERT INTO hrurng (HNAME, CRNAME, MIN_, MAX_, FORMAT, POS, DEF) SELECT 'CFDEC', 'CFDEC', 0.5, 1, 0, 0, 'Undistrurbed soil turnover rate under optimum soil water and temperature' WHERE NOT EXISTS (SELECT 1 FROM hrurng WHERE HNAME = 'CFDEC');
-INSERT INTO hrurng (HNAME, CRNAME, MIN_, MAX_, FORMAT, POS, DEF) SELECT 'SED_CON', 'SED_CON', 0, 5000, 0, 0, 'Sediment concentration in runoff, after urban BMP is applied' WHERE NOT EXISTS (SELECT 1 FROM hrurng WHERE HNAME = 'SED_CON');
-INSERT INTO hrurng (HNAME, CRNAME, MIN_, MAX_, FORMAT, POS, DEF) SELECT 'ORGN_CON', 'ORGN_CON', 0, 100, 0, 0, 'Organic nitrogen concentration in runoff, after urban BMP is applied' WHERE NOT EXISTS (SELECT 1 FROM hrurng WHERE HNAME = 'ORGN_CON');
-INSERT INTO hrurng (HNAME, CRNAME, MIN_, MAX_, FORMAT, POS, DEF) SELECT 'ORGP_CON', 'ORGP_CON', 0, 50, 0, 0, 'Organic phosphorus concentration in runoff, after urban BMP is applied' WHERE NOT EXISTS (SELECT 1 FROM hrurng WHERE HNAME = 'ORGP_CON');
-INSERT INTO hrurng (HNAME, CRNAME, MIN_, MAX_, FORMAT, POS, DEF) SELECT 'SOLN_CON', 'SOLN_CON', 0, 10, 0, 0, 'Soluble nitrogen concentration un runoff, after urban BMP is applied' WHERE NOT EXISTS (SELECT 1 FROM hrurng WHERE HNAME = 'SOLN_CON');
-INSERT INTO hrurng (HNAME, CRNAME, MIN_, MAX_, FORMAT, POS, DEF) SELECT 'SOLP_CON', 'SOLP_CON', 0, 3, 0, 0, 'Soluble phosphorus concentration un runoff, after urban BMP is applied' WHERE NOT EXISTS (SELECT 1 FROM hrurng WHERE HNAME = 'SOLP_CON');
+INSERT INTO hrurng (HNAME, MIN_, MAX_, DEF) SELECT 'EVPOT', 0, 2, 'Pothole evaporation coefficient' WHERE NOT EXISTS (SELECT 1 FROM hrurng WHERE HNAME = 'EVPOT');
+INSERT INTO hrurng (HNAME, MIN_, MAX_, FORMAT, POS, DEF) SELECT 'CF', 0.5, 1, 0, 0, 'Decomposition response to soil temperature and moisture' WHERE NOT EXISTS (SELECT 1 FROM hrurng WHERE HNAME = 'CF');
+INSERT INTO hrurng (HNAME, MIN_, MAX_, FORMAT, POS, DEF) SELECT 'CFH', 0.5, 1.5, 0, 0, 'Maximum humification rate' WHERE NOT EXISTS (SELECT 1 FROM hrurng WHERE HNAME = 'CFH');
+INSERT INTO hrurng (HNAME, MIN_, MAX_, FORMAT, POS, DEF) SELECT 'CFDEC', 0.5, 1, 0, 0, 'Undistrurbed soil turnover rate under optimum soil water and temperature' WHERE NOT EXISTS (SELECT 1 FROM hrurng WHERE HNAME = 'CFDEC');
+INSERT INTO hrurng (HNAME, MIN_, MAX_, FORMAT, POS, DEF) SELECT 'SED_CON', 0, 5000, 0, 0, 'Sediment concentration in runoff, after urban BMP is applied' WHERE NOT EXISTS (SELECT 1 FROM hrurng WHERE HNAME = 'SED_CON');
+INSERT INTO hrurng (HNAME, MIN_, MAX_, FORMAT, POS, DEF) SELECT 'ORGN_CON', 0, 100, 0, 0, 'Organic nitrogen concentration in runoff, after urban BMP is applied' WHERE NOT EXISTS (SELECT 1 FROM hrurng WHERE HNAME = 'ORGN_CON');
+INSERT INTO hrurng (HNAME, MIN_, MAX_, FORMAT, POS, DEF) SELECT 'ORGP_CON', 0, 50, 0, 0, 'Organic phosphorus concentration in runoff, after urban BMP is applied' WHERE NOT EXISTS (SELECT 1 FROM hrurng WHERE HNAME = 'ORGP_CON');
+INSERT INTO hrurng (HNAME, MIN_, MAX_, FORMAT, POS, DEF) SELECT 'SOLN_CON', 0, 10, 0, 0, 'Soluble nitrogen concentration un runoff, after urban BMP is applied' WHERE NOT EXISTS (SELECT 1 FROM hrurng WHERE HNAME = 'SOLN_CON');
+INSERT INTO hrurng (HNAME, MIN_, MAX_, FORMAT, POS, DEF) SELECT 'SOLP_CON', 0, 3, 0, 0, 'Soluble phosphorus concentration un runoff, after urban BMP is applied' WHERE NOT EXISTS (SELECT 1 FROM hrurng WHERE HNAME = 'SOLP_CON');
 -- UpdateGwRng_2009_93_7
 INSERT INTO gwrng (CNUM, CRNAME, MIN_, MAX_, POS, DEF) SELECT 14, 'LAT_ORGN', 0, 200, 14, 'Organic N in the base flow (mg/l)' WHERE NOT EXISTS (SELECT 1 FROM gwrng WHERE CRNAME = 'LAT_ORGN');
 INSERT INTO gwrng (CNUM, CRNAME, MIN_, MAX_, POS, DEF) SELECT 14, 'LAT_ORGP', 0, 200, 14, 'Organic P in the base flow (mg/l)' WHERE NOT EXISTS (SELECT 1 FROM gwrng WHERE CRNAME = 'LAT_ORGP');

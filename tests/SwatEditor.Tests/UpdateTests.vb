@@ -76,6 +76,46 @@ Public Class UpdateTests
         Assert.NotNull(Query("SELECT * FROM opsrng", strParam))
         Assert.Equal("2012.10_2.19|1", Column("SELECT ArcSWAT_V_Curr || '|' || MGT1_Checked FROM MasterProgress"))
         AssertOpenChangesNothing(strProject, strParam)
+        ' Each editor opens on the updated project and saves an edit; the update makes no ops table,
+        ' and the operations editor says so.
+        OnUi(Sub()
+                 Dim main As New frmMain
+                 main.Show()
+                 main.cmdBsn.PerformClick()
+                 frmBsnEditForm.cmdEdit.PerformClick()
+                 frmBsnEditForm.txtESCO.Text = "0.8"
+                 frmBsnEditForm.cmdSave.PerformClick()
+                 main.cmdCrop.PerformClick()
+                 frmCropEditForm.lstCrop.SelectedItem = "Pasture"
+                 TypeInto(frmCropEditForm.txtBIO_E, "41.5")
+                 frmCropEditForm.cmdSave.PerformClick()
+                 OpenSubInput("HRU (.Hru)", "1", "AGRR", "TX047", "0-2")
+                 frmHruEditForm.cmdEdit.PerformClick()
+                 TypeInto(frmHruEditForm.txtESCO, "0.8")
+                 frmHruEditForm.chkCurrentHru.CheckState = CheckState.Checked
+                 frmHruEditForm.cmdSave.PerformClick()
+                 OpenSubInput("Operations (.Ops)", "1")
+                 OpenSubInput("Weather Generator (.Wgn)", "2")
+                 frmWgnEditForm.cmdEdit.PerformClick()
+                 frmWgnEditForm.txtWELEV.Text = "400"
+                 frmWgnEditForm.cmdSave.PerformClick()
+                 OpenSubInput("Snow / Elevation Bands (.Sno)", "2")
+                 frmSnowEditForm.cmdEdit.PerformClick()
+                 TypeInto(frmSnowEditForm.txtSMFMX5, "6")
+                 frmSnowEditForm.cmdSave.PerformClick()
+                 frmSnowEditForm.cmdExit.PerformClick()
+                 OpenSubInput("Reservoir (.Res)", "2")
+                 frmResEditForm.cmdEdit.PerformClick()
+                 frmResEditForm.txtRES_ESA.Text = "50"
+                 frmResEditForm.cmdSave.PerformClick()
+                 Pump()
+             End Sub)
+        Assert.Equal(6, Messages.Where(Function(m) m = "Edits Saved!").Count)
+        Assert.StartsWith("The 'ops' table has not been created yet", Messages(3))
+        Assert.Equal(7, Messages.Count)
+        Assert.Equal("0.8|0.8|400.0|6.0|50.0|41.5", Column("SELECT bsn.ESCO || '|' || hru.ESCO || '|' || wgn.WELEV || '|' || sno.SMFMX5 || '|' || res.RES_ESA " &
+            "FROM bsn, hru, wgn, sno, res WHERE hru.OBJECTID = 1 AND wgn.SUBBASIN = 2 AND sno.SUBBASIN = 2 AND res.SUBBASIN = 2") & "|" &
+            Column("SELECT BIO_E FROM crop WHERE CPNM = 'PAST'", strParam))
     End Sub
 
     <Fact>
