@@ -2,8 +2,8 @@ Partial Public Class frmOpsEdit
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' There is no Handles clause, so this runs only for controls attached with AddHandler. Every
-    ''' MouseEnter handler below has this same body.
+    ''' Shows the range of the box under the mouse. Every MouseEnter handler below has this same
+    ''' body.
     ''' </summary>
     Private Sub txtSO_RES_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSO_RES.MouseEnter
         ' Drops the three-letter "txt" prefix, so each control must be named "txt" plus its field

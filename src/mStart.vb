@@ -28,7 +28,6 @@ Module mStart
             strSWATAppPath = IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location).Replace("/", "\")
             If Not strSWATAppPath.EndsWith("\") Then strSWATAppPath = strSWATAppPath & "\"
             m_wsnOutGDB = IO.Path.GetFullPath(strProject).Replace("/", "\")
-            If Not IO.File.Exists(m_wsnOutGDB) Then Throw New IO.FileNotFoundException("Could not find file '" & strProject & "'.")
             m_wsnProject = FileDir(m_wsnOutGDB)
             m_wsnTextInOut = m_wsnProject & "\Scenarios\Default\TxtInOut"
 
@@ -38,14 +37,12 @@ Module mStart
             Dim adpProgress As New OleDbDataAdapter(New OleDbCommand("SELECT * FROM MasterProgress;", cnSwatInput))
             adpProgress.Fill(dtProgress)
             m_wsnSwatGDB = dtProgress.Rows(0)("SwatGDB")
-            cnSwatParam = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & m_wsnSwatGDB)
-            cnSwatParam.Open()
             ' CheckUpdate opens both databases on connections of its own and closes them when done.
             cnSwatInput.Close()
-            cnSwatParam.Close()
 
             If Not CheckUpdate() Then Return False
             cnSwatInput.Open()
+            cnSwatParam = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & m_wsnSwatGDB)
             cnSwatParam.Open()
             Return True
         Catch ex As Exception

@@ -798,8 +798,8 @@ ErrHand:
         Dim sFieldName As String
         Dim sDefaultName As String
 
-        Dim mxvalue As Single
-        Dim mnvalue As Single
+        Dim mxvalue As Double
+        Dim mnvalue As Double
         Dim saveCursor As Cursor
         saveCursor = Cursor.Current
 

@@ -38,10 +38,12 @@ Public Class BsnEditTests
     End Sub
 
     <Fact>
-    Public Sub AValueOutOfRangeIsRefusedAndReset()
+    Public Sub ABoundIsKeptAndAValueOutOfRangeIsRefusedAndReset()
         OpenSampleProject()
         OnUi(Sub()
                  Dim frm As frmBsnEdit = OpenEditor()
+                 TypeInto(frm.txtBC1_BSN, "0.1")
+                 Assert.Empty(Messages)
                  frm.txtESCO.Text = "1.5"
                  LeaveControl(frm.txtESCO)
                  Assert.Equal("ESCO should be >= 0 and <= 1", Messages.Last())

@@ -12,9 +12,13 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub AProjectThatDoesNotExistIsReported()
+    Public Sub AMissingProjectOrParameterDatabaseIsReported()
         OnUi(Sub() Assert.False(mStart.OpenProject("/nowhere/none.mdb")))
         Assert.Contains("could not be opened", Messages.Last())
+        Dim strProject As String = OpenSampleProject(False)
+        Query("UPDATE MasterProgress SET SwatGDB = 'C:\nowhere\none.mdb';", strProject)
+        OnUi(Sub() Assert.False(mStart.OpenProject(strProject)))
+        Assert.Contains("does not exists", Messages(0))
     End Sub
 End Class
 

@@ -42,6 +42,9 @@ Public Class WgnEditTests
         OnUi(Sub()
                  Dim frm As frmWgnEdit = OpenEditor("1")
                  frm.cmdEdit.PerformClick()
+                 frm.cboWeather.Text = "DEWPT"
+                 LeaveControl(frm.txtJan)
+                 Assert.Empty(Messages)
                  frm.cboWeather.Text = "PR_W1"
                  frm.txtJan.Text = "0.99"
                  LeaveControl(frm.txtJan)
