@@ -204,12 +204,23 @@ Partial Public Class frmOpsEdit
             ' the selected row has no MGT_OP yet. Not binds to the Is test, so the last part reads
             ' "MGT_OP is not DBNull".
             If dgOps.SelectedRows.Count > 0 AndAlso (Not bolSavingOps And Not dgOps.SelectedRows(0).Cells("MGT_OP").Value Is DBNull.Value) Then
+                ' Mono's row-header click selects the row without making it current, so the row
+                ' the boxes are bound to is moved to it here.
+                bsOps.Position = dgOps.SelectedRows(0).Index
                 UpdateOpTabs()
             End If
         Catch ex As Exception
             ' The error is shown and the current selection stays as it is.
             MsgBox(ex.Message, MsgBoxStyle.Information, "ArcSWAT")
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' A cell click, or the table read again after Save or Cancel, moves the current row without
+    ''' selecting it, so the tabs follow the current row here.
+    ''' </summary>
+    Private Sub dgOps_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgOps.CurrentCellChanged
+        If dgOps.CurrentRow IsNot Nothing AndAlso Not bolSavingOps AndAlso Not dgOps.CurrentRow.Cells("MGT_OP").Value Is DBNull.Value Then UpdateOpTabs()
     End Sub
 
     ''' <summary>

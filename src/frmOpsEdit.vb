@@ -385,6 +385,8 @@ Partial Public Class frmOpsEdit
         adpSwat.Fill(dsSwat, "tblOps")
         bsOps.ResetBindings(False)
         bolCanViewOps = True
+        ' The first row is current again; the tabs were not shown while the table was empty.
+        UpdateOpTabs()
 
         Call SetEditMode(False)
 

@@ -215,14 +215,25 @@ Public Class OpsEditTests
     End Sub
 
     <Fact>
-    Public Sub TheTabsFollowTheGridAfterASave()
+    Public Sub TheTabShownIsThatOfTheRowTheBoxesAreBoundTo()
         OpenSampleProject()
         OnUi(Sub()
                  Dim f = ShowOps()
+                 Dim shown As Func(Of String) = Function() f.tbOp.TabPages(0).Name & " " & f.txtMONTH.Text & " " & f.txtTERR_P.Text
+                 ' Under Mono a row-header click only selects the row, and a cell click only moves the current row.
+                 f.dgOps.Rows(2).Selected = True
+                 Assert.Equal("tp4 6 0", shown())
+                 f.dgOps.CurrentCell = f.dgOps.Rows(0).Cells("IYEAR")
+                 Assert.Equal("tp1 4 0.6", shown())
+                 ' Save and Cancel read the table again and its first row becomes current.
+                 f.dgOps.Rows(1).Selected = True
                  f.cmdEdit.PerformClick()
                  f.cmdSave.PerformClick()
-                 SelectRow(f, 2)
-                 Assert.Same(f.tp4, f.tbOp.TabPages(0))
+                 Assert.Equal("tp1 4 0.6", shown())
+                 f.dgOps.Rows(2).Selected = True
+                 f.cmdEdit.PerformClick()
+                 f.cmdCancel.PerformClick()
+                 Assert.Equal("tp1 4 0.6", shown())
              End Sub)
     End Sub
 
