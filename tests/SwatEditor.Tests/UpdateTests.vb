@@ -50,10 +50,10 @@ Public Class UpdateTests
         Assert.Equal(1, Messages.Count)
         Assert.Contains("sep_backup", Messages(0))
         ' Added columns with their defaults; columns the update drops are gone.
-        Dim row As DataRow = Query("SELECT cio.DEPFILE, cio.ISOL, cio.IHUMUS, cio.ISNOW, hru.EVPOT, hru.CF, gw.LAT_ORGN, " &
+        Dim row As DataRow = Query("SELECT cio.DEPFILE, cio.ISOL, cio.IHUMUS, cio.ISNOW, gw.LAT_ORGN, " &
             "chm.PPERCO_SUB10, bsn.VCRIT, bsn.BFLO_DIST, rte.CH_SIDE, rte.CH_EQN, mgt1.CN_SLOPE, wwq.CHLA_SUBCO, pnd.PNDEVCOEFF, " &
             "pnd.PND_D50, res.EVRSV, sub.SUBSNOW FROM cio, hru, gw, chm, bsn, rte, mgt1, wwq, pnd, res, sub").Rows(0)
-        Assert.Equal({"ATMO.ATM", "0", "0", "0", "0.5", "1", "0", "10", "0", "0.75", "0", "0", "0", "1", "0", "0", "0.6", "0"},
+        Assert.Equal({"ATMO.ATM", "0", "0", "0", "0", "10", "0", "0.75", "0", "0", "0", "1", "0", "0", "0.6", "0"},
                      row.ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)).ToArray())
         Assert.False(Query("SELECT * FROM bsn").Columns.Contains("BUFF_CF"))
         Assert.False(Query("SELECT * FROM rte").Columns.Contains("CH_SAN"))
@@ -120,17 +120,20 @@ Public Class UpdateTests
 
     <Fact>
     Public Sub APartlyUpdatedProjectGetsOnlyWhatIsMissing()
-        ' The old project once updated, then stamped with a 2009 version and wwq without CHLA_SUBCO.
+        ' The old project once updated, then stamped with a 2009 version, and wwq and hru without the
+        ' columns the update adds to them.
         Dim strProject As String = CopyOldProject()
         OnUi(Sub() Assert.True(mStart.OpenProject(strProject)))
-        Dim strPartly As String = "UPDATE MasterProgress SET ArcSWAT_V_Curr = '2009.93.7';|ALTER TABLE wwq DROP COLUMN CHLA_SUBCO;"
+        Dim strPartly As String = "UPDATE MasterProgress SET ArcSWAT_V_Curr = '2009.93.7';|ALTER TABLE wwq DROP COLUMN CHLA_SUBCO;" &
+            String.Concat("EVPOT CF CFH CFDEC SED_CON ORGN_CON ORGP_CON SOLN_CON SOLP_CON".Split(" "c).Select(Function(c) "|ALTER TABLE hru DROP COLUMN " & c & ";"))
         Array.ForEach(strPartly.Split("|"c), Sub(q) Query(q, strProject))
         Dim strBefore As String = Snapshot(strProject)
         Messages.Clear()
         OnUi(Sub() Assert.True(mStart.OpenProject(strProject)))
-        ' Only wwq gets its column and the version is stamped: the current sep is not rebuilt.
+        ' Only wwq and hru get their columns and the version is stamped: the current sep is not rebuilt.
         Assert.Empty(Messages)
         Assert.Equal("1", Column("SELECT CHLA_SUBCO FROM wwq"))
+        Assert.Equal("0.5|1.0,0.5|1.0,0.5|1.0", Column("SELECT EVPOT || '|' || CF FROM hru"))
         Assert.Equal("2012.10_2.19", Column("SELECT ArcSWAT_V_Curr FROM MasterProgress"))
         Array.ForEach(strPartly.Split("|"c), Sub(q) Query(q, strProject))
         Assert.Equal(strBefore, Snapshot(strProject))
