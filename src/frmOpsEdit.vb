@@ -385,7 +385,7 @@ Partial Public Class frmOpsEdit
         adpSwat.Fill(dsSwat, "tblOps")
         bsOps.ResetBindings(False)
         bolCanViewOps = True
-        ' The first row is current again; the tabs were not shown while the table was empty.
+        ' The first row is current again; the tabs did not follow it while the table was refilled.
         UpdateOpTabs()
 
         Call SetEditMode(False)
