@@ -18,7 +18,6 @@ Namespace Global.System.Data.OleDb
         Friend Folder As String             ' text or dBase source: the folder (Nothing for an .mdb)
         Friend IsDbf As Boolean
         Private Shared ReadOnly OpenDbs As New List(Of SqliteConnection)
-        Friend Hdr As Boolean = True
 
         Public Sub New()
         End Sub
@@ -31,7 +30,6 @@ Namespace Global.System.Data.OleDb
             If ext.StartsWith("text") OrElse ext.Contains("dbase") Then
                 Folder = _ds
                 IsDbf = ext.Contains("dbase")
-                Hdr = Not Text.RegularExpressions.Regex.IsMatch(ext, "hdr\s*=\s*no")
             End If
         End Sub
 
@@ -158,9 +156,6 @@ Namespace Global.System.Data.OleDb
         Public Property Connection As OleDbConnection
         Public Property CommandTimeout As Integer = 30
         Public ReadOnly Property Parameters As New OleDbParameterCollection
-
-        Public Sub New()
-        End Sub
 
         Public Sub New(ByVal sql As String)
             CommandText = sql

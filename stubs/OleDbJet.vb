@@ -51,27 +51,19 @@ Namespace Global.System.Data.OleDb
         ' The .NET type Jet gives a column of a declared Access type; Nothing for an undeclared one.
         Shared Function TypeOfDecl(ByVal decl As String) As Type
             Select Case Regex.Match(If(decl, ""), "^\s*(\w*)").Groups(1).Value.ToUpperInvariant()
-                Case "LONG", "INTEGER", "INT", "COUNTER", "AUTOINCREMENT" : Return GetType(Integer)
-                Case "SHORT", "SMALLINT" : Return GetType(Short)
-                Case "BYTE", "TINYINT" : Return GetType(Byte)
-                Case "SINGLE", "REAL" : Return GetType(Single)
-                Case "DOUBLE", "FLOAT", "NUMBER" : Return GetType(Double)
-                Case "CURRENCY", "MONEY", "DECIMAL", "NUMERIC" : Return GetType(Decimal)
-                Case "TEXT", "CHAR", "VARCHAR", "MEMO", "LONGTEXT", "STRING" : Return GetType(String)
-                Case "YESNO", "BIT", "LOGICAL", "BOOLEAN" : Return GetType(Boolean)
-                Case "DATE", "DATETIME", "TIME", "TIMESTAMP" : Return GetType(DateTime)
+                Case "LONG", "INTEGER", "AUTOINCREMENT" : Return GetType(Integer)
+                Case "SINGLE" : Return GetType(Single)
+                Case "DOUBLE", "FLOAT" : Return GetType(Double)
+                Case "TEXT" : Return GetType(String)
+                Case "DATETIME" : Return GetType(DateTime)
             End Select
             Return Nothing
         End Function
 
         Private Shared Function DeclOfType(ByVal t As Type) As String
             If t Is GetType(Integer) Then Return "Long"
-            If t Is GetType(Short) Then Return "Short"
-            If t Is GetType(Byte) Then Return "Byte"
             If t Is GetType(Single) Then Return "Single"
             If t Is GetType(Double) Then Return "Double"
-            If t Is GetType(Decimal) Then Return "Currency"
-            If t Is GetType(Boolean) Then Return "YesNo"
             If t Is GetType(DateTime) Then Return "DateTime"
             Return "Text"
         End Function
@@ -434,16 +426,16 @@ Namespace Global.System.Data.OleDb
             Dim name As String = m.Groups("n").Value.Replace("]]", "]")
             Dim p As String = ResolvePath(Path.Combine(cn.Folder.Replace("\"c, "/"c), name.Replace("\"c, "/"c)))
             If Not File.Exists(p) Then Throw New FileNotFoundException("The Microsoft Jet database engine could not find the object '" & name & "'.")
-            Return If(cn.IsDbf, ReadDbf(p), ReadText(p, cn.Hdr))
+            Return If(cn.IsDbf, ReadDbf(p), ReadText(p))
         End Function
 
-        ' A comma-delimited file, names from the first line (HDR=Yes) or F1, F2, ...; a column whose
+        ' A comma-delimited file, names from the first line (HDR=Yes); a column whose
         ' values are all whole numbers is Integer, all numbers Double, all dates DateTime, else text.
-        Private Shared Function ReadText(ByVal p As String, ByVal hdr As Boolean) As DataTable
+        Private Shared Function ReadText(ByVal p As String) As DataTable
             Dim rows As List(Of String()) = File.ReadAllLines(p).Where(Function(l) l.Trim() <> "").Select(AddressOf SplitCsv).ToList()
             Dim n As Integer = rows.Select(Function(r) r.Length).DefaultIfEmpty(0).Max()
-            Dim head As String() = If(hdr AndAlso rows.Count > 0, rows(0), New String() {})
-            If hdr AndAlso rows.Count > 0 Then rows.RemoveAt(0)
+            Dim head As String() = If(rows.Count > 0, rows(0), New String() {})
+            If rows.Count > 0 Then rows.RemoveAt(0)
             Dim t As New DataTable()
             For i As Integer = 0 To n - 1
                 Dim col As Integer = i
@@ -456,7 +448,7 @@ Namespace Global.System.Data.OleDb
                 ElseIf vals.Count > 0 AndAlso vals.All(Function(v) DateTime.TryParse(v, Inv, DateTimeStyles.None, dt)) Then
                     ty = GetType(DateTime)
                 End If
-                t.Columns.Add(If(i < head.Length AndAlso head(i).Trim() <> "", head(i).Trim(), "F" & (i + 1)), ty)
+                t.Columns.Add(If(i < head.Length, head(i).Trim(), ""), ty)
             Next
             For Each r As String() In rows
                 t.Rows.Add(Enumerable.Range(0, n).Select(Function(i) Conv(If(i < r.Length, r(i).Trim(), ""), t.Columns(i).DataType)).ToArray())

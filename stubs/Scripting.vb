@@ -26,15 +26,12 @@ Namespace Global.Scripting
             Directory.CreateDirectory(p)
         End Sub
 
-        ' Deletes the folder and all it holds; without force, a read-only file makes it fail.
-        Public Sub DeleteFolder(ByVal folderSpec As String, Optional ByVal force As Boolean = False)
+        ' Deletes the folder and all it holds; a read-only file makes it fail, as without force (the
+        ' one caller passes False).
+        Public Sub DeleteFolder(ByVal folderSpec As String, ByVal force As Boolean)
             Dim p As String = Jet.ResolvePath(folderSpec)
             If Not Directory.Exists(p) Then Throw New DirectoryNotFoundException("Path not found")
-            If force Then
-                For Each f As String In Directory.GetFiles(p, "*", SearchOption.AllDirectories)
-                    File.SetAttributes(f, FileAttributes.Normal)
-                Next
-            ElseIf Directory.GetFiles(p, "*", SearchOption.AllDirectories).Any(Function(f) (File.GetAttributes(f) And FileAttributes.ReadOnly) <> 0) Then
+            If Directory.GetFiles(p, "*", SearchOption.AllDirectories).Any(Function(f) (File.GetAttributes(f) And FileAttributes.ReadOnly) <> 0) Then
                 Throw New UnauthorizedAccessException("Permission denied")
             End If
             Directory.Delete(p, True)

@@ -81,5 +81,4 @@ INSERT INTO pndrng (CRNAME, MIN_, MAX_, DEF) SELECT 'WETEVCOEFF', 0, 5, '[OPTION
 INSERT INTO pndrng (CRNAME, MIN_, MAX_, DEF) SELECT 'PND_D50', 0, 32000, '[OPTIONAL] Median particle diameter of sediment [um].' WHERE NOT EXISTS (SELECT 1 FROM pndrng WHERE CRNAME = 'PND_D50');
 -- UpdateResRng_2009
 INSERT INTO resrng (CRNAME, MIN_, MAX_, DEF) SELECT 'EVRSV', 0, 1, 'Lake evaporation coefficient.' WHERE NOT EXISTS (SELECT 1 FROM resrng WHERE CRNAME = 'EVRSV');
-INSERT INTO resrng (CRNAME, MIN_, MAX_, DEF) SELECT 'OFLOWMN_FP', 0, 1, 'Minimum reservoir outflow as a fraction of the principal spillway volume.' WHERE NOT EXISTS (SELECT 1 FROM resrng WHERE CRNAME = 'OFLOWMN_FP');
 INSERT INTO resrng (CRNAME, MIN_, MAX_, DEF) SELECT 'STARG_FPS', 0, 1, 'Target volume as a fraction of the principal spillway volume.' WHERE NOT EXISTS (SELECT 1 FROM resrng WHERE CRNAME = 'STARG_FPS');

@@ -71,6 +71,10 @@ Public Class UpdateTests
             "UNION ALL SELECT COUNT(*) FROM rterng WHERE CRNAME = 'CH_ERODM12' UNION ALL SELECT COUNT(*) FROM mgtoprng WHERE CRNAME = 'IRR_NOA' " &
             "UNION ALL SELECT COUNT(*) FROM resrng WHERE CRNAME = 'STARG_FPS' UNION ALL SELECT COUNT(*) FROM pndrng WHERE CRNAME = 'PND_D50' " &
             "UNION ALL SELECT COUNT(*) FROM gwrng WHERE CRNAME = 'LAT_ORGP'", strParam))
+        ' The editors' range rows, with the update's, are those of the shipped parameter database.
+        Dim strRanges As String = String.Join(" UNION ALL ", {"bsn", "crop", "hru", "res", "wgn"}.Select(Function(t) "SELECT '" & t & " ' || " &
+            If(t = "hru", "HNAME", "CRNAME") & " FROM " & t & "rng")) & " ORDER BY 1"
+        Assert.Equal(Column(strRanges, IO.Path.Combine(TestDir, "Databases", "Parameters.mdb")), Column(strRanges, strParam))
         Assert.Equal("2,2,6,4", Column("SELECT COUNT(*) FROM septwq UNION ALL SELECT COUNT(*) FROM septwqdefault UNION ALL " &
             "SELECT COUNT(*) FROM septwqrng UNION ALL SELECT COUNT(*) FROM seprng", strParam))
         Assert.NotNull(Query("SELECT * FROM opsrng", strParam))
