@@ -44,8 +44,7 @@ Public Class BsnEditTests
                  Dim frm As frmBsnEdit = OpenEditor()
                  TypeInto(frm.txtBC1_BSN, "0.1")
                  Assert.Empty(Messages)
-                 frm.txtESCO.Text = "1.5"
-                 LeaveControl(frm.txtESCO)
+                 TypeInto(frm.txtESCO, "1.5")
                  Assert.Equal("ESCO should be >= 0 and <= 1", Messages.Last())
                  Assert.Equal("0.95", frm.txtESCO.Text)
              End Sub)
@@ -56,10 +55,8 @@ Public Class BsnEditTests
         OpenSampleProject()
         OnUi(Sub()
                  Dim frm As frmBsnEdit = OpenEditor()
-                 frm.txtPRF.Text = "5"
-                 LeaveControl(frm.txtPRF)
-                 frm.txtDEPIMP_BSN.Text = "-1"
-                 LeaveControl(frm.txtDEPIMP_BSN)
+                 TypeInto(frm.txtPRF, "5")
+                 TypeInto(frm.txtDEPIMP_BSN, "-1")
                  Assert.Equal({"PRF should be >= 0 and <= 2", "DEPIMP_BSN should be >= 0 and <= 6000"}, Messages)
                  Assert.Equal("1", frm.txtPRF.Text)
                  Assert.Equal("6000", frm.txtDEPIMP_BSN.Text)

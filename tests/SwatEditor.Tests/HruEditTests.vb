@@ -13,8 +13,7 @@ Public Class HruEditTests
     Private Sub EditAndSave(ByVal frm As frmHruEdit, ByVal txt As TextBox, ByVal strValue As String, ByVal chkScope As CheckBox, Optional ByVal bolExtendAll As Boolean = False)
         OnUi(Sub()
                  frm.cmdEdit.PerformClick()
-                 txt.Text = strValue
-                 LeaveControl(txt)
+                 TypeInto(txt, strValue)
                  chkScope.CheckState = CheckState.Checked
                  frm.chkExtendAll.Checked = bolExtendAll
                  frm.cmdSave.PerformClick()
@@ -46,10 +45,8 @@ Public Class HruEditTests
     Public Sub AValueOutOfRangeIsRefused()
         Dim frm As frmHruEdit = OpenHru()
         OnUi(Sub()
-                 frm.txtESCO.Text = "1.5"
-                 LeaveControl(frm.txtESCO)
-                 frm.txtHRU_FR.Text = "2"
-                 LeaveControl(frm.txtHRU_FR)
+                 TypeInto(frm.txtESCO, "1.5")
+                 TypeInto(frm.txtHRU_FR, "2")
              End Sub)
         Assert.Equal("0.95", frm.txtESCO.Text)
         Assert.Equal("0.4", frm.txtHRU_FR.Text)

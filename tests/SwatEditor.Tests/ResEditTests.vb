@@ -103,13 +103,10 @@ Public Class ResEditTests
         OnUi(Sub()
                  Dim frm = OpenRes(2)
                  frm.cmdEdit.PerformClick()
-                 frm.txtWURTNF.Text = "5"
-                 LeaveControl(frm.txtWURTNF)
+                 TypeInto(frm.txtWURTNF, "5")
                  Assert.Equal("0", frm.txtWURTNF.Text)
-                 frm.txtOFLOWMN_FPS.Text = "0.5"
-                 LeaveControl(frm.txtOFLOWMN_FPS)
-                 frm.txtEVRSV.Text = "1.5"
-                 LeaveControl(frm.txtEVRSV)
+                 TypeInto(frm.txtOFLOWMN_FPS, "0.5")
+                 TypeInto(frm.txtEVRSV, "1.5")
                  Assert.Equal("0.6", frm.txtEVRSV.Text)
                  frm.cmdSave.PerformClick()
              End Sub)

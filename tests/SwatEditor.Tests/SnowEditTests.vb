@@ -37,8 +37,7 @@ Public Class SnowEditTests
                  Dim frm As frmSnowEdit = OpenSnow("1")
                  frm.cmdEdit.PerformClick()
                  Assert.False(frm.txtSMFMX5.ReadOnly)
-                 frm.txtSMFMX5.Text = "6"
-                 LeaveControl(frm.txtSMFMX5)
+                 TypeInto(frm.txtSMFMX5, "6")
                  frm.cmdSave.PerformClick()
                  Assert.Equal(4.5, Value("SMFMX5", 1))
                  frm.cmdExit.PerformClick()
@@ -54,8 +53,7 @@ Public Class SnowEditTests
         OnUi(Sub()
                  Dim frm As frmSnowEdit = OpenSnow("1")
                  frm.cmdEdit.PerformClick()
-                 frm.txtTIMP3.Text = "5"
-                 LeaveControl(frm.txtTIMP3)
+                 TypeInto(frm.txtTIMP3, "5")
                  Assert.Equal("1", frm.txtTIMP3.Text)
              End Sub)
         Assert.Equal({"TIMP should be >= 0.01 and <= 1"}, Messages)
@@ -84,8 +82,7 @@ Public Class SnowEditTests
                      frm.lstSubbasins.SetSelected(frm.lstSubbasins.FindStringExact("2"), True)
                  End If
                  frm.chkExtendAll.Checked = bolExtendAll
-                 frm.txtSMTMP2.Text = "1.5"
-                 LeaveControl(frm.txtSMTMP2)
+                 TypeInto(frm.txtSMTMP2, "1.5")
                  frm.cmdSave.PerformClick()
                  frm.Close()
              End Sub)

@@ -46,19 +46,16 @@ Public Class WgnEditTests
                  LeaveControl(frm.txtJan)
                  Assert.Empty(Messages)
                  frm.cboWeather.Text = "PR_W1"
-                 frm.txtJan.Text = "0.99"
-                 LeaveControl(frm.txtJan)
+                 TypeInto(frm.txtJan, "0.99")
                  Pump()
                  Assert.Equal(CStr(Wgn("PR_W1_1", 1)), frm.txtJan.Text)
                  Assert.Equal("PR_W1 range is: Min 0.0 Max 0.95", Messages.Last())
                  frm.cboWeather.Text = "PCPSTD"
-                 frm.txtJul.Text = "100"
-                 LeaveControl(frm.txtJul)
+                 TypeInto(frm.txtJul, "100")
                  Pump()
                  Assert.Equal(CStr(Wgn("PCPSTD7", 1)), frm.txtJul.Text)
                  Assert.Equal("PCPSTD range is: Min 0.0 Max 50.0", Messages.Last())
-                 frm.txtMar.Text = "abc"
-                 LeaveControl(frm.txtMar)
+                 TypeInto(frm.txtMar, "abc")
                  Pump()
                  Assert.Equal(CStr(Wgn("PCPSTD3", 1)), frm.txtMar.Text)
                  Assert.Equal("Item must contain a numeric value.", Messages.Last())
@@ -71,8 +68,7 @@ Public Class WgnEditTests
         OnUi(Sub()
                  Dim frm As frmWgnEdit = OpenEditor("1")
                  frm.cmdEdit.PerformClick()
-                 frm.txtWLATITUDE.Text = "95"
-                 LeaveControl(frm.txtWLATITUDE)
+                 TypeInto(frm.txtWLATITUDE, "95")
                  Pump()
                  Assert.Equal(CStr(Wgn("WLATITUDE", 1)), frm.txtWLATITUDE.Text)
                  Assert.Equal("WLATITUDE should be >= -90 and <= 90", Messages.Last())
