@@ -238,7 +238,7 @@ Partial Public Class frmBsnEdit
             End If
         Next i
         ' Column 55 holds the selected irrigation pesticide number. A value of 0 or less leaves
-        ' the selection as it is.
+        ' nothing selected.
         If tbBsn.Rows(0).Item(55) > 0 Then
             pestFill = tbPest.Select("IPNUM = " & tbBsn.Rows(0).Item(55))
             cboIRTPEST.SelectedItem = pestFill(0).Item("PESTNAME")
