@@ -316,7 +316,7 @@ Partial Public Class frmBsnEdit
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt
 	End Sub
-	Private Sub txtCNCOEF_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtCNCOEF.Leave
+	Private Sub txtCNCOEF_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtCNCOEF.Leave, txtCN_FROZ.Leave
 		Dim txt As Windows.Forms.TextBox = eventSender
 		Call InpuValidation_Leave(txt, htMax, htMin, tbBsn, "")
 		eventSender = txt

@@ -47,6 +47,9 @@ Public Class BsnEditTests
                  TypeInto(frm.txtESCO, "1.5")
                  Assert.Equal("ESCO should be >= 0 and <= 1", Messages.Last())
                  Assert.Equal("0.95", frm.txtESCO.Text)
+                 TypeInto(frm.txtCN_FROZ, "")
+                 Assert.Equal("You must eneter a value for this parameter.", Messages.Last())
+                 Assert.Equal("0.000862", frm.txtCN_FROZ.Text)
              End Sub)
     End Sub
 
