@@ -120,6 +120,7 @@ Partial Public Class frmCropEdit
         Me.ContextMenu1.MenuItems.Add(m_HelpItem)
 		AddHandler m_HelpItem.Click, New EventHandler(AddressOf m_HelpItem_Click)
 
+        cnSwatParam.Close()
         cnSwatParam = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + m_wsnSwatGDB)
         cnSwatParam.Open()
         ' Rows come back sorted by CROPNAME and are added to the list box in row order, so list
