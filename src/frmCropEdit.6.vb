@@ -204,7 +204,7 @@ Partial Public Class frmCropEdit
         Dim ICrop As Integer
         Dim i As Integer
 
-        Dim strm As System.IO.StreamReader
+        Dim strm As System.IO.StreamReader = Nothing
         Dim FileName As String
         Dim strInLine As String
         Dim strArray() As String
@@ -219,6 +219,7 @@ Partial Public Class frmCropEdit
         ' insert.
         Sqlcommand = New OleDbCommand(InsertString, Connection)
         Connection.Open()
+        Try
 
         FileName = "C:\Data\SWAT\ArcSWATTests\plant.dat"
         strm = New StreamReader(FileName)
@@ -279,7 +280,10 @@ Partial Public Class frmCropEdit
             strInLine = strm.ReadLine
         Loop
 
-        Connection.Close()
+        Finally
+            If strm IsNot Nothing Then strm.Close()
+            Connection.Close()
+        End Try
 
     End Sub
 
