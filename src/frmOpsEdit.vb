@@ -67,9 +67,12 @@ Partial Public Class frmOpsEdit
          rsData = cmdSwat.ExecuteReader
          ' If no HRU matches the four selections, Read returns False and the Item call throws. The
          ' message box then shows, and the bindings and grid setup are skipped.
-         rsData.Read()
-         valHru = rsData.Item("HRU")
-         rsData.Close()
+         Try
+            rsData.Read()
+            valHru = rsData.Item("HRU")
+         Finally
+            rsData.Close()
+         End Try
 
          strSql = "Select IYR from CIO;"
          cmdSwat = New OleDbCommand(strSql, EditorGlobals.cnSwatInput)
