@@ -355,10 +355,10 @@ Partial Public Class frmWgnEdit
                         ' therefore be added in the same order as their "?" in strChange.
                         execCmd.Parameters.AddWithValue("p" & ctrVal, ArrayParam(i - 2, 1))
                     Else
-                        ' Numeric columns are parsed with the invariant culture, so a decimal
-                        ' point is required. Text that cannot be parsed throws here, before
-                        ' anything is written.
-                        execCmd.Parameters.AddWithValue("p" & ctrVal, Double.Parse(ArrayParam(i - 2, 1), CultureInfo.InvariantCulture))
+                        ' Numeric columns are parsed with the current culture, the same culture
+                        ' the values were loaded as text with. Text that cannot be parsed throws
+                        ' here, before anything is written.
+                        execCmd.Parameters.AddWithValue("p" & ctrVal, Double.Parse(ArrayParam(i - 2, 1), CultureInfo.CurrentCulture))
                     End If
                 End If
             Next
@@ -397,7 +397,7 @@ Partial Public Class frmWgnEdit
                 If tbWgn.Columns(i).DataType.ToString = "System.String" Then
                     execCmd.Parameters.AddWithValue("p" & ctrVal, ArrayParam(i - 2, 1))
                 Else
-                    execCmd.Parameters.AddWithValue("p" & ctrVal, Double.Parse(ArrayParam(i - 2, 1), CultureInfo.InvariantCulture))
+                    execCmd.Parameters.AddWithValue("p" & ctrVal, Double.Parse(ArrayParam(i - 2, 1), CultureInfo.CurrentCulture))
                 End If
             Next
 
@@ -411,6 +411,11 @@ Partial Public Class frmWgnEdit
                 whereStr = strSQLSubWhere
                 execString = "UPDATE Wgn SET " & strChange & whereStr & ";"
             End If
+        End If
+
+        If execString = "" Then
+            MsgBox("Please select the subbasins to update.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "ArcSWAT")
+            Exit Sub
         End If
 
         'Update table values

@@ -109,6 +109,41 @@ Public Class WgnEditTests
     End Sub
 
     <Fact>
+    Public Sub SaveWithNoSubbasinsChosenSaysSo()
+        OpenSampleProject()
+        OnUi(Sub()
+                 Dim frm As frmWgnEdit = OpenEditor("1")
+                 frm.cmdEdit.PerformClick()
+                 frm.chkCurrentSub.Checked = False
+                 frm.txtJan.Text = "11.5"
+                 frm.cmdSave.PerformClick()
+                 Pump()
+             End Sub)
+        Assert.Equal("Please select the subbasins to update.", Messages.Last())
+        Assert.NotEqual(11.5, Wgn("TMPMX1", 1))
+    End Sub
+
+    <Fact>
+    Public Sub SaveUnderADecimalCommaCultureKeepsTheValues()
+        OpenSampleProject()
+        Dim before() As Object = Query("SELECT * FROM wgn WHERE SUBBASIN = 1").Rows(0).ItemArray
+        OnUi(Sub()
+                 Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                 Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+                 Try
+                     Dim frm As frmWgnEdit = OpenEditor("1")
+                     frm.cmdEdit.PerformClick()
+                     frm.chkExtendAll.Checked = True
+                     frm.cmdSave.PerformClick()
+                     Pump()
+                 Finally
+                     Threading.Thread.CurrentThread.CurrentCulture = culture
+                 End Try
+             End Sub)
+        Assert.Equal(before, Query("SELECT * FROM wgn WHERE SUBBASIN = 1").Rows(0).ItemArray)
+    End Sub
+
+    <Fact>
     Public Sub SaveToAllSubbasinsWritesOnlyTheEditedValues()
         OpenSampleProject()
         OnUi(Sub()
