@@ -311,9 +311,10 @@ ErrHandler:
         Dim cnn As Connection = New ConnectionClass()
         Dim cat As Catalog = New CatalogClass()
 
-        ' The shared cnSwatInput stays closed while the second connection deletes the table. An
-        ' exception before the reopen at the end leaves it closed.
+        ' The shared cnSwatInput stays closed while the second connection deletes the table. It is
+        ' reopened at the end even when an exception occurs, and the exception is then passed on.
         cnSwatInput.Close()
+        On Error GoTo ReopenInput
 
         cnn.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDatabase, "", "", -1)
         cat.ActiveConnection = cnn
@@ -322,9 +323,13 @@ ErrHandler:
         ' not there does nothing.
         On Error Resume Next
         cat.Tables.Delete(strTableName)
-        On Error GoTo 0
+        On Error GoTo ReopenInput
         cnn.Close()
+ReopenInput:
+        Dim openError As Exception = Err.GetException()
+        On Error GoTo 0
         cnSwatInput.Open()
+        If openError IsNot Nothing Then Throw openError
     End Sub
 
     ''' <summary>
@@ -531,10 +536,12 @@ ExitSub:
             .Properties("Jet OLEDB:Remote Table Name").Value = strLinkTbl
         End With
 
-        ' Errors from Append are ignored, so the caller cannot tell whether the link was created.
+        ' Errors from Append are passed on to the caller.
         On Error Resume Next
         cat.Tables.Append(tbl)
+        Dim appendError As Exception = Err.GetException()
         On Error GoTo 0
+        If appendError IsNot Nothing Then Throw appendError
 
         cat = Nothing
 
