@@ -6,6 +6,7 @@ Imports System.Data.OleDb
 Imports Microsoft.Win32
 Imports System.Data.SqlClient
 Imports System.IO
+Imports System.Globalization
 
 Partial Module mPrintInputFiles2005
     ''' <summary>
@@ -69,11 +70,12 @@ Partial Module mPrintInputFiles2005
                 End If
                 PrintLine(1, Space & Left(TempArcVar, 4) & VB.Space(4) & "| IRES2 : Ending month of mid-year nutrient settling period")
 
-                ' FormatNumber rounds to 3 decimals and can add digit-group separators. The text
-                ' is cut to its first 8 characters and right-aligned in the same 16-character
-                ' column. For example, 1.5 becomes "1.500", printed after 11 spaces. Text longer
-                ' than 8 characters, such as "12,345.678", is printed as "12,345.6".
-                TempArcVar = FormatNumber(aRow.Item(70), 3)
+                ' FormatLwqValue rounds to 3 decimals with a period and no digit-group separators,
+                ' and uses fewer decimals when the text would exceed 8 characters. The text is cut
+                ' to its first 8 characters and right-aligned in the same 16-character column. For
+                ' example, 1.5 becomes "1.500", printed after 11 spaces, and 12345.678 becomes
+                ' "12345.68".
+                TempArcVar = FormatLwqValue(aRow.Item(70))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -83,7 +85,7 @@ Partial Module mPrintInputFiles2005
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & _
                 "| PSETLR1 : Phosphorus settling rate in reservoir for months IRES1 through IRES2 [m/year]")
 
-                TempArcVar = FormatNumber(aRow.Item(71), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(71))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -93,7 +95,7 @@ Partial Module mPrintInputFiles2005
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & _
                 "| PSETLR2 : Phosphorus settling rate in reservoir for months other than IRES1-IRES2 [m/year]")
 
-                TempArcVar = FormatNumber(aRow.Item(72), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(72))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -103,7 +105,7 @@ Partial Module mPrintInputFiles2005
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & _
                 "| NSETLR1 : Nitrogen settling rate in reservoir for months IRES1 through IRES2 [m/year]")
 
-                TempArcVar = FormatNumber(aRow.Item(73), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(73))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -113,7 +115,7 @@ Partial Module mPrintInputFiles2005
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & _
                  "| NSETLR2 : Nitrogen settling rate in reservoir for months other than IRES1-IRES2 [m/year]")
 
-                TempArcVar = FormatNumber(aRow.Item(74), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(74))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -122,7 +124,7 @@ Partial Module mPrintInputFiles2005
                 End If
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & "| CHLAR : Chlorophyll a production coefficient for reservoir")
 
-                TempArcVar = FormatNumber(aRow.Item(75), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(75))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -131,7 +133,7 @@ Partial Module mPrintInputFiles2005
                 End If
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & "| SECCIR : Water clarity coefficient for the reservoir")
 
-                TempArcVar = FormatNumber(aRow.Item(76), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(76))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -140,7 +142,7 @@ Partial Module mPrintInputFiles2005
                 End If
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & "| RES_ORGP : Initial concentration of organic P in reservoir [mg P/l]")
 
-                TempArcVar = FormatNumber(aRow.Item(77), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(77))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -149,7 +151,7 @@ Partial Module mPrintInputFiles2005
                 End If
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & "| RES_SOLP : Initial concentration of soluble P in reservoir [mg P/l] ")
 
-                TempArcVar = FormatNumber(aRow.Item(78), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(78))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -158,7 +160,7 @@ Partial Module mPrintInputFiles2005
                 End If
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & "| RES_ORGN : Initial concentration of organic N in reservoir [mg N/l]")
 
-                TempArcVar = FormatNumber(aRow.Item(79), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(79))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -167,7 +169,7 @@ Partial Module mPrintInputFiles2005
                 End If
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & "| RES_NO3 : Initial concentration of NO3-N in reservoir [mg N/L]")
 
-                TempArcVar = FormatNumber(aRow.Item(80), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(80))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -176,7 +178,7 @@ Partial Module mPrintInputFiles2005
                 End If
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & "| RES_NH3 : Initial concentration of NH3-N in reservoir [mg N/l]")
 
-                TempArcVar = FormatNumber(aRow.Item(81), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(81))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -190,7 +192,7 @@ Partial Module mPrintInputFiles2005
                 ' pesticide lines.
                 PrintLine(1, "Pesticide information:")
 
-                TempArcVar = FormatNumber(aRow.Item(82), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(82))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -199,7 +201,7 @@ Partial Module mPrintInputFiles2005
                 End If
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & "| LKPST_CONC : Initial pesticide concentration in the lake water for the first pesticide listed in file.cio. While up to ten pesticides may be applied in a SWAT simulation, only one pesticide (the first one listed in the file.cio) is routed through the reach. (mg/m3)")
 
-                TempArcVar = FormatNumber(aRow.Item(83), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(83))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -208,7 +210,7 @@ Partial Module mPrintInputFiles2005
                 End If
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & "| LKPST_REA : Reaction coefficient of the pesticide in lake water [day-1]")
 
-                TempArcVar = FormatNumber(aRow.Item(84), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(84))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -217,7 +219,7 @@ Partial Module mPrintInputFiles2005
                 End If
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & "| LKPST_VOL : Volatilization coefficient of the pesticide from the lake water [m/day]")
 
-                TempArcVar = FormatNumber(aRow.Item(85), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(85))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -226,7 +228,7 @@ Partial Module mPrintInputFiles2005
                 End If
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & "| LKPST_KOC : Partition coefficient [m3/day]")
 
-                TempArcVar = FormatNumber(aRow.Item(86), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(86))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -235,7 +237,7 @@ Partial Module mPrintInputFiles2005
                 End If
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & "| LKPST_STL : Settling velocity of pesticide sorbed to sediment [m/day]")
 
-                TempArcVar = FormatNumber(aRow.Item(87), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(87))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -247,7 +249,7 @@ Partial Module mPrintInputFiles2005
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & _
                 "| LKPST_RSP : Resuspension velocity of pesticide sorbed to sediment [m/day]")
 
-                TempArcVar = FormatNumber(aRow.Item(88), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(88))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -256,7 +258,7 @@ Partial Module mPrintInputFiles2005
                 End If
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & "| LKPST_MIX : Mixing velocity [m/day]")
 
-                TempArcVar = FormatNumber(aRow.Item(89), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(89))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -265,7 +267,7 @@ Partial Module mPrintInputFiles2005
                 End If
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & "| LKPST_CONC : Initial pesticide concentration in the lake bottom sediments [mg/m3]")
 
-                TempArcVar = FormatNumber(aRow.Item(90), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(90))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -274,7 +276,7 @@ Partial Module mPrintInputFiles2005
                 End If
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & "| LKPST_REA : Reaction coefficient of pesticide in lake bottom sediment [day-1]")
 
-                TempArcVar = FormatNumber(aRow.Item(91), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(91))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -283,7 +285,7 @@ Partial Module mPrintInputFiles2005
                 End If
                 PrintLine(1, Space & Left(TempArcVar, 8) & VB.Space(4) & "| LKPST_BRY : Burial velocity of pesticide in lake bottom sediment [m/day]")
 
-                TempArcVar = FormatNumber(aRow.Item(92), 3)
+                TempArcVar = FormatLwqValue(aRow.Item(92))
                 spacenum = 16 - Len(Left(TempArcVar, 8))
                 If spacenum = 0 Then
                     Space = ""
@@ -307,4 +309,15 @@ Partial Module mPrintInputFiles2005
         End Try
 
     End Sub
+
+    Private Function FormatLwqValue(ByVal value As Object) As String
+        Dim number As Double = CDbl(value)
+        Dim decimals As Integer = 3
+        Dim text As String = number.ToString("F3", CultureInfo.InvariantCulture)
+        Do While text.Length > 8 AndAlso decimals > 0
+            decimals -= 1
+            text = number.ToString("F" & decimals, CultureInfo.InvariantCulture)
+        Loop
+        Return text
+    End Function
 End Module
