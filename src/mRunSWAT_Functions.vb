@@ -16,11 +16,12 @@ Module mRunSWAT_Functions
         Dim lastdate As Date = CDate(tbPet.Rows(tbPet.Rows.Count - 1).Item("Date"))
         fpath = EditorGlobals.m_wsnTextInOut & "\pet.pet"
         FileOpen(1, fpath, OpenMode.Output)
+        Try
         sTxt = "Potential EvapoTranspiration Input File pet.pet" & Space(10) & Date.Today & " ARCGIS-SWAT2003 - SWAT interface AV"
         PrintLine(1, sTxt)
         n = tbPet.Columns.Count
         mDate = theDates
-        iPcp = 0
+        iPcp = CInt(Math.Max(0, (theDates.Date - firstdate.Date).TotalDays))
         Do While mDate <= theDatef
             mVal = 0
             j = CShort(GetJulianDay(mDate))
@@ -51,7 +52,9 @@ Module mRunSWAT_Functions
             PrintLine(1, sTxt)
             mDate = mDate.AddDays(1)
         Loop
+        Finally
         FileClose(1)
+        End Try
 
     End Sub
 

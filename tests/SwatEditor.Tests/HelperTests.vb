@@ -37,6 +37,8 @@ Public Class HelperTests
         Assert.Equal("20030020001.500-099.000", lines(2))
         Assert.Equal("20030030012.2500003.000", lines(3))
         Assert.Equal("2003004-099.000-099.000", lines(4))
+        WritePET(#1/3/2003#, #1/3/2003#, tbPet)
+        Assert.Equal("20030030012.2500003.000", IO.File.ReadAllLines(IO.Path.Combine(strDir, "pet.pet"))(1))
     End Sub
 
     <Fact>
