@@ -1010,8 +1010,9 @@ ErrHand:
     End Sub
 
     Sub PrintAllDatabaseTables(ByRef m_wsnSwatGDB As String)
+        Dim cn1 As OleDbConnection = Nothing
         Try
-            Dim cn1 As OleDbConnection = New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & m_wsnSwatGDB)
+            cn1 = New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & m_wsnSwatGDB)
             cn1.Open()
 
             ''''''''''''''''''''''''''''''''''''''''''''
@@ -1079,6 +1080,8 @@ ErrHand:
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, "ArcSWAT")
+        Finally
+            If Not cn1 Is Nothing Then cn1.Dispose()
         End Try
     End Sub
 
