@@ -46,6 +46,7 @@ Partial Public Module mWriteInputFiles
             ' before the next row opens it again. Output mode replaces any existing file of the
             ' same name.
             FileOpen(1, outName, OpenMode.Output)
+            Try
 
             ' Today.ToString formats the date using the current culture, so the header text
             ' differs between machines. The header is free text, and the values below are
@@ -90,64 +91,64 @@ Partial Public Module mWriteInputFiles
             End If
             PrintLine(1, lblanks & Left(CStr(rowResults(4)), 8) & Space(4) & "| RES_ESA : Reservoir surface area when the reservoir is filled to the  emergency spillway [ha]")
 
-            ' FormatNumber rounds to one decimal and adds digit grouping for the current culture,
-            ' so 12345.67 becomes "12,345.7" (8 characters). Longer strings are cut from the right
+            ' From here on, values are rounded to one decimal with no digit grouping and a point as
+            ' decimal separator, so 12345.67 becomes "12345.7". Longer strings are cut from the right
             ' by Left.
-            k = Len(Left(CStr(FormatNumber((rowResults(5)), 1)), 8))
+            k = Len(Left(CDbl(rowResults(5)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 8))
             lentemp = 16 - k
             If lentemp = 0 Then
                 lblanks = ""
             Else
                 lblanks = Space(lentemp)
             End If
-            PrintLine(1, lblanks & Left(CStr(FormatNumber(rowResults(5), 1)), 8) & Space(4) & "| RES_EVOL : Volume of water needed to fill the reservoir to the emergency spillway (104 m3)")
+            PrintLine(1, lblanks & Left(CDbl(rowResults(5)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 8) & Space(4) & "| RES_EVOL : Volume of water needed to fill the reservoir to the emergency spillway (104 m3)")
 
-            k = Len(Left(CStr(FormatNumber((rowResults(6)), 1)), 8))
+            k = Len(Left(CDbl(rowResults(6)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 8))
             lentemp = 16 - k
             If lentemp = 0 Then
                 lblanks = ""
             Else
                 lblanks = Space(lentemp)
             End If
-            PrintLine(1, lblanks & Left(CStr(FormatNumber(rowResults(6), 1)), 8) & Space(4) & "| RES_PSA : Reservoir surface area when the reservoir is filled to the principal spillway [ha]")
+            PrintLine(1, lblanks & Left(CDbl(rowResults(6)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 8) & Space(4) & "| RES_PSA : Reservoir surface area when the reservoir is filled to the principal spillway [ha]")
 
-            k = Len(Left(CStr(FormatNumber(rowResults(7), 1)), 8))
+            k = Len(Left(CDbl(rowResults(7)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 8))
             lentemp = 16 - k
             If lentemp = 0 Then
                 lblanks = ""
             Else
                 lblanks = Space(lentemp)
             End If
-            PrintLine(1, lblanks & Left(CStr(FormatNumber(rowResults(7), 1)), 8) & Space(4) & "| RES_PVOL : Volume of water needed to fill the reservoir to the principal spillway [104 m3]")
+            PrintLine(1, lblanks & Left(CDbl(rowResults(7)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 8) & Space(4) & "| RES_PVOL : Volume of water needed to fill the reservoir to the principal spillway [104 m3]")
 
-            k = Len(Left(CStr(FormatNumber(rowResults(8), 1)), 8))
+            k = Len(Left(CDbl(rowResults(8)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 8))
             lentemp = 16 - k
             If lentemp = 0 Then
                 lblanks = ""
             Else
                 lblanks = Space(lentemp)
             End If
-            PrintLine(1, lblanks & Left(CStr(FormatNumber(rowResults(8), 1)), 8) & Space(4) & "| RES_VOL : Initial reservoir volume [104 m3]")
+            PrintLine(1, lblanks & Left(CDbl(rowResults(8)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 8) & Space(4) & "| RES_VOL : Initial reservoir volume [104 m3]")
 
-            k = Len(Left(CStr(FormatNumber(rowResults(9), 1)), 8))
+            k = Len(Left(CDbl(rowResults(9)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 8))
             lentemp = 16 - k
             If lentemp = 0 Then
                 lblanks = ""
             Else
                 lblanks = Space(lentemp)
             End If
-            PrintLine(1, lblanks & Left(CStr(FormatNumber(rowResults(9), 1)), 8) & Space(4) & "| RES_SED : Initial sediment concentration in the reservoir [mg/l]")
+            PrintLine(1, lblanks & Left(CDbl(rowResults(9)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 8) & Space(4) & "| RES_SED : Initial sediment concentration in the reservoir [mg/l]")
 
-            k = Len(Left(CStr(FormatNumber(rowResults(10), 1)), 8))
+            k = Len(Left(CDbl(rowResults(10)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 8))
             lentemp = 16 - k
             If lentemp = 0 Then
                 lblanks = ""
             Else
                 lblanks = Space(lentemp)
             End If
-            PrintLine(1, lblanks & Left(CStr(FormatNumber(rowResults(10), 1)), 8) & Space(4) & "| RES_NSED : Normal sediment concentration in the reservoir [mg/l]")
+            PrintLine(1, lblanks & Left(CDbl(rowResults(10)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 8) & Space(4) & "| RES_NSED : Normal sediment concentration in the reservoir [mg/l]")
 
-            k = Len(Left(CStr(FormatNumber((rowResults(93)), 1)), 8))
+            k = Len(Left(CDbl(rowResults(93)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 8))
             lentemp = 16 - k
             If lentemp = 0 Then
                 lblanks = ""
@@ -156,26 +157,26 @@ Partial Public Module mWriteInputFiles
             End If
             ' RES_D50 comes from column 93, outside the run of columns used for the neighbouring
             ' values, but in the file it must stay between RES_NSED and RES_K.
-            PrintLine(1, lblanks & Left(CStr(FormatNumber((rowResults(93)), 1)), 8) & Space(4) & "| RES_D50 : Median particle diameter of sediment [um]")
+            PrintLine(1, lblanks & Left(CDbl(rowResults(93)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 8) & Space(4) & "| RES_D50 : Median particle diameter of sediment [um]")
 
-            k = Len(Left(CStr(FormatNumber((rowResults(11)), 1)), 8))
+            k = Len(Left(CDbl(rowResults(11)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 8))
             lentemp = 16 - k
             If lentemp = 0 Then
                 lblanks = ""
             Else
                 lblanks = Space(lentemp)
             End If
-            PrintLine(1, lblanks & Left(CStr(FormatNumber((rowResults(11)), 1)), 8) & Space(4) & "| RES_K : Hydraulic conductivity of the reservoir bottom [mm/hr]")
+            PrintLine(1, lblanks & Left(CDbl(rowResults(11)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 8) & Space(4) & "| RES_K : Hydraulic conductivity of the reservoir bottom [mm/hr]")
 
 
-            k = Len(Left(CStr(FormatNumber((rowResults(12)), 1)), 4))
+            k = Len(Left(CDbl(rowResults(12)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 4))
             lentemp = 16 - k
             If lentemp = 0 Then
                 lblanks = ""
             Else
                 lblanks = Space(lentemp)
             End If
-            PrintLine(1, lblanks & Left(CStr(FormatNumber((rowResults(12)), 1)), 8) & Space(4) & "| IRESCO : Outflow simulation code")
+            PrintLine(1, lblanks & Left(CDbl(rowResults(12)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 8) & Space(4) & "| IRESCO : Outflow simulation code")
 
             PrintLine(1, "OFLOWMX: maximum daily outflow for January - June [m3/s]")
 
@@ -185,14 +186,14 @@ Partial Public Module mWriteInputFiles
             ' in all. The values come from consecutive table columns, so the table's column order
             ' must keep January to June and July to December adjacent.
             For col = 13 To 13 + 5 ' Loop over columns
-                k = Len(Left(CStr(FormatNumber((rowResults(col)), 1)), 10))
+                k = Len(Left(CDbl(rowResults(col)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 10))
                 lentemp = 10 - k
                 If lentemp = 0 Then
                     lblanks = ""
                 Else
                     lblanks = Space(lentemp)
                 End If
-                lineText = lineText & lblanks & Left(CStr(FormatNumber((rowResults(col)), 1)), 10)
+                lineText = lineText & lblanks & Left(CDbl(rowResults(col)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 10)
             Next col
             ' Each half-year line of values must follow its own title line, and this order must
             ' not change.
@@ -202,14 +203,14 @@ Partial Public Module mWriteInputFiles
             'Write the OFLOWMX's and OFLOWMN's
             lineText = ""
             For col = 19 To 19 + 5 ' Loop over columns
-                k = Len(Left(CStr(FormatNumber((rowResults(col)), 1)), 10))
+                k = Len(Left(CDbl(rowResults(col)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 10))
                 lentemp = 10 - k
                 If lentemp = 0 Then
                     lblanks = ""
                 Else
                     lblanks = Space(lentemp)
                 End If
-                lineText = lineText & lblanks & Left(CStr(FormatNumber((rowResults(col)), 1)), 10)
+                lineText = lineText & lblanks & Left(CDbl(rowResults(col)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 10)
             Next col
             PrintLine(1, lineText)
 
@@ -217,14 +218,14 @@ Partial Public Module mWriteInputFiles
             'Write the OFLOWMX's and OFLOWMN's
             lineText = ""
             For col = 25 To 25 + 5 ' Loop over columns
-                k = Len(Left(CStr(FormatNumber((rowResults(col)), 1)), 10))
+                k = Len(Left(CDbl(rowResults(col)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 10))
                 lentemp = 10 - k
                 If lentemp = 0 Then
                     lblanks = ""
                 Else
                     lblanks = Space(lentemp)
                 End If
-                lineText = lineText & lblanks & Left(CStr(FormatNumber((rowResults(col)), 1)), 10)
+                lineText = lineText & lblanks & Left(CDbl(rowResults(col)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 10)
             Next col
             PrintLine(1, lineText)
 
@@ -232,25 +233,25 @@ Partial Public Module mWriteInputFiles
             'Write the OFLOWMX's and OFLOWMN's
             lineText = ""
             For col = 31 To 31 + 5 ' Loop over columns
-                k = Len(Left(CStr(FormatNumber((rowResults(col)), 1)), 10))
+                k = Len(Left(CDbl(rowResults(col)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 10))
                 lentemp = 10 - k
                 If lentemp = 0 Then
                     lblanks = ""
                 Else
                     lblanks = Space(lentemp)
                 End If
-                lineText = lineText & lblanks & Left(CStr(FormatNumber((rowResults(col)), 1)), 10)
+                lineText = lineText & lblanks & Left(CDbl(rowResults(col)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 10)
             Next col
             PrintLine(1, lineText)
 
-            k = Len(Left(CStr(FormatNumber((rowResults(37)), 1)), 8))
+            k = Len(Left(CDbl(rowResults(37)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 8))
             lentemp = 16 - k
             If lentemp = 0 Then
                 lblanks = ""
             Else
                 lblanks = Space(lentemp)
             End If
-            PrintLine(1, lblanks & Left(CStr(FormatNumber((rowResults(37)), 1)), 8) & Space(4) & "| RES_RR : Average daily principal spillway release rate [m3/s]")
+            PrintLine(1, lblanks & Left(CDbl(rowResults(37)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 8) & Space(4) & "| RES_RR : Average daily principal spillway release rate [m3/s]")
 
             ' Under Option Strict Off, the cell is compared as a late-bound value. IRESCO 1 names
             ' a monthly outflow file, and any other code leaves three blanks here.
@@ -306,14 +307,14 @@ Partial Public Module mWriteInputFiles
             'Write the STARG's
             lineText = ""
             For col = 42 To 42 + 5 ' Loop over columns
-                k = Len(Left(CStr(FormatNumber((rowResults(col)), 1)), 10))
+                k = Len(Left(CDbl(rowResults(col)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 10))
                 lentemp = 10 - k
                 If lentemp = 0 Then
                     lblanks = ""
                 Else
                     lblanks = Space(lentemp)
                 End If
-                lineText = lineText & lblanks & Left(CStr(FormatNumber((rowResults(col)), 1)), 10)
+                lineText = lineText & lblanks & Left(CDbl(rowResults(col)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 10)
             Next col
             PrintLine(1, lineText)
             PrintLine(1, "STARG: target reservoir storage for July - December [10^4 m3]")
@@ -321,14 +322,14 @@ Partial Public Module mWriteInputFiles
             'Write the STARG's
             lineText = ""
             For col = 48 To 48 + 5 ' Loop over columns
-                k = Len(Left(CStr(FormatNumber((rowResults(col)), 1)), 10))
+                k = Len(Left(CDbl(rowResults(col)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 10))
                 lentemp = 10 - k
                 If lentemp = 0 Then
                     lblanks = ""
                 Else
                     lblanks = Space(lentemp)
                 End If
-                lineText = lineText & lblanks & Left(CStr(FormatNumber((rowResults(col)), 1)), 10)
+                lineText = lineText & lblanks & Left(CDbl(rowResults(col)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 10)
             Next col
             PrintLine(1, lineText)
             ' IRESCO 3 names a daily outflow file, and any other code writes three blanks. A row
@@ -351,28 +352,28 @@ Partial Public Module mWriteInputFiles
             lineText = ""
             ' WURESN takes columns 55 to 66, six per line.
             For col = 55 To 55 + 5 ' Loop over columns
-                k = Len(Left(CStr(FormatNumber((rowResults(col)), 1)), 10))
+                k = Len(Left(CDbl(rowResults(col)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 10))
                 lentemp = 10 - k
                 If lentemp = 0 Then
                     lblanks = ""
                 Else
                     lblanks = Space(lentemp)
                 End If
-                lineText = lineText & lblanks & Left(CStr(FormatNumber((rowResults(col)), 1)), 10)
+                lineText = lineText & lblanks & Left(CDbl(rowResults(col)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 10)
             Next col
             PrintLine(1, lineText)
             PrintLine(1, "WURESN: consumptive water use  for July - December [10^4 m3]")
             'Write the WURESN's
             lineText = ""
             For col = 61 To 61 + 5 ' Loop over columns
-                k = Len(Left(CStr(FormatNumber((rowResults(col)), 1)), 10))
+                k = Len(Left(CDbl(rowResults(col)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 10))
                 lentemp = 10 - k
                 If lentemp = 0 Then
                     lblanks = ""
                 Else
                     lblanks = Space(lentemp)
                 End If
-                lineText = lineText & lblanks & Left(CStr(FormatNumber((rowResults(col)), 1)), 10)
+                lineText = lineText & lblanks & Left(CDbl(rowResults(col)).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture), 10)
             Next col
             PrintLine(1, lineText)
             k = Len(Left(CStr(rowResults(67)), 8))
@@ -384,7 +385,7 @@ Partial Public Module mWriteInputFiles
             End If
             PrintLine(1, lblanks & Left(CStr(rowResults(67)), 8) & Space(4) & "| WURTNF : Fraction of water removed from the reservoir via WURESN that is returned and becomes flow out of reservoir [m3/m3]")
 
-            ' Columns 95 to 97 are written without FormatNumber, so their text is printed as CStr
+            ' Columns 95 to 97 are written without rounding, so their text is printed as CStr
             ' produces it, cut to 8 characters.
             k = Len(Left(CStr(rowResults(95)), 8))
             lentemp = 16 - k
@@ -415,7 +416,9 @@ Partial Public Module mWriteInputFiles
 
             ' The file must be closed before the next pass of the loop, because that pass opens
             ' file number 1 again.
-            FileClose(1) ' Close up Reservoir file
+            Finally
+                FileClose(1) ' Close up Reservoir file
+            End Try
         Next i
     End Sub
 
