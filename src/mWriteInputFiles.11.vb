@@ -26,6 +26,7 @@ Partial Public Module mWriteInputFiles
             ' File number 1 is used for every row. It must not be open elsewhere when this runs,
             ' and it stays open until FileClose below.
             FileOpen(1, resFliq, OpenMode.Output)
+            Try
             ' The date comes from Today.ToString, so its format follows the current culture.
             headerStr = "Reservoir water quality data:" & _
                         Space(10) & " .lwq file Subbasin " & _
@@ -55,12 +56,12 @@ Partial Public Module mWriteInputFiles
                         "Ending month of mid-year nutrient settling period"
             PrintLine(1, headerStr)
 
-            ' FormatNumber gives three decimals, with digit grouping from the current culture. The
+            ' FormatNumber gives three decimals, with no digit grouping. The
             ' result is cut to its first 8 characters and right-aligned in 16. For example, 0.05
-            ' becomes "0.050" with 11 leading spaces, and 12345.678 becomes "12,345.678", which is
-            ' cut to "12,345.6". From here on, every numeric line uses this same 3-decimal,
+            ' becomes "0.050" with 11 leading spaces, and 12345.678 becomes "12345.678", which is
+            ' cut to "12345.67". From here on, every numeric line uses this same 3-decimal,
             ' 8-character, 16-column pattern.
-            valueStr = FormatNumber(resRow(70), 3)
+            valueStr = FormatNumber(resRow(70), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| PSETLR1 : " & _
@@ -68,7 +69,7 @@ Partial Public Module mWriteInputFiles
                         "[m/year]"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(71), 3)
+            valueStr = FormatNumber(resRow(71), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| PSETLR2 : " & _
@@ -76,7 +77,7 @@ Partial Public Module mWriteInputFiles
                         "[m/year]"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(72), 3)
+            valueStr = FormatNumber(resRow(72), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| NSETLR1 : " & _
@@ -84,7 +85,7 @@ Partial Public Module mWriteInputFiles
                         "[m/year]"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(73), 3)
+            valueStr = FormatNumber(resRow(73), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| NSETLR2 : " & _
@@ -92,56 +93,56 @@ Partial Public Module mWriteInputFiles
                         "[m/year]"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(74), 3)
+            valueStr = FormatNumber(resRow(74), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| CHLAR : " & _
                         "Chlorophyll a production coefficient for reservoir"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(75), 3)
+            valueStr = FormatNumber(resRow(75), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| SECCIR : " & _
                         "Water clarity coefficient for the reservoir"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(76), 3)
+            valueStr = FormatNumber(resRow(76), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| RES_ORGP : " & _
                         "Initial concentration of organic P in reservoir [mg P/l]"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(77), 3)
+            valueStr = FormatNumber(resRow(77), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| RES_SOLP : " & _
                         "Initial concentration of soluble P in reservoir [mg P/l] "
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(78), 3)
+            valueStr = FormatNumber(resRow(78), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| RES_ORGN : " & _
                         "Initial concentration of organic N in reservoir [mg N/l]"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(79), 3)
+            valueStr = FormatNumber(resRow(79), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| RES_NO3 : " & _
                         "Initial concentration of NO3-N in reservoir [mg N/L]"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(80), 3)
+            valueStr = FormatNumber(resRow(80), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| RES_NH3 : " & _
                         "Initial concentration of NH3-N in reservoir [mg N/l]"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(81), 3)
+            valueStr = FormatNumber(resRow(81), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| RES_NO2 : " & _
@@ -152,7 +153,7 @@ Partial Public Module mWriteInputFiles
             headerStr = "Pesticide information:"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(82), 3)
+            valueStr = FormatNumber(resRow(82), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| LKPST_CONC : " & _
@@ -162,49 +163,49 @@ Partial Public Module mWriteInputFiles
                         "file.cio) is routed through the reach. (mg/m3)"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(83), 3)
+            valueStr = FormatNumber(resRow(83), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| LKPST_REA : " & _
                         "Reaction coefficient of the pesticide in lake water [day-1]"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(84), 3)
+            valueStr = FormatNumber(resRow(84), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| LKPST_VOL : " & _
                         "Volatilization coefficient of the pesticide from the lake water [m/day]"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(85), 3)
+            valueStr = FormatNumber(resRow(85), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| LKPST_KOC : " & _
                         "Partition coefficient [m3/day]"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(86), 3)
+            valueStr = FormatNumber(resRow(86), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| LKPST_STL : " & _
                         "Settling velocity of pesticide sorbed to sediment [m/day]"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(87), 3)
+            valueStr = FormatNumber(resRow(87), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| LKPST_RSP : " & _
                         "Resuspension velocity of pesticide sorbed to sediment [m/day]"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(88), 3)
+            valueStr = FormatNumber(resRow(88), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| LKPST_MIX : " & _
                         "Mixing velocity [m/day]"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(89), 3)
+            valueStr = FormatNumber(resRow(89), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             ' The second pesticide block reuses the LKPST_CONC and LKPST_REA labels for sediment
@@ -214,30 +215,32 @@ Partial Public Module mWriteInputFiles
                         "Initial pesticide concentration in the lake bottom sediments [mg/m3]"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(90), 3)
+            valueStr = FormatNumber(resRow(90), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| LKPST_REA : " & _
                         "Reaction coefficient of pesticide in lake bottom sediment [day-1]"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(91), 3)
+            valueStr = FormatNumber(resRow(91), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| LKPST_BRY : " & _
                         "Burial velocity of pesticide in lake bottom sediment [m/day]"
             PrintLine(1, headerStr)
 
-            valueStr = FormatNumber(resRow(92), 3)
+            valueStr = FormatNumber(resRow(92), 3, , , TriState.False)
             spcLen = 16 - Len(Left(valueStr, 8))
             If spcLen = 0 Then spcStr = "" Else spcStr = Space(spcLen)
             headerStr = spcStr & Left(valueStr, 8) & Space(4) & "| LKPST_ACT : " & _
                         "Depth of active sediment layer in lake [m]"
             PrintLine(1, headerStr)
 
+            Finally
             ' Closing here, before the next row, frees file number 1 to be opened again for the
             ' next file.
             FileClose(1)
+            End Try
         Next
     End Sub
 End Module
