@@ -64,7 +64,7 @@ Partial Public Module mWriteInputFiles
                     ' use.
                     FileOpen(1, strFileName, OpenMode.Output)
                     dt = Date.Today
-                    Dim ln As String = dt.ToString & " .dat file Constant Record Subbasin " & Str(nTyp) & " in ArcSWAT 2012.10_2.19 interface"
+                    Dim ln As String = dt.ToString & " .dat file Constant Record Subbasin " & Str(nSb) & " in ArcSWAT 2012.10_2.19 interface"
 
                     ' The title plus four blank lines make the column-name row the sixth line in
                     ' every file type.
@@ -122,7 +122,7 @@ Partial Public Module mWriteInputFiles
                     drts = tblTs.Select("FeatureID = " & nFeatureID & " AND TsDateTime >= '#" & theDates.ToString & "#' AND TsDateTime <= '#" & theDatef.ToString & "#'", "TsDateTime, TsTypeID")
                     FileOpen(1, strFileName, OpenMode.Output)
                     dt = Date.Today
-                    Dim ln As String = dt.ToString & " .dat file Annual Record Subbasin " & Str(nTyp) & " in ArcSWAT 2012.10_2.19 interface"
+                    Dim ln As String = dt.ToString & " .dat file Annual Record Subbasin " & Str(nSb) & " in ArcSWAT 2012.10_2.19 interface"
 
                     PrintLine(1, ln)
                     PrintLine(1, "")
@@ -183,7 +183,7 @@ Partial Public Module mWriteInputFiles
                     drts = tblTs.Select("FeatureID = " & nFeatureID & " AND TsDateTime >= '#" & theDates.ToString & "#' AND TsDateTime <= '#" & theDatef.ToString & "#'", "TsDateTime, TsTypeID")
                     FileOpen(1, strFileName, OpenMode.Output)
                     dt = Date.Today
-                    Dim ln As String = dt.ToString & " .dat file Monthly Record Subbasin " & Str(nTyp) & " in ArcSWAT 2012.10_2.19 interface"
+                    Dim ln As String = dt.ToString & " .dat file Monthly Record Subbasin " & Str(nSb) & " in ArcSWAT 2012.10_2.19 interface"
 
                     PrintLine(1, ln)
                     PrintLine(1, "")
@@ -242,7 +242,7 @@ Partial Public Module mWriteInputFiles
 
                     FileOpen(1, strFileName, OpenMode.Output)
                     dt = Date.Today
-                    Dim ln As String = dt.ToString & " .dat file Daily Record Subbasin " & Str(nTyp) & " ArcSWAT 2012.10_2.19 interface"
+                    Dim ln As String = dt.ToString & " .dat file Daily Record Subbasin " & Str(nSb) & " ArcSWAT 2012.10_2.19 interface"
 
                     PrintLine(1, ln)
                     PrintLine(1, "")
@@ -310,6 +310,7 @@ Partial Public Module mWriteInputFiles
         Exit Sub
 
 errHandler:
+        FileClose(1)
         MsgBox("error:" & Err.Description)
 
     End Sub
