@@ -56,7 +56,7 @@ Partial Public Module mWriteInputFiles
                     If rtyp = 3 Then
                         ' The records are sorted by date so that j walks through them in time
                         ' order.
-                        rows = dttheDats.Select("FeatureID = " & feaid & " AND TsDateTime >= '#" & theDates.ToString() & "#'" & " AND TsDateTime <= '#" & theDatef.ToString() & "#'", "TsDateTime")
+                        rows = dttheDats.Select("FeatureID = " & feaid & " AND TsDateTime >= #" & theDates.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#" & " AND TsDateTime <= #" & theDatef.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#", "TsDateTime")
                         sFname = mSwatFunctions.sStringFname(sb)
                         fname = m_wsnTextInOut & "\" & sFname & ".day"
                         ' File unit 1 is reused for every reservoir, so each file is closed before
@@ -71,7 +71,7 @@ Partial Public Module mWriteInputFiles
                             sf = ""
                             ' Records are used by position, one per day. Days before the first
                             ' record or after the last one are written as zero.
-                            If m < rows(0).Item("TsDateTime") Or j > rows.Length - 1 Then
+                            If j > rows.Length - 1 OrElse m < rows(0).Item("TsDateTime") Then
                                 ' Each value is right-aligned in 10 characters with two decimals,
                                 ' so 0 becomes "      0.00".
                                 sf = mSwatFunctions.StringRight(Format(0, "######0.00"), 10)
@@ -97,7 +97,7 @@ Partial Public Module mWriteInputFiles
                         Dim j As Integer = 0
                         ' Leading zeros are written as whole 12-month lines, so m moves forward a
                         ' year at a time.
-                        If theDates < rows(0).Item("TsDateTime") Then
+                        If rows.Length > 0 AndAlso theDates < rows(0).Item("TsDateTime") Then
                             While m < rows(0).Item("TsDateTime")            'print zeros
                                 sf = ""
                                 For k As Integer = 1 To 12
@@ -107,8 +107,8 @@ Partial Public Module mWriteInputFiles
                                 PrintLine(1, sf)
                             End While
                         End If
-                        While Month(m) <= Month(theDatef) And Year(m) <= Year(theDatef)
-                            If Month(rows(j).Item("TsDateTime")) >= Month(theDates) And Year(rows(j).Item("TsDateTime")) >= Year(theDates) Then
+                        While m <= theDatef
+                            If j < rows.Length AndAlso Year(rows(j).Item("TsDateTime")) * 12 + Month(rows(j).Item("TsDateTime")) >= Year(theDates) * 12 + Month(theDates) Then
                                 sf = ""
                                 numofyrs = Year(rows(j).Item("TsDateTime"))
                                 ' Each line holds one calendar year of records, at most 12 values
