@@ -94,11 +94,11 @@ Partial Public Module mWriteInputFiles
 
         EditorGlobals.cnSwatInput = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & EditorGlobals.m_wsnOutGDB)
         EditorGlobals.cnSwatInput.Open()
+        Try
 
-        ' Implicit String-to-Date conversion uses the current culture, so these month-first
-        ' literals need a month/day date order.
-        dStartDate = "1/1/1000"
-        dEndDate = "12/31/3000"
+        ' Date literals are always read as month/day/year, whatever the regional date order.
+        dStartDate = #1/1/1000#
+        dEndDate = #12/31/3000#
         'point sources
         If AccessTableExists2(EditorGlobals.cnSwatInput, "pp") Then
             Dim myResult = MsgBox("Do you want to re-write the exiting 'pp' (point source) information?", MsgBoxStyle.YesNo, "ArcSWAT")
@@ -374,7 +374,6 @@ Partial Public Module mWriteInputFiles
             Next
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, "ArcSWAT")
-            FileClose(1)
         End Try
 
         'next subbasin is not outlet and no upstream subbasin 
@@ -1049,6 +1048,10 @@ Partial Public Module mWriteInputFiles
             EditorGlobals.cnSwatInput.Close()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, "ArcSWAT")
+        End Try
+        Finally
+            FileClose(1)
+            EditorGlobals.cnSwatInput.Close()
         End Try
         ' Set even when a step above reported an error, because each catch only shows a message
         ' and carries on.
