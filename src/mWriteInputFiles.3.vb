@@ -145,6 +145,8 @@ Partial Public Module mWriteInputFiles
                         sSql = sSql & ", CN2 = " & dRows(0)(ICN2D)
                     Else
                         MsgBox("The'HYDGRP' is not defined for SUBBASIN: " & iDBSubbasin & " HRU: " & iDBHRU, MsgBoxStyle.Information, "ArcSWAT")
+                        EditorGlobals.cnSwatInput.Close()
+                        EditorGlobals.cnSwatParam.Close()
                         Exit Function
                     End If
                 Else
@@ -154,6 +156,8 @@ Partial Public Module mWriteInputFiles
                         ' A land use found in neither the crop nor the urban table stops the run
                         ' before CN2 is set for the rows that follow.
                         MsgBox("The land use: '" & sLUSE & "' is not in the CROP or URBAN database", MsgBoxStyle.Information, "ArcSWAT")
+                        EditorGlobals.cnSwatInput.Close()
+                        EditorGlobals.cnSwatParam.Close()
                         Exit Function
                     Else
                         If dtWG.Rows(iRow)(iDBHYDRGRP) = "A" Then
@@ -166,6 +170,8 @@ Partial Public Module mWriteInputFiles
                             sSql = sSql & ", CN2 = " & dRows(0)(IUCN2D)
                         Else
                             MsgBox("The'HYDGRP' is not defined for SUBBASIN: " & iDBSubbasin & " HRU: " & iDBHRU, MsgBoxStyle.Information, "ArcSWAT")
+                            EditorGlobals.cnSwatInput.Close()
+                            EditorGlobals.cnSwatParam.Close()
                             Exit Function
                         End If
                         ' Only urban land uses get IURBAN = 1 and URBLU set to the urban number.
@@ -245,9 +251,9 @@ Partial Public Module mWriteInputFiles
                 ' After the first pass every mgt1 row is either a crop or an urban land use, so
                 ' ISCROP = 0 means the urban table holds the schedule name.
                 If dtP1.Rows(iRow)(iISCROP) = 0 Then
-                    sCP = dtUrban.Select("URBNAME = '" & sLUSE & "'")(0)(iOpSchedUrban)
+                    sCP = dtUrban.Select("URBNAME = '" & Replace(sLUSE, "'", "''") & "'")(0)(iOpSchedUrban)
                 Else
-                    sCP = dtCrop.Select("CPNM = '" & sLUSE & "'")(0)(iOpSchedCrop)
+                    sCP = dtCrop.Select("CPNM = '" & Replace(sLUSE, "'", "''") & "'")(0)(iOpSchedCrop)
                 End If
                 ' Each operation of the schedule becomes one mgt2 row, taken in OP_NUM order.
                 dRw = dtOps.Select("SID = '" & sCP & "'", "OP_NUM ASC")
@@ -284,7 +290,7 @@ Partial Public Module mWriteInputFiles
                                 sSql = sSql & ", " & dRw(iOps).Table.Columns(iCol).ColumnName
                                 If dRw(iOps)(iMGT_OP) = 1 Then    ' Writes the necessary vars from CROP in the user db
                                     If dtP1.Rows(iRow)(iIURBAN) = 0 Then
-                                        dRows = dtCrop.Select("CPNM = '" & sLUSE & "'")
+                                        dRows = dtCrop.Select("CPNM = '" & Replace(sLUSE, "'", "''") & "'")
                                         sSQL2 = sSQL2 & ", " & dRows(0)(IDICNUM)
                                     Else
                                         sSQL2 = sSQL2 & ", " & dRw(iOps)(iCol)
