@@ -120,6 +120,8 @@ Partial Public Module mWriteInputFiles
             ' Errors are shown to the user and not rethrown, so the caller continues and the flag
             ' stays unset.
             MsgBox(ex.Message & ": IN, mWriteInputFiles.pnd", MsgBoxStyle.Information, "ArcSWAT")    ' 3.00.08
+            If cnSwatInput IsNot Nothing Then cnSwatInput.Close()
+            If cnSwatParam IsNot Nothing Then cnSwatParam.Close()
         End Try
 
     End Sub
@@ -193,6 +195,8 @@ Partial Public Module mWriteInputFiles
             bPnd = True
         Catch ex As Exception
             MsgBox(ex.Message & ": IN, mWriteInputFiles.lid", MsgBoxStyle.Information, "ArcSWAT")    ' 3.00.08
+            If cnSwatInput IsNot Nothing Then cnSwatInput.Close()
+            If cnSwatParam IsNot Nothing Then cnSwatParam.Close()
         End Try
 
     End Sub
@@ -299,6 +303,8 @@ Partial Public Module mWriteInputFiles
             bRte = True
         Catch ex As Exception
             MsgBox(ex.Message & ": IN, mWriteInputFiles.rte", MsgBoxStyle.Information, "ArcSWAT")    ' 3.00.08
+            If cnSwatInput IsNot Nothing Then cnSwatInput.Close()
+            If cnSwatParam IsNot Nothing Then cnSwatParam.Close()
         End Try
     End Sub
 
