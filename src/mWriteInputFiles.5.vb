@@ -690,6 +690,12 @@ Partial Public Module mWriteInputFiles
             If Not cnSoil Is Nothing AndAlso cnSoil.State = ConnectionState.Open Then
                 cnSoil.Close()
             End If
+            If Not cnSwatInput Is Nothing AndAlso cnSwatInput.State = ConnectionState.Open Then
+                cnSwatInput.Close()
+            End If
+            If Not cnSwatParam Is Nothing AndAlso cnSwatParam.State = ConnectionState.Open Then
+                cnSwatParam.Close()
+            End If
         End Try
 
     End Sub
