@@ -188,6 +188,8 @@ Partial Public Module mWriteInputFiles
             bSub = True
         Catch ex As Exception
             MsgBox(ex.Message & ": IN, mWriteInputFiles.subb_Weather", MsgBoxStyle.Information, "ArcSWAT")
+            If cnSwatInput IsNot Nothing Then cnSwatInput.Close()
+            If cnSwatParam IsNot Nothing Then cnSwatParam.Close()
         End Try
 
     End Sub
@@ -458,6 +460,8 @@ Partial Public Module mWriteInputFiles
                         MsgBox("Cannot find the weather table '" & strTable & "' in either the SWAT2012.mdb or ArcSWAT_WeatherDatabase.mdb.", MsgBoxStyle.Information, "ArcSWAT")
                         ' This returns without writing the wgn file. bWgn stays False and the
                         ' newly created wgn table stays empty.
+                        cnSwatInput.Close()
+                        cnSwatParam.Close()
                         Return
                     End If
                 End If
