@@ -18,6 +18,7 @@ Partial Module mWriteInputFiles
 
         Try
 
+            If cnSwatInput IsNot Nothing Then cnSwatInput.Close()
             cnSwatInput = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & m_wsnOutGDB)
             cnSwatInput.Open()
 
@@ -209,6 +210,9 @@ Partial Module mWriteInputFiles
 
         Catch ex As Exception
             MsgBox(ex.Message & ": IN, mWriteInputFiles.wus", MsgBoxStyle.Information, "ArcSWAT")
+        Finally
+            If cnSwatInput IsNot Nothing Then cnSwatInput.Close()
+            If cnSwatParam IsNot Nothing Then cnSwatParam.Close()
         End Try
     End Sub
     Public Sub chm()
@@ -381,7 +385,7 @@ Partial Module mWriteInputFiles
 
             cnSwatInput.Close()
 
-            bBsn = True
+            bWwq = True
 
         Catch ex As Exception
             MsgBox(ex.Message & ": IN, mWriteInputFiles.wwq", MsgBoxStyle.Information, "ArcSWAT")
