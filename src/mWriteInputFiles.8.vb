@@ -193,8 +193,8 @@ Partial Public Module mWriteInputFiles
                     "NTGAGE = " & Int((intnttot - 1) / 900 + 1) & ", " & _
                     "NRGFIL = " & intnrgfil & ", " & _
                     "NTGFIL = " & intntgfil & ", " & _
-                    "DATES = '" & datefirst.ToString("M/d/yyyy") & "', " & _
-                    "DATEF = '" & datelast.ToString("M/d/yyyy") & "', " & _
+                    "DATES = '" & datefirst.ToString("M/d/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "', " & _
+                    "DATEF = '" & datelast.ToString("M/d/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "', " & _
                     "FDATES = '', " & _
                     "NBYR = " & inbyr & ", " & _
                     "IYR = " & iyr & ", " & _
@@ -266,6 +266,8 @@ Partial Public Module mWriteInputFiles
             Exit Sub
 
         Catch ex As Exception
+            If cnSwatInput IsNot Nothing Then cnSwatInput.Close()
+            If cnSwatParam IsNot Nothing Then cnSwatParam.Close()
             MsgBox(ex.Message & ": IN, mWriteInputFiles.cio", MsgBoxStyle.Information, "ArcSWAT")
         End Try
         '----------------------------------------------------------------------------------------------------- 
@@ -439,6 +441,8 @@ Partial Public Module mWriteInputFiles
             Exit Sub
 
         Catch ex As Exception
+            If cnSwatInput IsNot Nothing Then cnSwatInput.Close()
+            If cnSwatParam IsNot Nothing Then cnSwatParam.Close()
             MsgBox(ex.Message & ": IN, mWriteInputFiles.sep", MsgBoxStyle.Information, "ArcSWAT")
         End Try
         '----------------------------------------------------------------------------------------------------- 
@@ -500,6 +504,8 @@ Partial Public Module mWriteInputFiles
             Exit Sub
 
         Catch ex As Exception
+            If cnSwatInput IsNot Nothing Then cnSwatInput.Close()
+            If cnSwatParam IsNot Nothing Then cnSwatParam.Close()
             MsgBox(ex.Message & ": IN, mWriteInputFiles.sep", MsgBoxStyle.Information, "ArcSWAT")
         End Try
         '----------------------------------------------------------------------------------------------------- 
