@@ -74,6 +74,7 @@ Public Module mWriteInputFiles
             PrintLine(1, lineS)
             FileClose(1)
         Catch ex As Exception
+            FileClose(1)
             ' Errors are shown to the user and not rethrown, so callers get no failure signal.
             MsgBox(ex.Message, MsgBoxStyle.Information, "ArcSWAT")
         End Try
