@@ -78,6 +78,9 @@ Partial Public Module mWriteInputFiles
 
         Catch ex As Exception
             MsgBox(ex.Message & ": IN, mWriteInputFiles.pp", MsgBoxStyle.Information, "ArcSWAT")
+        Finally
+            If EditorGlobals.cnSwatInput IsNot Nothing Then EditorGlobals.cnSwatInput.Close()
+            If EditorGlobals.cnSwatParam IsNot Nothing Then EditorGlobals.cnSwatParam.Close()
         End Try
 
     End Sub
@@ -136,6 +139,9 @@ Partial Public Module mWriteInputFiles
 
         Catch ex As Exception
             MsgBox(ex.Message & ": IN, mWriteInputFiles.ppi", MsgBoxStyle.Information, "ArcSWAT")
+        Finally
+            If EditorGlobals.cnSwatInput IsNot Nothing Then EditorGlobals.cnSwatInput.Close()
+            If EditorGlobals.cnSwatParam IsNot Nothing Then EditorGlobals.cnSwatParam.Close()
         End Try
 
     End Sub
@@ -222,6 +228,9 @@ Partial Public Module mWriteInputFiles
 
         Catch ex As Exception
             MsgBox(ex.Message & ": IN, mWriteInputFiles.pp", MsgBoxStyle.Information, "ArcSWAT")
+        Finally
+            If EditorGlobals.cnSwatInput IsNot Nothing Then EditorGlobals.cnSwatInput.Close()
+            If EditorGlobals.cnSwatParam IsNot Nothing Then EditorGlobals.cnSwatParam.Close()
         End Try
 
     End Sub
