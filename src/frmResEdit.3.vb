@@ -400,9 +400,9 @@ Partial Public Class frmResEdit
 
 
                         ' Both branches emit the same SET text. Strings are bound as typed, and
-                        ' other types are converted to the column type using invariant culture, so
-                        ' a decimal point must be ".". An emptied numeric field fails conversion,
-                        ' which stops the save at the message box.
+                        ' other types are converted to the column type using the current culture,
+                        ' the one the values were loaded as text with. An emptied numeric field
+                        ' fails conversion, which stops the save at the message box.
                         If tbRes.Columns(newValue).DataType.ToString = "System.String" Then
                             sqlSet = tbRes.Columns(newValue).ColumnName & " = ?"
                             ' The parameter order follows the column order, which is also the ?
@@ -411,7 +411,7 @@ Partial Public Class frmResEdit
                         Else
                             sqlSet = tbRes.Columns(newValue).ColumnName & " = ?"
                             cmdInsert.Parameters.AddWithValue("@" & tbRes.Columns(newValue).ColumnName, _
-                                Convert.ChangeType(ArrayParam(newValue, 1), tbRes.Columns(newValue).DataType, System.Globalization.CultureInfo.InvariantCulture))
+                                Convert.ChangeType(ArrayParam(newValue, 1), tbRes.Columns(newValue).DataType, System.Globalization.CultureInfo.CurrentCulture))
                         End If
 
                         fld += 1
@@ -424,7 +424,7 @@ Partial Public Class frmResEdit
                         Else
                             sqlSet = sqlSet & ", " & tbRes.Columns(newValue).ColumnName & " = ?"
                             cmdInsert.Parameters.AddWithValue("@" & tbRes.Columns(newValue).ColumnName, _
-                                Convert.ChangeType(ArrayParam(newValue, 1), tbRes.Columns(newValue).DataType, System.Globalization.CultureInfo.InvariantCulture))
+                                Convert.ChangeType(ArrayParam(newValue, 1), tbRes.Columns(newValue).DataType, System.Globalization.CultureInfo.CurrentCulture))
                         End If
 
                         fld += 1
