@@ -258,12 +258,12 @@ Partial Public Class frmHruEdit
     End Sub
    
     Private Sub txtHRU_FR_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtHRU_FR.Leave
-        ' Empty text is skipped. Any other text that is not numeric makes CDbl throw.
+        ' Empty text is skipped. Any other text that is not numeric is refused like a value out of
+        ' range.
         If Me.txtHRU_FR.Text <> "" Then
-            If CDbl(Me.txtHRU_FR.Text) < 0 Or CDbl(Me.txtHRU_FR.Text) > 1 Then
+            If Not IsNumeric(Me.txtHRU_FR.Text) OrElse (CDbl(Me.txtHRU_FR.Text) < 0 Or CDbl(Me.txtHRU_FR.Text) > 1) Then
                 MsgBox("HRU_FR should be >=0 and <=1", MsgBoxStyle.Exclamation, "ArcSWAT")
-                ' A value outside the range 0 to 1 is replaced with the stored HRU_FR value, not
-                ' left blank.
+                ' A refused value is replaced with the stored HRU_FR value, not left blank.
                 Me.txtHRU_FR.Text = tbHru.Rows(0)(6)
             End If
         End If

@@ -47,10 +47,12 @@ Public Class HruEditTests
         OnUi(Sub()
                  TypeInto(frm.txtESCO, "1.5")
                  TypeInto(frm.txtHRU_FR, "2")
+                 Assert.Equal("0.4", frm.txtHRU_FR.Text)
+                 TypeInto(frm.txtHRU_FR, "a")
              End Sub)
         Assert.Equal("0.95", frm.txtESCO.Text)
         Assert.Equal("0.4", frm.txtHRU_FR.Text)
-        Assert.Equal({"ESCO should be >= 0 and <= 1", "HRU_FR should be >=0 and <=1"}, Messages)
+        Assert.Equal({"ESCO should be >= 0 and <= 1", "HRU_FR should be >=0 and <=1", "HRU_FR should be >=0 and <=1"}, Messages)
     End Sub
 
     <Fact>
