@@ -193,7 +193,7 @@ Partial Public Class frmCropEdit
     Private Sub cmdImportCrop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImportCrop.Click
 
         Dim ConnectionString As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & _
-        "C:\Data\SWAT\ArcSWATTests\Test5\SWAT2012.mdb"
+        m_wsnSwatGDB
 
         Dim Sqlcommand As OleDbCommand
 
@@ -221,7 +221,7 @@ Partial Public Class frmCropEdit
         Connection.Open()
         Try
 
-        FileName = "C:\Data\SWAT\ArcSWATTests\plant.dat"
+        FileName = m_wsnTextInOut & "\plant.dat"
         strm = New StreamReader(FileName)
         strInLine = strm.ReadLine
 
