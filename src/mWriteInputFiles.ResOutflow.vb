@@ -95,21 +95,22 @@ Partial Public Module mWriteInputFiles
                         Dim m As Date
                         m = theDates
                         Dim j As Integer = 0
-                        ' Leading zeros are written as whole 12-month lines, so m moves forward a
-                        ' year at a time.
+                        ' Leading zeros are written one per month up to the first record's month, and
+                        ' a line ends after December, as the record lines do. The zeros of the first
+                        ' record's own year begin that year's line.
+                        sf = ""
                         If rows.Length > 0 AndAlso theDates < rows(0).Item("TsDateTime") Then
-                            While m < rows(0).Item("TsDateTime")            'print zeros
-                                sf = ""
-                                For k As Integer = 1 To 12
-                                    sf = sf & mSwatFunctions.StringRight(Format(0, "######0.00"), 10)
-                                    m = m.AddMonths(1)
-                                Next
-                                PrintLine(1, sf)
+                            While Year(m) * 12 + Month(m) < Year(rows(0).Item("TsDateTime")) * 12 + Month(rows(0).Item("TsDateTime"))            'print zeros
+                                sf = sf & mSwatFunctions.StringRight(Format(0, "######0.00"), 10)
+                                If Month(m) = 12 Then
+                                    PrintLine(1, sf)
+                                    sf = ""
+                                End If
+                                m = m.AddMonths(1)
                             End While
                         End If
                         While m <= theDatef
                             If j < rows.Length AndAlso Year(rows(j).Item("TsDateTime")) * 12 + Month(rows(j).Item("TsDateTime")) >= Year(theDates) * 12 + Month(theDates) Then
-                                sf = ""
                                 numofyrs = Year(rows(j).Item("TsDateTime"))
                                 ' Each line holds one calendar year of records, at most 12 values
                                 ' of 10 characters, which is 120 characters.
@@ -120,6 +121,7 @@ Partial Public Module mWriteInputFiles
                                     If j > rows.Length - 1 Then Exit Do
                                 Loop
                                 PrintLine(1, sf)
+                                sf = ""
                             Else
                                 j = j + 1
                             End If
